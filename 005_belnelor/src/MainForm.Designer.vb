@@ -505,7 +505,7 @@ Partial Class MainForm
         '
         Me.ToolStripMenuItem_Speak.Name = "ToolStripMenuItem_Speak"
         Me.ToolStripMenuItem_Speak.Size = New System.Drawing.Size(226, 22)
-        Me.ToolStripMenuItem_GalteZo = "Speak"
+        Me.ToolStripMenuItem_Speak.Text = "Speak"
         '
         'ToolStripMenuItem_SpeakFilesList
         '
@@ -842,13 +842,13 @@ Partial Class MainForm
         Me.MainForm_MenuStrip1_Speak.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MainForm_MenuStrip1_Speak_Speak, Me.MainForm_MenuStrip1_Speak_Stop, Me.MainForm_MenuStrip1_Speak_SpeakParagraphCircularly, Me.MainForm_MenuStrip1_Speak_SpeakFilesList, Me.MainForm_MenuStrip1_Speak_SlideSpeakWords})
         Me.MainForm_MenuStrip1_Speak.Name = "MainForm_MenuStrip1_Speak"
         Me.MainForm_MenuStrip1_Speak.Size = New System.Drawing.Size(78, 20)
-        Me.MainForm_MenuStrip1_GalteZo = "Read aloud"
+        Me.MainForm_MenuStrip1_Speak.Text = "Read aloud"
         '
         'MainForm_MenuStrip1_Speak_Speak
         '
         Me.MainForm_MenuStrip1_Speak_Speak.Name = "MainForm_MenuStrip1_Speak_Speak"
         Me.MainForm_MenuStrip1_Speak_Speak.Size = New System.Drawing.Size(215, 22)
-        Me.MainForm_MenuStrip1_Speak_GalteZo = "Speak"
+        Me.MainForm_MenuStrip1_Speak_Speak.Text = "Speak"
         '
         'MainForm_MenuStrip1_Speak_Stop
         '

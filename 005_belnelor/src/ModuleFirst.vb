@@ -31,6 +31,7 @@ Module ModuleFirst
     Public OS_Bit_UInt16 As UInt16
 
     Public MyApp As MyApps
+    Public istoDrawaccessKeyUnderline_Boolean As Boolean
     Public Structure MyApps
         Public AppEmail_String As String
         Public MainAppTitle_String As String
@@ -40,6 +41,8 @@ Module ModuleFirst
         Public MainExeFile_String As String
         Public MainAppPath_String As String
         Public Msg_BoxTitle_String As String
+        Public AppName_String As String
+        Public AppVersion_String As String
     End Structure
 
     '定义启动时传入的命令行参数
@@ -83,8 +86,8 @@ Module ModuleFirst
                 Select Case Command_String
                     Case "215C16F7337A4F609D5B36E09D06A915_01"
                         If FindWindowEx(0, 0, "WindowsForms10.Window.8.app.0.378734a", "Select Voice") = 0 Then
-                            FormSelectVoice.LoadTTS()
-                            FormSelectVoice.ShowDialog()
+                            SelectVoice.LoadTTS()
+                            SelectVoice.ShowDialog()
                         End If
                         End
                     Case "215C16F7337A4F609D5B36E09D06A915_02"

@@ -30,52 +30,19 @@ Module ModuleLanguage
     Public MyApp_AppURL_String As String = "http://www.galtezo.example"
     Public GetFullVersionURL_String As String = "http://www.galtezo.example/downloadfull/onlyforconsumer.htm"
     Public GetTrialVersionURL_String As String = "http://www.galtezo.example"
-    Public CheckUpdateURL_Str As String = "http://www.galtezo.example/version/version_EN.shtml"
 
     ''Change
     ''TTS51
     Public Application_Default_TTS51VoiceLabelText_Str As String = "Microsoft Anna - English (United States) (TTS5.1)"
-    ''' <summary>
-    ''' The label text above is this voice name followed by " (TTS5.1)". Change both together so the
-    ''' two keep naming the same voice.
-    ''' </summary>
-    Public Application_Default_TTS51VoiceName_Str As String = "Microsoft Anna - English (United States)"
     ''TTS40
     Public Application_Default_TTS40VoiceLableText_Str As String = "Mary (TTS4.0)"
-    ''' <summary>
-    ''' Same pairing as above: the label text is this name plus " (TTS4.0)".
-    ''' </summary>
-    Public Application_Default_TTS40VoiceName_Str As String = "Mary"
 
     'Assembly
     Private Const Assembly_Copyright_Str As String = "MelleRix"
-    ''' <summary>
-    ''' Attribute arguments must be constant expressions, so these Public fields cannot feed the
-    ''' assembly attributes. Only a Const such as Assembly_Copyright_Str could, and being Private it
-    ''' is visible only inside this module.
-    ''' </summary>
-    Public Assembly_Title_Str As String = "belnelor"
-    Public Assembly_Description_Str As String = "belnelor"
-    Public Assembly_Company_Str As String = "galtezo.example"
-    Public Assembly_Product_Str As String = "belnelor"
-    Public Assembly_Trademark_Str As String = "galtezo.example"
-    Public Assembly_Culture_Str As String = ""
 
     'For Ads
-    Public Ads_IncludeAds_Boolean As Boolean = True
-    Public Ads_WebBrowseradsCheckUrl_Str As String = "http://www.galtezo.example/Ads/EN/"
-    Public Ads_URLHeader_Str As String = "http://www.galtezo.example/Ads/EN/"
 
     'For class_install setup
-    Public ClassInstallSet32_Reg_RightClickMenu_Speak_Str As String = "Speak by GalteZo"
-    ''' <summary>
-    ''' Same text as the toolbar Stop caption below, held in a separate field.
-    ''' </summary>
-    Public ClassInstallSet32_Reg_RightClickMenu_Stop_Str As String = "Stop GalteZo speaking"
-    Public ClassInstallSet32_Reg_IEToolBar_Speak_Str As String = "Speak by GalteZo"
-    Public ClassInstallSet32_Reg_IEToolBar_SelectVoice_Str As String = "Select Voice"
-    Public ClassInstallSet32_Reg_IEToolBar_Pause_Str As String = "Pause Or Resume GalteZo speaking"
-    Public ClassInstallSet32_Reg_IEToolBar_Stop_Str As String = "Stop GalteZo speaking"
 
     'For AboutForm
     Public AboutForm_Title_Str As String = "About GalteZo"
@@ -687,11 +654,6 @@ Module ModuleLanguage
 
     Public MainForm_Msg_ButtonSpeakAndConvertlimited_Str As String = "Trial version only can speak, convert limited length of text. Would you like upgrading to full version?"
     Public MainForm_LabelDeclareText_Str As String = "Take care of your neck and eyes." & vbCrLf & "Text to speech, to mp3, listen to stories anywhere." & vbCrLf & "Correct documents easily with both ears and eyes."
-    ''' <summary>
-    ''' Same sharing rule as the installer images: one instance created at module initialization and
-    ''' used by every reader. It must not be disposed while the module can still be read.
-    ''' </summary>
-    Public MainForm_PictureBoxLogoName_Image As System.Drawing.Image = My.Resources.LogoMainFormEN
     Public MainForm_BatchText2Sound_Msg_SaveTextas_01_Str As String = "can not convert text to sound file"
     Public MainForm_LabelShowTextFileName_Str As String = "File:  "
 
@@ -714,18 +676,6 @@ Module ModuleLanguage
     Public DialogClass_SaveAs_EncodingText_Str As String = "Text Encoding:"
     Public DialogClass_SaveAs_Mp3BitRateText_Str As String = "Mp3 Bit rate:"
 
-    ''' <summary>
-    ''' Only this Mp3 tag string has an initializer. Title and Year start as Nothing, not "", so
-    ''' calling a method such as .Length or .Trim on them before assignment throws. VB's Len() and =
-    ''' "" treat Nothing as empty.
-    ''' </summary>
-    Public Mp3Tag_Artists_String As String = ""
-    ''' <summary>
-    ''' Starts as False, since it has no initializer.
-    ''' </summary>
-    Public Mp3Tag_WriteTag_Boolean As Boolean
-    Public Mp3Tag_Title_String As String
-    Public Mp3Tag_Year_String As String
 
 
 End Module
