@@ -193,6 +193,12 @@ Partial Public Class MainForm
     ''' attribute of zero there disables the privilege instead.
     ''' </summary>
     Friend Const SE_PRIVILEGE_ENABLED As Integer = &H2
+    <StructLayout(LayoutKind.Sequential, Pack:=1)> _
+    Friend Structure TokPriv1Luid
+        Public Count As Integer
+        Public Luid As Long
+        Public Attr As Integer
+    End Structure
     Friend Const TOKEN_QUERY As Integer = &H8
     Friend Const TOKEN_ADJUST_PRIVILEGES As Integer = &H20
     ''' <summary>

@@ -132,7 +132,7 @@ Public Class MenuForm
         ' Compares the caption set in MenuForm_Load to decide between opening the alarm setup and
         ' stopping the running alarm.
         If ButtonSayTime.Text = MenuForm_ButtonSayTimeText_Str Then
-            SetAlarmClock.Show()
+            FormSetAlarmClock.Show()
         Else
             ' Calls the main form's handler directly, with its own button as sender, so stopping
             ' from here does the same work as clicking that button.
@@ -152,7 +152,7 @@ Public Class MenuForm
     End Sub
 
     Private Sub ButtonTextFiles2SoundFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTextFiles2SoundFiles.Click
-        BatchText2Sound.Show()
+        FormBatchText2Sound.Show()
         Me.Close()
     End Sub
 
@@ -167,7 +167,7 @@ Public Class MenuForm
     End Sub
 
     Private Sub ButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHelp.Click
-        HowToWork.Show()
+        FormHelp.Show()
         Me.Close()
     End Sub
 
@@ -621,7 +621,7 @@ Public Class MenuForm
     End Sub
 
     Private Sub ButtonSpeakFileList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSpeakFileList.Click
-        SpeakFileList.Show()
+        FormSpeakFilesList.Show()
         Me.Close()
     End Sub
 

@@ -134,5 +134,26 @@ Namespace My.Resources
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
+
+        Friend ReadOnly Property P02UsageIE_EN() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("P02UsageIE_EN", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property P03UsageMSWord_EN() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("P03UsageMSWord_EN", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property P04aboutVoice_EN() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("P04aboutVoice_EN", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace
