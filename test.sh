@@ -1,0 +1,13 @@
+#!/bin/bash
+# Builds every part (solution and the native stand-in) and runs all tests under Mono and Xvfb.
+set -e
+here="$(cd "$(dirname "$0")" && pwd)"
+cd "$here"
+bash stubs/win32/build.sh
+dotnet build belnelor.slnx -v q -nologo
+out="$here/tests/bin/Debug/net48"
+cp "$(dirname "$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472" -name xunit.console.exe)")"/* "$out/"
+rm -rf "$here/.test-home" && mkdir -p "$here/.test-home"
+cd "$out"
+HOME="$here/.test-home" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
+  mono xunit.console.exe belnelor.Tests.dll -noshadow -noappdomain -parallel none "$@"
