@@ -320,5 +320,671 @@ Partial Public Class MainForm
     Private SaveTextAsGetratioFileName_int As Integer
     Private SaveTextAsGetratioTextlen_int As Integer
     Private MouseDownPosition_Integer As Integer
+    Private ParagraphIndex_Integer As Integer
+    Private SpeakStreamNumber_Integer As Integer
+
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        On Error Resume Next
+        MyApp.AppName_String = AppLatinName_Str
+        MyApp.AppVersion_String = AppVersion_String
+        MyApp.MainAppTitle_String = MainFormTitle_Str
+        MyApp.AppEmail_String = MyApp_AppFullEmail_Str
+        MyApp.AppSiteUrl_String = MyApp_AppSiteUrl_Str
+        MyApp.AppURL_String = MyApp_AppURL_Str
+        MyApp.CopyRight_String = Assembly_Copyright_Str
+        MyApp.MainExeFile_String = Application.ExecutablePath
+        MyApp.MainAppPath_String = Application.StartupPath
+        MyApp.Msg_BoxTitle_String = AppLatinName_Str
+        Me.Text = MainFormTitle_Str
+        PictureBoxLogo.Image = MainForm_PictureBoxLogoName_Image
+        WinVersion_String = GetOSVersion()
+
+        LoadMainControlsSet()
+        If MainControlsSet.UILanguageName_String = "" Then MainControlsSet.UILanguageName_String = GetDefaultLanguageName()
+        LabguageUIVariable(MainControlsSet.UILanguageName_String)
+
+        SpVoiceV5 = New SpeechLib.SpVoiceClass
+        DirectSSv40_01 = New ACTIVEVOICEPROJECTLib.DirectSSClass
+        DirectSSv40_01.Initialized = 1
+        SelectVoice.LoadTTS()
+        SetLabelTTSName()
+
+        CInstallSet32 = New ClassInstallSet32
+        CInstallSet32.AppInfo_RegWrite()
+        CInstallSet32.IEToolBar_RegWrite()
+        CInstallSet32.IERightClick_RegWrite()
+        CInstallSet32.TxtFileRightClick_RegWrite()
+
+        AppNotifyIcon.Text = AppLatinName_Str
+        AppNotifyIcon.Visible = True
+        TimerLoadMainFormSet.Enabled = True
+        IsMainFormLoaded_Boolean = True
+    End Sub
+
+    ''' <summary>
+    ''' Reads Software\GalteZo\MainControlsSet; a missing value keeps what the designer set.
+    ''' </summary>
+    Private Sub LoadMainControlsSet()
+        On Error Resume Next
+        With MainControlsSet
+            .OpenPath_String = ""
+            .SavePath_String = ""
+            .FontName_String = TextBox1.Font.Name
+            .FontSize_Single = TextBox1.Font.Size
+            .Style_FontStyle = TextBox1.Font.Style
+            .gdiCharSet_Byte = TextBox1.Font.GdiCharSet
+            .ForeColor_Color = TextBox1.ForeColor
+            .TextBackColor_Color = TextBox1.BackColor
+            .BackColor_Color = Me.BackColor
+            .MiddleTextColor_Color = LabelDeclare.ForeColor
+            .BottomTextColor_Color = LabelVolume.ForeColor
+            .SpeakTimes_UInt16 = 1
+            .Mp3BitRate_UInt16 = 64
+            .RadioIndexOpenTextFileType_UInt16 = 1
+            .RadioIndexMp3TextEncodingType_UInt16 = 1
+            .UILanguageName_String = ""
+        End With
+        Dim RegK As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainControlsSet", False)
+        If Not RegK Is Nothing Then
+            With MainControlsSet
+                .OpenPath_String = RegK.GetValue("OpenPath_String", .OpenPath_String)
+                .SavePath_String = RegK.GetValue("SavePath_String", .SavePath_String)
+                .OpenFileExt_Integer = RegK.GetValue("OpenFileExt_Integer", .OpenFileExt_Integer)
+                .SaveFileExt_Integer = RegK.GetValue("SaveFileExt_Integer", .SaveFileExt_Integer)
+                .FontName_String = RegK.GetValue("FontName_String", .FontName_String)
+                .FontSize_Single = CSng(RegK.GetValue("FontSize_Single", .FontSize_Single))
+                .Style_FontStyle = RegK.GetValue("Style_FontStyle", CInt(.Style_FontStyle))
+                .gdiCharSet_Byte = RegK.GetValue("gdiCharSet_Byte", .gdiCharSet_Byte)
+                .ForeColor_Color = Color.FromArgb(RegK.GetValue("ForeColor_Color", .ForeColor_Color.ToArgb))
+                .TextBackColor_Color = Color.FromArgb(RegK.GetValue("TextBackColor_Color", .TextBackColor_Color.ToArgb))
+                .BackColor_Color = Color.FromArgb(RegK.GetValue("BackColor_Color", .BackColor_Color.ToArgb))
+                .MiddleTextColor_Color = Color.FromArgb(RegK.GetValue("MiddleTextColor_Color", .MiddleTextColor_Color.ToArgb))
+                .BottomTextColor_Color = Color.FromArgb(RegK.GetValue("BottomTextColor_Color", .BottomTextColor_Color.ToArgb))
+                .SpeakTimes_UInt16 = RegK.GetValue("SpeakTimes_UInt16", .SpeakTimes_UInt16)
+                .Watchclipboard_Boolean = RegK.GetValue("Watchclipboard_Boolean", 0) <> 0
+                .ShutDown_Boolean = RegK.GetValue("ShutDown_Boolean", 0) <> 0
+                .ExitApp_Boolean = RegK.GetValue("ExitApp_Boolean", 0) <> 0
+                .AutoStart_Boolean = RegK.GetValue("AutoStart_Boolean", 0) <> 0
+                .UILanguageName_String = RegK.GetValue("UILanguageName_String", "")
+                .RadioIndexOpenTextFileType_UInt16 = RegK.GetValue("RadioIndexOpenTextFileType_UInt16", .RadioIndexOpenTextFileType_UInt16)
+                .Mp3BitRate_UInt16 = RegK.GetValue("Mp3BitRate_UInt16", .Mp3BitRate_UInt16)
+                .RadioIndexMp3TextEncodingType_UInt16 = RegK.GetValue("RadioIndexMp3TextEncodingType_UInt16", .RadioIndexMp3TextEncodingType_UInt16)
+                .DisableAds_Boolean = RegK.GetValue("DisableAds_Boolean", 0) <> 0
+            End With
+            RegK.Close()
+        End If
+        With MainControlsSet
+            TextBox1.Font = New Font(.FontName_String, .FontSize_Single, .Style_FontStyle, GraphicsUnit.Point, .gdiCharSet_Byte)
+            TextBox1.ForeColor = .ForeColor_Color
+            TextBox1.BackColor = .TextBackColor_Color
+            Me.BackColor = .BackColor_Color
+            LabelDeclare.ForeColor = .MiddleTextColor_Color
+            LabelVolume.ForeColor = .BottomTextColor_Color
+            LabelTimes.ForeColor = .BottomTextColor_Color
+            LabelRate.ForeColor = .BottomTextColor_Color
+            LabelTextBoxLength.ForeColor = .BottomTextColor_Color
+            LabelElapsedTime.ForeColor = .BottomTextColor_Color
+            NumericUpDownSpeakTimes.Value = .SpeakTimes_UInt16
+            MainForm_MenuStrip1_Settings_MonitorClipboard.Checked = .Watchclipboard_Boolean
+            ToolStripMenuItem_Clipboard.Checked = .Watchclipboard_Boolean
+            MainForm_MenuStrip1_Settings_ShutDown.Checked = .ShutDown_Boolean
+            MainForm_MenuStrip1_Settings_Exit.Checked = .ExitApp_Boolean
+            MainForm_MenuStrip1_Settings_AutoStart.Checked = .AutoStart_Boolean
+        End With
+    End Sub
+
+    Private Sub SaveMainControlsSet()
+        On Error Resume Next
+        MainControlsSet.SpeakTimes_UInt16 = NumericUpDownSpeakTimes.Value
+        Dim RegK As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\GalteZo\MainControlsSet")
+        With MainControlsSet
+            RegK.SetValue("OpenPath_String", .OpenPath_String & "")
+            RegK.SetValue("SavePath_String", .SavePath_String & "")
+            RegK.SetValue("OpenFileExt_Integer", .OpenFileExt_Integer)
+            RegK.SetValue("SaveFileExt_Integer", .SaveFileExt_Integer)
+            RegK.SetValue("FontName_String", .FontName_String)
+            RegK.SetValue("FontSize_Single", CStr(.FontSize_Single))
+            RegK.SetValue("Style_FontStyle", CInt(.Style_FontStyle))
+            RegK.SetValue("gdiCharSet_Byte", CInt(.gdiCharSet_Byte))
+            RegK.SetValue("ForeColor_Color", .ForeColor_Color.ToArgb)
+            RegK.SetValue("TextBackColor_Color", .TextBackColor_Color.ToArgb)
+            RegK.SetValue("BackColor_Color", Me.BackColor.ToArgb)
+            RegK.SetValue("MiddleTextColor_Color", LabelDeclare.ForeColor.ToArgb)
+            RegK.SetValue("BottomTextColor_Color", LabelVolume.ForeColor.ToArgb)
+            RegK.SetValue("SpeakTimes_UInt16", CInt(.SpeakTimes_UInt16))
+            RegK.SetValue("Watchclipboard_Boolean", CInt(.Watchclipboard_Boolean And 1))
+            RegK.SetValue("ShutDown_Boolean", CInt(.ShutDown_Boolean And 1))
+            RegK.SetValue("ExitApp_Boolean", CInt(.ExitApp_Boolean And 1))
+            RegK.SetValue("AutoStart_Boolean", CInt(.AutoStart_Boolean And 1))
+            RegK.SetValue("UILanguageName_String", .UILanguageName_String & "")
+            RegK.SetValue("RadioIndexOpenTextFileType_UInt16", CInt(.RadioIndexOpenTextFileType_UInt16))
+            RegK.SetValue("Mp3BitRate_UInt16", CInt(.Mp3BitRate_UInt16))
+            RegK.SetValue("RadioIndexMp3TextEncodingType_UInt16", CInt(.RadioIndexMp3TextEncodingType_UInt16))
+            RegK.SetValue("DisableAds_Boolean", CInt(.DisableAds_Boolean And 1))
+        End With
+        RegK.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Restores the window's place and size from Software\GalteZo\MainFormSet once the form shows.
+    ''' </summary>
+    Private Sub TimerLoadMainFormSet_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLoadMainFormSet.Tick
+        On Error Resume Next
+        TimerLoadMainFormSet.Enabled = False
+        Dim RegK As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainFormSet", False)
+        If RegK Is Nothing Then Exit Sub
+        Form1Set.WindowState_Short = RegK.GetValue("WindowState_Short", 0)
+        Form1Set.Left_Integer = RegK.GetValue("Left_Integer", Me.Left)
+        Form1Set.Top_Integer = RegK.GetValue("Top_Integer", Me.Top)
+        Form1Set.Width_UInteger = RegK.GetValue("Width_UInteger", Me.Width)
+        Form1Set.Height_UInteger = RegK.GetValue("Height_UInteger", Me.Height)
+        RegK.Close()
+        If Form1Set.WindowState_Short = FormWindowState.Maximized Then
+            Me.WindowState = FormWindowState.Maximized
+        Else
+            Me.SetBounds(Form1Set.Left_Integer, Form1Set.Top_Integer, Form1Set.Width_UInteger, Form1Set.Height_UInteger)
+        End If
+    End Sub
+
+    Private Sub SaveMainFormSet()
+        On Error Resume Next
+        Form1Set.WindowState_Short = IIf(Me.WindowState = FormWindowState.Maximized, FormWindowState.Maximized, FormWindowState.Normal)
+        Form1Set.Visible_Boolean = Me.Visible
+        If Me.WindowState = FormWindowState.Normal Then
+            Form1Set.Left_Integer = Me.Left
+            Form1Set.Top_Integer = Me.Top
+            Form1Set.Width_UInteger = Me.Width
+            Form1Set.Height_UInteger = Me.Height
+        End If
+        Dim RegK As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\GalteZo\MainFormSet")
+        RegK.SetValue("WindowState_Short", CInt(Form1Set.WindowState_Short))
+        RegK.SetValue("Left_Integer", Form1Set.Left_Integer)
+        RegK.SetValue("Top_Integer", Form1Set.Top_Integer)
+        RegK.SetValue("Width_UInteger", CInt(Form1Set.Width_UInteger))
+        RegK.SetValue("Height_UInteger", CInt(Form1Set.Height_UInteger))
+        RegK.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the settings, takes away the tray icon and ends the program.
+    ''' </summary>
+    Public Sub ExitThisApp()
+        On Error Resume Next
+        If IsMainFormLoaded_Boolean Then
+            SaveMainControlsSet()
+            SaveMainFormSet()
+        End If
+        AppNotifyIcon.Visible = False
+        AppNotifyIcon.Dispose()
+        End
+    End Sub
+
+    Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        ExitThisApp()
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_File_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_Exit.Click, ToolStripMenuItem_Exit.Click
+        ExitThisApp()
+    End Sub
+
+    ''' <summary>
+    ''' The system language id (its low 10 bits name the language) gives one of the 29 interface
+    ''' languages; any other gives English.
+    ''' </summary>
+    Public Function GetDefaultLanguageName() As String
+        On Error Resume Next
+        Dim LangID_Integer As Integer = GetSystemDefaultLangID() And &HFFFF
+        Select Case LangID_Integer
+            Case &H804, &H1004
+                Return "SChinese"
+            Case &H404, &HC04, &H1404
+                Return "TChinese"
+        End Select
+        Select Case LangID_Integer And &H3FF
+            Case &H2 : Return "Bulgarian"
+            Case &H4 : Return "SChinese"
+            Case &H1A : Return "Croatian"
+            Case &H5 : Return "Czech"
+            Case &H6 : Return "Danish"
+            Case &H13 : Return "Dutch"
+            Case &H64 : Return "Filipino"
+            Case &HB : Return "Finnish"
+            Case &HC : Return "French"
+            Case &H7 : Return "German"
+            Case &H8 : Return "Greek"
+            Case &H21 : Return "Indonesian"
+            Case &H10 : Return "Italian"
+            Case &H11 : Return "Japanese"
+            Case &H12 : Return "Korean"
+            Case &H26 : Return "Latvian"
+            Case &H27 : Return "Lithuanian"
+            Case &H14 : Return "Norwegian"
+            Case &H15 : Return "Polish"
+            Case &H16 : Return "Portuguese"
+            Case &H18 : Return "Romanian"
+            Case &H19 : Return "Russian"
+            Case &H1B : Return "Slovak"
+            Case &H24 : Return "Slovenian"
+            Case &HA : Return "Spanish"
+            Case &H1D : Return "Swedish"
+            Case &H22 : Return "Ukrainian"
+        End Select
+        Return "English"
+    End Function
+
+    Private Sub UnCheckedLanguageUImenu()
+        For Each Item_ToolStripItem As ToolStripItem In MainForm_MenuStrip1_LanguageUI.DropDownItems
+            If TypeOf Item_ToolStripItem Is ToolStripMenuItem Then CType(Item_ToolStripItem, ToolStripMenuItem).Checked = False
+        Next
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_LanguageUI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_LanguageUI_Bulgarian.Click, MainForm_MenuStrip1_LanguageUI_ChineseSimplified.Click, MainForm_MenuStrip1_LanguageUI_ChineseTraditional.Click, MainForm_MenuStrip1_LanguageUI_Croatian.Click, MainForm_MenuStrip1_LanguageUI_Czech.Click, MainForm_MenuStrip1_LanguageUI_Danish.Click, MainForm_MenuStrip1_LanguageUI_Dutch.Click, MainForm_MenuStrip1_LanguageUI_English.Click, MainForm_MenuStrip1_LanguageUI_Filipino.Click, MainForm_MenuStrip1_LanguageUI_Finnish.Click, MainForm_MenuStrip1_LanguageUI_French.Click, MainForm_MenuStrip1_LanguageUI_German.Click, MainForm_MenuStrip1_LanguageUI_Greek.Click, MainForm_MenuStrip1_LanguageUI_Indonesian.Click, MainForm_MenuStrip1_LanguageUI_Italian.Click, MainForm_MenuStrip1_LanguageUI_Japanese.Click, MainForm_MenuStrip1_LanguageUI_Korean.Click, MainForm_MenuStrip1_LanguageUI_Latvian.Click, MainForm_MenuStrip1_LanguageUI_Lithuanian.Click, MainForm_MenuStrip1_LanguageUI_Norwegian.Click, MainForm_MenuStrip1_LanguageUI_Polish.Click, MainForm_MenuStrip1_LanguageUI_Portuguese.Click, MainForm_MenuStrip1_LanguageUI_Romanian.Click, MainForm_MenuStrip1_LanguageUI_Russian.Click, MainForm_MenuStrip1_LanguageUI_Slovak.Click, MainForm_MenuStrip1_LanguageUI_Slovenian.Click, MainForm_MenuStrip1_LanguageUI_Spanish.Click, MainForm_MenuStrip1_LanguageUI_Swedish.Click, MainForm_MenuStrip1_LanguageUI_Ukrainian.Click
+        ' The menu item's name ends with the language's name, as LabguageUIVariable spells it.
+        Dim LanguageName_String As String = CType(sender, ToolStripMenuItem).Name.Substring("MainForm_MenuStrip1_LanguageUI_".Length)
+        If LanguageName_String = "ChineseSimplified" Then LanguageName_String = "SChinese"
+        If LanguageName_String = "ChineseTraditional" Then LanguageName_String = "TChinese"
+        LabguageUIVariable(LanguageName_String)
+    End Sub
+
+    ''' <summary>
+    ''' Puts the texts of the loaded language file on the main window's controls and menus.
+    ''' </summary>
+    Private Sub Language()
+        ButtonSpeak.Text = "(&R)" & z(Read_aloud_Integer)
+        ToolTip1.SetToolTip(ButtonSpeak, z(Read_aloud_the_text_from_the_cursor_or_you_have_se_Integer))
+        ButtonStop.Text = "(&S)" & z(Stop_Integer)
+        ToolTip1.SetToolTip(ButtonStop, z(Stop_reading_aloud_Integer))
+        ButtonConvert.Text = "(&C)" & z(Convert_Integer)
+        ToolTip1.SetToolTip(ButtonConvert, z(Convert_text_to_MP3_or_WAV_file_Integer))
+        ButtonOpen.Text = "(&O)" & z(Open_Integer)
+        ToolTip1.SetToolTip(ButtonOpen, z(Open_a_text_file_to_read_aloud_Integer))
+        ButtonSelectVoice.Text = "(&V)" & z(Select_Voice_Integer)
+        ToolTip1.SetToolTip(ButtonSelectVoice, z(Click_here_to_select_a_voice_Integer))
+        ToolTip1.SetToolTip(ComboBoxSelectVoice, z(Select_a_voice_in_terms_of_language_Integer))
+        ButtonStopalarmClock.Text = z(Stop_telling_time_Integer)
+        LabelVolume.Text = z(Change_Volume_Integer)
+        ToolTip1.SetToolTip(NumericUpDownVolume, z(Change_Volume_Integer))
+        LabelRate.Text = z(Speed_Integer)
+        ToolTip1.SetToolTip(NumericUpDownRate, z(Change_the_speed_of_reading_aloud_Integer))
+        LabelTimes.Text = z(Repeat_Integer)
+        ToolTip1.SetToolTip(NumericUpDownSpeakTimes, z(Change_repeat_times_Integer))
+        LinkLabelNewVersion.Text = z(Download_Integer) & " " & z(new_version_Integer)
+        AppNotifyIcon.Text = AppLatinName_Str & vbCrLf & z(Click_to_show_the_main_window_Integer)
+        ToolTip1.SetToolTip(TextBox1, z(Paste_text_here_and_ready_to_read_aloud_Integer))
+
+        MainForm_MenuStrip1_File.Text = z(File_Integer)
+        MainForm_MenuStrip1_File_Open.Text = z(Open_Integer)
+        MainForm_MenuStrip1_File_Convert.Text = z(Convert_text_to_MP3_or_WAV_file_Integer)
+        MainForm_MenuStrip1_File_ConvertSelectedText.Text = z(Convert_selection_to_MP3_or_WAV_file_Integer)
+        MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly.Text = z(Convert_each_paragraph_Repeat_times_Integer)
+        MainForm_MenuStrip1_File_TextFiles2SoundFiles.Text = z(Batch_convert_text_files_to_MP3_or_WAV_files_Integer)
+        MainForm_MenuStrip1_File_Wav2Mp3.Text = z(Convert_a_WAV_file_to_MP3_Integer)
+        MainForm_MenuStrip1_File_SaveAs.Text = z(Save_As_Integer)
+        MainForm_MenuStrip1_File_Cut.Text = z(Cut_Integer)
+        MainForm_MenuStrip1_File_Copy.Text = z(Copy_Integer)
+        MainForm_MenuStrip1_File_Paste.Text = z(Paste_Integer)
+        MainForm_MenuStrip1_File_Delete.Text = z(Delete_Integer)
+        MainForm_MenuStrip1_File_SelectAll.Text = z(Select_All_Integer)
+        MainForm_MenuStrip1_File_Exit.Text = z(Exit_Integer)
+        MainForm_MenuStrip1_SelectVoice.Text = z(Select_Voice_Integer)
+        MainForm_MenuStrip1_SelectVoice_SelectVoice.Text = z(Select_Voice_Integer)
+        MainForm_MenuStrip1_SelectVoice_DownLoadTTS.Text = z(Download_voices_of_many_languages_Integer)
+        MainForm_MenuStrip1_Speak.Text = z(Read_aloud_Integer)
+        MainForm_MenuStrip1_Speak_Speak.Text = z(Read_aloud_Integer)
+        MainForm_MenuStrip1_Speak_Stop.Text = z(Stop_Integer)
+        MainForm_MenuStrip1_Speak_SpeakParagraphCircularly.Text = z(Read_aloud_each_paragraph_Repeat_times_Integer)
+        MainForm_MenuStrip1_Speak_SpeakFilesList.Text = z(Read_aloud_the_list_of_files_Integer)
+        MainForm_MenuStrip1_Speak_SlideSpeakWords.Text = z(Slide_reading_aloud_words_Integer)
+        MainForm_MenuStrip1_Settings.Text = z(Settings_Integer)
+        MainForm_MenuStrip1_Settings_MonitorClipboard.Text = z(Monitor_clipboard_to_read_aloud_Integer)
+        MainForm_MenuStrip1_Settings_ShutDown.Text = z(Shutdown_PC_after_conversion_or_reading_aloud_Integer)
+        MainForm_MenuStrip1_Settings_Exit.Text = z(Exit_GalteZo_after_reading_aloud_Immediately_Integer)
+        MainForm_MenuStrip1_Settings_AutoStart.Text = z(Auto_start_after_starting_Windows_Integer)
+        MainForm_MenuStrip1_Settings_TextBox1BackColor.Text = z(TextBox_back_color_Integer)
+        MainForm_MenuStrip1_Settings_TextBox1Font.Text = z(Select_the_font_and_color_of_TextBox_Integer)
+        MainForm_MenuStrip1_Settings_Options.Text = z(Options_Integer)
+        MainForm_MenuStrip1_Settings_SetAlarmClock.Text = z(Set_Alarm_Clock_Integer)
+        MainForm_MenuStrip1_Help.Text = z(Help_Integer)
+        MainForm_MenuStrip1_Help_Help.Text = z(User_Guide_Integer)
+        MainForm_MenuStrip1_Help_HelpOnline.Text = z(Help_online_Integer)
+        MainForm_MenuStrip1_Help_Forum.Text = z(Forum_Integer)
+        MainForm_MenuStrip1_Help_Website.Text = z(Website_Integer)
+        MainForm_MenuStrip1_Help_About.Text = z(About_Integer)
+        MainForm_MenuStrip1_Buy.Text = z(Buy_Integer)
+
+        ToolStripMenuItem_Speak.Text = z(Read_aloud_Integer)
+        ToolStripMenuItem_Stop.Text = z(Stop_Integer)
+        ToolStripMenuItem_SpeakParagraphCircularly.Text = z(Read_aloud_each_paragraph_Repeat_times_Integer)
+        ToolStripMenuItem_SpeakFilesList.Text = z(Read_aloud_the_list_of_files_Integer)
+        ToolStripMenuItem_ConvertParagraphCircularly.Text = z(Convert_each_paragraph_Repeat_times_Integer)
+        ToolStripMenuItem_ConvertSelectedText.Text = z(Convert_Selected_text_Integer)
+        ToolStripMenuItem_Open.Text = z(Open_Integer)
+        ToolStripMenuItem_Cut.Text = z(Cut_Integer)
+        ToolStripMenuItem_Copy.Text = z(Copy_Integer)
+        ToolStripMenuItem_Paste.Text = z(Paste_Integer)
+        ToolStripMenuItem_Delete.Text = z(Delete_Integer)
+        ToolStripMenuItem_SelectAll.Text = z(Select_All_Integer)
+        ToolStripMenuItem_Help.Text = z(Help_Integer)
+        ToolStripMenuItem_Clipboard.Text = z(Monitor_clipboard_to_read_aloud_Integer)
+        ToolStripMenuItem_TextBox1BackColor.Text = z(TextBox_back_color_Integer)
+        ToolStripMenuItem_TextBox1Font.Text = MainForm_ContextMenuStripTextBox1_ToolStripMenuItem_TextBox1Font_Text_Str
+        ToolStripMenuItem_Exit.Text = z(Exit_Integer)
+        SetLabelTTSName()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the voice chosen in the popup as the main window's voice: the label, the voice
+    ''' objects, the volume and the rate follow it.
+    ''' </summary>
+    Public Sub SetLabelTTSName()
+        On Error Resume Next
+        If ChangeVoice_TTS_Set.name_String = "" Then Exit Sub
+        Form1_TTS_Set = ChangeVoice_TTS_Set
+        LabelVoiceName.Text = z(The_current_voice_Integer) & ": " & Form1_TTS_Set.name_String & " (TTS" & Trim(CStr(Form1_TTS_Set.ver_UInt16)).Insert(1, ".") & ")"
+        ChangeVolRateFrom_Uint32 = 1
+        Select Case Form1_TTS_Set.ver_UInt16
+            Case 40
+                DirectSSv40_01.Select(Form1_TTS_Set.id_UInt16)
+                NumericUpDownRate.Minimum = DirectSSv40_01.MinSpeed
+                NumericUpDownRate.Maximum = DirectSSv40_01.MaxSpeed
+                NumericUpDownVolume.Minimum = DirectSSv40_01.MinVolumeLeft
+                NumericUpDownVolume.Maximum = DirectSSv40_01.MaxVolumeLeft
+            Case 51
+                SpVoiceV5.Voice = SpVoiceV5.GetVoices.Item(Form1_TTS_Set.id_UInt16)
+                NumericUpDownRate.Minimum = 0
+                NumericUpDownRate.Maximum = 100
+                NumericUpDownVolume.Minimum = 0
+                NumericUpDownVolume.Maximum = 100
+        End Select
+        NumericUpDownRate.Value = Form1_TTS_Set.rate_Integer
+        NumericUpDownVolume.Value = Form1_TTS_Set.volume_Integer
+        ChangeVolRateFrom_Uint32 = 0
+        SetVolumeRate()
+    End Sub
+
+    ''' <summary>
+    ''' Gives the current voice the volume and rate of the two controls; 5.1 rates run from -10
+    ''' to 10, stored as (rate + 10) * 5.
+    ''' </summary>
+    Private Sub SetVolumeRate()
+        On Error Resume Next
+        Form1_TTS_Set.volume_Integer = NumericUpDownVolume.Value
+        Form1_TTS_Set.rate_Integer = NumericUpDownRate.Value
+        Select Case Form1_TTS_Set.ver_UInt16
+            Case 40
+                DirectSSv40_01.Speed = Form1_TTS_Set.rate_Integer
+                DirectSSv40_01.VolumeLeft = Form1_TTS_Set.volume_Integer
+                DirectSSv40_01.VolumeRight = Form1_TTS_Set.volume_Integer
+            Case 51
+                SpVoiceV5.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
+                SpVoiceV5.Volume = Form1_TTS_Set.volume_Integer
+        End Select
+        ChangeVoice_TTS_Set.volume_Integer = Form1_TTS_Set.volume_Integer
+        ChangeVoice_TTS_Set.rate_Integer = Form1_TTS_Set.rate_Integer
+        SelectVoice.SaveTTSset()
+    End Sub
+
+    Private Sub NumericUpDownVolumeRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownVolume.ValueChanged, NumericUpDownRate.ValueChanged
+        If ChangeVolRateFrom_Uint32 = 0 And IsMainFormLoaded_Boolean Then SetVolumeRate()
+    End Sub
+
+    Public Sub MainForm_MenuStrip1_SelectVoice_SelectVoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_SelectVoice_SelectVoice.Click, ButtonSelectVoice.Click
+        SelectVoice.ShowDialog()
+    End Sub
+
+    Public Sub MainForm_MenuStrip1_SelectVoice_DownLoadTTS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_SelectVoice_DownLoadTTS.Click
+        OpenWebPage(MyApp.AppURL_String & "/redirector/downloadfreetts.html")
+    End Sub
+
+    Public Sub GoToDownloadNewVersion()
+        OpenWebPage(GetFullVersionURL_Str)
+    End Sub
+
+    ''' <summary>
+    ''' Opens an address in the browser; without a browser nothing happens.
+    ''' </summary>
+    Private Sub OpenWebPage(ByVal URL_String As String)
+        On Error Resume Next
+        System.Diagnostics.Process.Start(URL_String)
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Help_Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Help_Help.Click, ToolStripMenuItem_Help.Click
+        FormHelp.Show()
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Help_HelpOnline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Help_HelpOnline.Click
+        OpenWebPage(MyApp.AppURL_String & "/faq.htm")
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Help_Forum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Help_Forum.Click
+        OpenWebPage(MyApp.AppURL_String & "/redirector/galtezomessageboard.html")
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Help_Website_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Help_Website.Click
+        OpenWebPage(MyApp.AppSiteUrl_String)
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Help_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Help_About.Click
+        AboutForm.ShowDialog()
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Buy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Buy.Click
+        OpenWebPage(GetFullVersionURL_Str)
+    End Sub
+
+    ''' <summary>
+    ''' A left click on the tray icon hides or shows the main window.
+    ''' </summary>
+    Private Sub AppNotifyIcon_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles AppNotifyIcon.MouseClick
+        If e.Button <> MouseButtons.Left Then Exit Sub
+        If Me.Visible Then
+            Me.Hide()
+        Else
+            Me.Show()
+            If Me.WindowState = FormWindowState.Minimized Then Me.WindowState = FormWindowState.Normal
+            Me.Activate()
+        End If
+    End Sub
+
+
+    ''' <summary>
+    ''' Speak, then Pause, then Resume: StopOrPauseFromWhere_UInt16 is 0 when idle, 1 while
+    ''' reading and 2 while paused.
+    ''' </summary>
+    Public Sub ButtonSpeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSpeak.Click, MainForm_MenuStrip1_Speak_Speak.Click, ToolStripMenuItem_Speak.Click
+        Select Case StopOrPauseFromWhere_UInt16
+            Case 1
+                If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioPause() Else SpVoiceV5.Pause()
+                StopOrPauseFromWhere_UInt16 = 2
+                SetButtonSpeakText(z(Resume_Integer), z(Resume_reading_aloud_Integer))
+            Case 2
+                If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioResume() Else SpVoiceV5.Resume()
+                StopOrPauseFromWhere_UInt16 = 1
+                SetButtonSpeakText(z(Pause_Integer), z(Pause_reading_Integer))
+            Case Else
+                Paragraphaccount_Integer = 0
+                StartReading()
+        End Select
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Speak_SpeakParagraphCircularly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Speak_SpeakParagraphCircularly.Click, ToolStripMenuItem_SpeakParagraphCircularly.Click
+        If StopOrPauseFromWhere_UInt16 <> 0 Then ButtonStop_Click(ButtonStop, New EventArgs)
+        Paragraphaccount_Integer = 1
+        StartReading()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the selection, or the text from the cursor (from the start when the cursor is at the
+    ''' end), and reads it; in paragraph mode the text is cut at its line breaks first.
+    ''' </summary>
+    Private Sub StartReading()
+        gReadStart_Int32 = TextBox1.SelectionStart
+        If TextBox1.SelectionLength > 0 Then
+            GalteZoStr_String = TextBox1.SelectedText
+        Else
+            If gReadStart_Int32 >= TextBox1.TextLength Then gReadStart_Int32 = 0
+            GalteZoStr_String = TextBox1.Text.Substring(gReadStart_Int32)
+        End If
+        GalteZoLen_Int32 = GalteZoStr_String.Length
+        If Trim(GalteZoStr_String) = "" Then
+            Paragraphaccount_Integer = 0
+            Exit Sub
+        End If
+        If Paragraphaccount_Integer > 0 Then
+            Dim Paragraph_List As New List(Of Integer)
+            Dim Start_Integer As Integer = 0
+            Dim Break_Integer As Integer
+            Do While Start_Integer < GalteZoLen_Int32
+                Break_Integer = GalteZoStr_String.IndexOf(vbLf, Start_Integer)
+                If Break_Integer < 0 Then Break_Integer = GalteZoLen_Int32
+                If Trim(GalteZoStr_String.Substring(Start_Integer, Break_Integer - Start_Integer).Replace(vbCr, "")) <> "" Then Paragraph_List.Add(Start_Integer)
+                Start_Integer = Break_Integer + 1
+            Loop
+            IndexOf_Integer = Paragraph_List.ToArray
+            Paragraphaccount_Integer = IndexOf_Integer.Length
+            ParagraphIndex_Integer = 0
+        End If
+        SpeakedTimes_UInt16 = 0
+        ParagraphSpokenTimes_Integer = 0
+        SpeakStartTime_Date = Now
+        LabelElapsedTime.Text = GetTimeStr(0)
+        SpeakNext()
+    End Sub
+
+    ''' <summary>
+    ''' The text of the current paragraph, or the whole text outside paragraph mode.
+    ''' </summary>
+    Private Function GetSpeakText() As String
+        If Paragraphaccount_Integer = 0 Then Return GalteZoStr_String
+        Dim End_Integer As Integer = GalteZoStr_String.IndexOf(vbLf, IndexOf_Integer(ParagraphIndex_Integer))
+        If End_Integer < 0 Then End_Integer = GalteZoLen_Int32
+        Return GalteZoStr_String.Substring(IndexOf_Integer(ParagraphIndex_Integer), End_Integer - IndexOf_Integer(ParagraphIndex_Integer))
+    End Function
+
+    Private Sub SpeakNext()
+        StopOrPauseFromWhere_UInt16 = 1
+        SetButtonSpeakText(z(Pause_Integer), z(Pause_reading_Integer))
+        If Form1_TTS_Set.ver_UInt16 = 40 Then
+            DirectSSv40_01.AudioReset()
+            DirectSSv40_01.Speak(GetSpeakText())
+        Else
+            SpeakStreamNumber_Integer = SpVoiceV5.Speak(GetSpeakText(), SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+        End If
+    End Sub
+
+    Private Sub SpVoiceV5_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles SpVoiceV5.EndStream
+        If StreamNumber = SpeakStreamNumber_Integer Then SpeakEnded()
+    End Sub
+
+    Private Sub DirectSSv40_01_AudioStop(ByVal hi As Integer, ByVal lo As Integer) Handles DirectSSv40_01.AudioStop
+        SpeakEnded()
+    End Sub
+
+    ''' <summary>
+    ''' One reading has ended: the next paragraph or repeat follows, else the reading is over.
+    ''' </summary>
+    Private Sub SpeakEnded()
+        If StopOrPauseFromWhere_UInt16 = 0 Then Exit Sub
+        If Paragraphaccount_Integer > 0 Then
+            ParagraphSpokenTimes_Integer = ParagraphSpokenTimes_Integer + 1
+            If ParagraphSpokenTimes_Integer >= NumericUpDownSpeakTimes.Value Then
+                ParagraphSpokenTimes_Integer = 0
+                ParagraphIndex_Integer = ParagraphIndex_Integer + 1
+            End If
+            If ParagraphIndex_Integer < Paragraphaccount_Integer Then
+                SpeakNext()
+                Exit Sub
+            End If
+        Else
+            SpeakedTimes_UInt16 = SpeakedTimes_UInt16 + 1
+            If SpeakedTimes_UInt16 < NumericUpDownSpeakTimes.Value Then
+                SpeakNext()
+                Exit Sub
+            End If
+        End If
+        ResetSpeakState()
+        If isReadingAloudFileList_Boolean Then
+            SpeakFilesListNext()
+            Exit Sub
+        End If
+        AfterReadingOrConversion()
+    End Sub
+
+    ''' <summary>
+    ''' Exits the program or starts the shut down countdown, as the Settings menu says.
+    ''' </summary>
+    Public Sub AfterReadingOrConversion()
+        If MainForm_MenuStrip1_Settings_Exit.Checked Then
+            ExitThisApp()
+        ElseIf MainForm_MenuStrip1_Settings_ShutDown.Checked Then
+            FormShutDown.Show()
+        End If
+    End Sub
+
+    Private Sub ResetSpeakState()
+        StopOrPauseFromWhere_UInt16 = 0
+        Paragraphaccount_Integer = 0
+        SetButtonSpeakText(z(Read_aloud_Integer), z(Read_aloud_the_text_from_the_cursor_or_you_have_se_Integer))
+    End Sub
+
+    Private Sub SetButtonSpeakText(ByVal Text_String As String, ByVal Tip_String As String)
+        ButtonSpeak.Text = "(&R)" & Text_String
+        ToolTip1.SetToolTip(ButtonSpeak, Tip_String)
+        MainForm_MenuStrip1_Speak_Speak.Text = Text_String
+        ToolStripMenuItem_Speak.Text = Text_String
+    End Sub
+
+    Public Sub ButtonStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonStop.Click, MainForm_MenuStrip1_Speak_Stop.Click, ToolStripMenuItem_Stop.Click
+        On Error Resume Next
+        isReadingAloudFileList_Boolean = False
+        Dim WasReading_Boolean As Boolean = StopOrPauseFromWhere_UInt16 <> 0
+        ResetSpeakState()
+        If Not WasReading_Boolean Then Exit Sub
+        If Form1_TTS_Set.ver_UInt16 = 40 Then
+            DirectSSv40_01.AudioReset()
+        Else
+            SpeakStreamNumber_Integer = SpVoiceV5.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Asks Windows to power off: the shut down privilege first, then ExitWindowsEx.
+    ''' </summary>
+    Public Sub Shut_Down()
+        Dim tp As TokPriv1Luid
+        Dim hproc As IntPtr = GetCurrentProcess()
+        Dim htok As IntPtr = IntPtr.Zero
+        OpenProcessToken(hproc, TOKEN_ADJUST_PRIVILEGES Or TOKEN_QUERY, htok)
+        tp.Count = 1
+        tp.Luid = 0
+        tp.Attr = SE_PRIVILEGE_ENABLED
+        LookupPrivilegeValue(Nothing, SE_SHUTDOWN_NAME, tp.Luid)
+        AdjustTokenPrivileges(htok, False, tp, 0, IntPtr.Zero, IntPtr.Zero)
+        ExitWindowsEx(EWX_SHUTDOWN Or EWX_POWEROFF Or EWX_FORCE, 0)
+    End Sub
+
+    ''' <summary>
+    ''' Codes of WM_MyMsg sent by another copy (ModuleFirst) or by the browser and Explorer entries.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        If m.Msg = WM_MyMsg Then
+            Select Case m.WParam.ToInt32
+                Case 99
+                    Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run").DeleteValue(AppLatinName_Str, False)
+                Case 100
+                    If StopOrPauseFromWhere_UInt16 = 0 Then ButtonSpeak_Click(ButtonSpeak, New EventArgs)
+                Case 101
+                    MainForm_MenuStrip1_SelectVoice_SelectVoice_Click(MainForm_MenuStrip1_SelectVoice_SelectVoice, New EventArgs)
+                Case 102
+                    If StopOrPauseFromWhere_UInt16 <> 0 Then ButtonSpeak_Click(ButtonSpeak, New EventArgs)
+                Case 103
+                    ButtonStop_Click(ButtonStop, New EventArgs)
+                Case 109
+                    TextBox1.Select(0, 0)
+            End Select
+            Exit Sub
+        End If
+        MyBase.WndProc(m)
+    End Sub
 
 End Class
