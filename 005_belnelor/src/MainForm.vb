@@ -359,6 +359,13 @@ Partial Public Class MainForm
         AppNotifyIcon.Visible = True
         TimerLoadMainFormSet.Enabled = True
         IsMainFormLoaded_Boolean = True
+        ' A text or a text file's text given on the command line is read aloud; a 35-character
+        ' argument is a code (ModuleFirst) and is not read.
+        If CommandLen_Integer > 0 And CommandLen_Integer <> 35 Then
+            TextBox1.Text = Command_String
+            TextBox1.Select(0, 0)
+            ButtonSpeak_Click(ButtonSpeak, New EventArgs)
+        End If
     End Sub
 
     ''' <summary>
@@ -985,6 +992,128 @@ Partial Public Class MainForm
             Exit Sub
         End If
         MyBase.WndProc(m)
+    End Sub
+
+    ''' <summary>
+    ''' Opens a text file into the box. The filter chosen gives the text encoding (1 ANSI, 2
+    ''' Unicode, 3 Unicode big endian, 4 UTF-8); a byte order mark in the file still decides.
+    ''' </summary>
+    Public Sub ButtonOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOpen.Click, MainForm_MenuStrip1_File_Open.Click, ToolStripMenuItem_Open.Click
+        On Error GoTo L0
+        Dim Open_OpenFileDialog As New OpenFileDialog
+        Open_OpenFileDialog.Filter = z(Text_documents_Integer) & " (ANSI)|*.txt|" & z(Text_documents_Integer) & " (Unicode)|*.txt|" & z(Text_documents_Integer) & " (Unicode big endian)|*.txt|" & z(Text_documents_Integer) & " (UTF-8)|*.txt|*.*|*.*"
+        Open_OpenFileDialog.FilterIndex = IIf(MainControlsSet.RadioIndexOpenTextFileType_UInt16 < 1, 1, MainControlsSet.RadioIndexOpenTextFileType_UInt16)
+        Open_OpenFileDialog.InitialDirectory = MainControlsSet.OpenPath_String
+        If Open_OpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
+        If Open_OpenFileDialog.FilterIndex <= 4 Then MainControlsSet.RadioIndexOpenTextFileType_UInt16 = Open_OpenFileDialog.FilterIndex
+        MainControlsSet.OpenPath_String = Path.GetDirectoryName(Open_OpenFileDialog.FileName)
+        TextBox1.Text = ReadTextFile(Open_OpenFileDialog.FileName, MainControlsSet.RadioIndexOpenTextFileType_UInt16)
+        TextBox1.Select(0, 0)
+        Exit Sub
+L0:
+        MessageBox.Show(Err.Description, MyApp.Msg_BoxTitle_String)
+    End Sub
+
+    ''' <summary>
+    ''' Reads a text file in the encoding of the radio index 1 to 4.
+    ''' </summary>
+    Public Function ReadTextFile(ByVal FileName_String As String, ByVal EncodingIndex_UShort As UInt16) As String
+        Dim Text_Encoding As System.Text.Encoding
+        Select Case EncodingIndex_UShort
+            Case 2
+                Text_Encoding = System.Text.Encoding.Unicode
+            Case 3
+                Text_Encoding = System.Text.Encoding.BigEndianUnicode
+            Case 4
+                Text_Encoding = System.Text.Encoding.UTF8
+            Case Else
+                Text_Encoding = System.Text.Encoding.Default
+        End Select
+        Dim Text_StreamReader As New StreamReader(FileName_String, Text_Encoding, True)
+        ReadTextFile = Text_StreamReader.ReadToEnd
+        Text_StreamReader.Close()
+    End Function
+
+    Private Sub MainForm_MenuStrip1_File_SaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_SaveAs.Click
+        On Error GoTo L0
+        SaveFileDialog1.Filter = z(Text_documents_Integer) & " (UTF-8)|*.txt|*.*|*.*"
+        SaveFileDialog1.InitialDirectory = MainControlsSet.SavePath_String
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        System.IO.File.WriteAllText(SaveFileDialog1.FileName, TextBox1.Text, System.Text.Encoding.UTF8)
+        MainControlsSet.SavePath_String = Path.GetDirectoryName(SaveFileDialog1.FileName)
+        Exit Sub
+L0:
+        MessageBox.Show(Err.Description, MyApp.Msg_BoxTitle_String)
+    End Sub
+
+    Private Sub Cut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_Cut.Click, ToolStripMenuItem_Cut.Click
+        TextBox1.Cut()
+    End Sub
+
+    Private Sub Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_Copy.Click, ToolStripMenuItem_Copy.Click
+        TextBox1.Copy()
+    End Sub
+
+    Private Sub Paste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_Paste.Click, ToolStripMenuItem_Paste.Click
+        TextBox1.Paste()
+    End Sub
+
+    Private Sub Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_Delete.Click, ToolStripMenuItem_Delete.Click
+        TextBox1.SelectedText = ""
+    End Sub
+
+    Private Sub SelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_SelectAll.Click, ToolStripMenuItem_SelectAll.Click
+        TextBox1.SelectAll()
+    End Sub
+
+    Private Sub TextBox1Font_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Settings_TextBox1Font.Click, ToolStripMenuItem_TextBox1Font.Click
+        FontDialog1.ShowColor = True
+        FontDialog1.Font = TextBox1.Font
+        FontDialog1.Color = TextBox1.ForeColor
+        If FontDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        TextBox1.Font = FontDialog1.Font
+        TextBox1.ForeColor = FontDialog1.Color
+        MainControlsSet.FontName_String = FontDialog1.Font.Name
+        MainControlsSet.FontSize_Single = FontDialog1.Font.Size
+        MainControlsSet.Style_FontStyle = FontDialog1.Font.Style
+        MainControlsSet.gdiCharSet_Byte = FontDialog1.Font.GdiCharSet
+        MainControlsSet.ForeColor_Color = FontDialog1.Color
+    End Sub
+
+    Private Sub TextBox1BackColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Settings_TextBox1BackColor.Click, ToolStripMenuItem_TextBox1BackColor.Click
+        ColorDialog1.Color = TextBox1.BackColor
+        If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        TextBox1.BackColor = ColorDialog1.Color
+        MainControlsSet.TextBackColor_Color = ColorDialog1.Color
+    End Sub
+
+    ''' <summary>
+    ''' The ticked item puts the program under the user's Run key; unticked it is taken away.
+    ''' </summary>
+    Private Sub MainForm_MenuStrip1_Settings_AutoStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Settings_AutoStart.Click
+        On Error Resume Next
+        MainForm_MenuStrip1_Settings_AutoStart.Checked = Not MainForm_MenuStrip1_Settings_AutoStart.Checked
+        MainControlsSet.AutoStart_Boolean = MainForm_MenuStrip1_Settings_AutoStart.Checked
+        Dim Run_RegistryKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+        If MainControlsSet.AutoStart_Boolean Then
+            Run_RegistryKey.SetValue(AppLatinName_Str, """" & Application.ExecutablePath & """")
+        Else
+            Run_RegistryKey.DeleteValue(AppLatinName_Str, False)
+        End If
+        Run_RegistryKey.Close()
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Settings_ExitShutDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Settings_Exit.Click, MainForm_MenuStrip1_Settings_ShutDown.Click
+        Dim Item_ToolStripMenuItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
+        Item_ToolStripMenuItem.Checked = Not Item_ToolStripMenuItem.Checked
+        MainControlsSet.ExitApp_Boolean = MainForm_MenuStrip1_Settings_Exit.Checked
+        MainControlsSet.ShutDown_Boolean = MainForm_MenuStrip1_Settings_ShutDown.Checked
+    End Sub
+
+    Private Sub TimerTextBoxLength_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerTextBoxLength.Tick
+        TextBoxLen_Int32 = TextBox1.TextLength
+        LabelTextBoxLength.Text = z(Text_Length_Integer) & ":" & TextBoxLen_Int32
+        If StopOrPauseFromWhere_UInt16 = 1 Then LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, SpeakStartTime_Date, Now))
     End Sub
 
 End Class
