@@ -118,10 +118,9 @@ Public Class FormTrayMenu
     End Sub
 
     Private Sub ButtonSayTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSayTime.Click
-        ' The caption chosen in Language decides the action. Any text other than
-        ' z(Set_Alarm_Clock_Integer) runs MainForm's stop-alarm handler instead of opening the
-        ' alarm form.
-        If ButtonSayTime.Text = z(Set_Alarm_Clock_Integer) Then
+        ' As in Language: while the alarm's stop button is hidden the alarm form opens, otherwise
+        ' MainForm's stop-alarm handler runs.
+        If MainForm.ButtonStopalarmClock.Visible = False Then
             FormSetAlarmClock.Show()
         Else
             MainForm.ButtonStopalarmClock_Click(MainForm.ButtonStopalarmClock, New System.EventArgs)

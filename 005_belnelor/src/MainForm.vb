@@ -358,6 +358,7 @@ Partial Public Class MainForm
         AppNotifyIcon.Text = AppLatinName_Str
         AppNotifyIcon.Visible = True
         TimerLoadMainFormSet.Enabled = True
+        TimerAdsShow.Enabled = Ads_IncludeAds_Boolean
         IsMainFormLoaded_Boolean = True
         ' A text or a text file's text given on the command line is read aloud; a 35-character
         ' argument is a code (ModuleFirst) and is not read.
@@ -1114,6 +1115,66 @@ L0:
         TextBoxLen_Int32 = TextBox1.TextLength
         LabelTextBoxLength.Text = z(Text_Length_Integer) & ":" & TextBoxLen_Int32
         If StopOrPauseFromWhere_UInt16 = 1 Then LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, SpeakStartTime_Date, Now))
+    End Sub
+
+    ''' <summary>
+    ''' A right click on the tray icon opens the tray menu at the pointer.
+    ''' </summary>
+    Private Sub AppNotifyIcon_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles AppNotifyIcon.MouseUp
+        If e.Button <> MouseButtons.Right Then Exit Sub
+        FormTrayMenu.Close()
+        FormTrayMenu.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Loads the version page once; a newer version named there shows the download link.
+    ''' </summary>
+    Private Sub TimerCheckUpdate_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerCheckUpdate.Tick
+        On Error Resume Next
+        TimerCheckUpdate.Enabled = False
+        WebBrowserUpdate.Navigate(CheckUpdateURL_Str)
+    End Sub
+
+    Private Sub WebBrowserUpdate_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserUpdate.DocumentCompleted
+        On Error Resume Next
+        LinkLabelNewVersion.Visible = IsNewerVersion(WebBrowserUpdate.Document.Body.InnerText)
+    End Sub
+
+    ''' <summary>
+    ''' True when the page text names a version (eight digits, year month day) newer than this
+    ''' program's AppVersion_String.
+    ''' </summary>
+    Friend Function IsNewerVersion(ByVal PageText_String As String) As Boolean
+        Dim Version_Match As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(PageText_String & "", "\d{8}")
+        If Not Version_Match.Success Then Return False
+        Return String.CompareOrdinal(Version_Match.Value, AppVersion_String) > 0
+    End Function
+
+    Private Sub LinkLabelNewVersion_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelNewVersion.LinkClicked
+        GoToDownloadNewVersion()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the ad pages while ads are included and not disabled, and not while a window has
+    ''' paused them (isPauseAds_Boolean).
+    ''' </summary>
+    Friend Sub TimerAdsShow_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerAdsShow.Tick
+        On Error Resume Next
+        If isPauseAds_Boolean Or Not Ads_IncludeAds_Boolean Or MainControlsSet.DisableAds_Boolean Then
+            WebBrowserAds.Visible = False
+            Exit Sub
+        End If
+        If WebBrowserAdsCheck.Url Is Nothing Then WebBrowserAdsCheck.Navigate(Ads_WebBrowseradsCheckUrl_Str)
+        WebBrowserAds.Visible = Not WebBrowserAds.Url Is Nothing
+    End Sub
+
+    ''' <summary>
+    ''' The ad set page names the ad page, relative to Ads_URLHeader_Str.
+    ''' </summary>
+    Private Sub WebBrowserAdsCheck_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserAdsCheck.DocumentCompleted
+        On Error Resume Next
+        Dim AdsPage_String As String = Trim(WebBrowserAdsCheck.Document.Body.InnerText)
+        If AdsPage_String <> "" Then WebBrowserAds.Navigate(Ads_URLHeader_Str & AdsPage_String)
     End Sub
 
 End Class
