@@ -133,6 +133,8 @@ Module ModuleFirst
                 If hMainApp_Integer <> 0 Then '如果程序在运行，那么发消息，让程序从注册表中删除主程序的运行
                     SendMessage(hMainApp_Integer, 34757, 99, 0)
                 End If
+                ' The install info's key depends on the system's bits, which GetOSVersion sets.
+                GetOSVersion()
                 CInstallSet32 = New ClassInstallSet32
                 CInstallSet32.AppInfo_RegDel()
                 CInstallSet32.TxtFileRightClick_RegDel()

@@ -1,0 +1,92 @@
+Imports belnelor
+
+' The main window's jobs, through the program's own form as the program joins it.
+Public Class MainFormTests
+
+    Friend Shared Sub Pump(ByVal Done As Func(Of Boolean), Optional ByVal Seconds_Integer As Integer = 30)
+        Dim Until_Date As Date = Now.AddSeconds(Seconds_Integer)
+        Do While Not Done() And Now < Until_Date
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Friend Shared Function ShownMainForm() As MainForm
+        If Not MainForm.Visible Then MainForm.Show()
+        Pump(Function() IsMainFormLoaded_Boolean)
+        Return MainForm
+    End Function
+
+    Friend Shared Function NewSoundFolder() As String
+        Dim Folder_String As String = Path.Combine(Path.GetTempPath(), "sound" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Folder_String)
+        Environment.SetEnvironmentVariable("BELNELOR_SOUND_DIR", Folder_String)
+        Return Folder_String
+    End Function
+
+    Private Shared Function ReadAloud(ByVal Text_String As String, ByVal Times_Integer As Integer, ByVal ByParagraph_Boolean As Boolean) As String()
+        Dim Form As MainForm = ShownMainForm()
+        Dim Folder_String As String = NewSoundFolder()
+        Form.TextBox1.Text = Text_String
+        Form.TextBox1.Select(0, 0)
+        Form.NumericUpDownSpeakTimes.Value = Times_Integer
+        If ByParagraph_Boolean Then Form.MainForm_MenuStrip1_Speak_SpeakParagraphCircularly.PerformClick() Else Form.ButtonSpeak.PerformClick()
+        Pump(Function() Form.StopOrPauseFromWhere_UInt16 = 0, 60)
+        Return Directory.GetFiles(Folder_String, "*.wav").OrderBy(Function(f) f).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StartsWithTextsVoiceAndRegistry()
+        Dim Form As MainForm = ShownMainForm()
+        Assert.Equal("(&R)Read aloud", Form.ButtonSpeak.Text)
+        Assert.Contains("eSpeak-", Form.LabelVoiceName.Text)
+        Assert.True(Form.AppNotifyIcon.Visible)
+        Assert.NotNull(Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainTTSset"))
+        Assert.Equal(Application.ExecutablePath, Registry.LocalMachine.OpenSubKey("SOFTWARE\GalteZo").GetValue("MainExeFile"))
+        ' German has no file here: English is loaded and ticked instead.
+        Form.MainForm_MenuStrip1_LanguageUI_German.PerformClick()
+        Assert.True(Form.MainForm_MenuStrip1_LanguageUI_English.Checked)
+        Assert.False(Form.MainForm_MenuStrip1_LanguageUI_German.Checked)
+        Assert.Equal("English", MainControlsSet.UILanguageName_String)
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingAVoiceChangesTheLabelAndIsKept()
+        Dim Form As MainForm = ShownMainForm()
+        Dim Rows As List(Of String) = SelectVoice.ListBox1.Items.Cast(Of Object).Select(Function(o) o.ToString).ToList()
+        Assert.Contains(Rows, Function(r) r.StartsWith("eSpeak-") And r.EndsWith("(TTS4.0)"))
+        Assert.Contains(Rows, Function(r) r.StartsWith("eSpeak-") And r.EndsWith("(TTS5.1)"))
+        Dim Row_Integer As Integer = Rows.IndexOf("eSpeak-EN (TTS5.1)")
+        AddHandler SelectVoice.Shown, Sub() SelectVoice.ListBox1.SelectedIndex = Row_Integer : SelectVoice.Close()
+        Form.ButtonSelectVoice.PerformClick()
+        Assert.Contains("eSpeak-EN (TTS5.1)", Form.LabelVoiceName.Text)
+        Dim Key_RegistryKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainTTSset")
+        Assert.Equal("eSpeak-EN", Key_RegistryKey.GetValue("name_String"))
+        Assert.Equal(51, Key_RegistryKey.GetValue("ver_UInt16"))
+    End Sub
+
+    <Fact>
+    Public Sub ReadsAloudOnceRepeatedAndByParagraph()
+        Assert.Single(ReadAloud("Hello there. Good day to you.", 1, False))
+        Assert.Equal(3, ReadAloud("Hello there.", 3, False).Length)
+        Assert.Equal(6, ReadAloud("One." & vbCrLf & "Two." & vbCrLf & vbCrLf & "Three.", 2, True).Length)
+        Assert.Empty(ReadAloud("   ", 1, False))
+    End Sub
+
+    <Fact>
+    Public Sub PauseResumeAndStopChangeTheCaption()
+        Dim Form As MainForm = ShownMainForm()
+        NewSoundFolder()
+        Form.NumericUpDownSpeakTimes.Value = 1
+        Form.TextBox1.Text = "This is a rather long sentence that takes a few seconds to read aloud for the test."
+        Form.ButtonSpeak.PerformClick()
+        Assert.Equal("(&R)Pause", Form.ButtonSpeak.Text)
+        Form.ButtonSpeak.PerformClick()
+        Assert.Equal("(&R)Resume", Form.ButtonSpeak.Text)
+        Form.ButtonSpeak.PerformClick()
+        Assert.Equal("(&R)Pause", Form.ButtonSpeak.Text)
+        Form.ButtonStop.PerformClick()
+        Assert.Equal("(&R)Read aloud", Form.ButtonSpeak.Text)
+        Assert.Equal(0, Form.StopOrPauseFromWhere_UInt16)
+    End Sub
+End Class
