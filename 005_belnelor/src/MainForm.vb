@@ -873,7 +873,6 @@ Partial Public Class MainForm
         StopOrPauseFromWhere_UInt16 = 1
         SetButtonSpeakText(z(Pause_Integer), z(Pause_reading_Integer))
         If Form1_TTS_Set.ver_UInt16 = 40 Then
-            DirectSSv40_01.AudioReset()
             DirectSSv40_01.Speak(GetSpeakText())
         Else
             SpeakStreamNumber_Integer = SpVoiceV5.Speak(GetSpeakText(), SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
