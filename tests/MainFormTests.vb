@@ -11,10 +11,17 @@ Public Class MainFormTests
         Loop
     End Sub
 
+    ' The program's default form instances (My.Forms) live in the program's assembly.
+    Friend Shared ReadOnly Property Forms As belnelor.My.MyProject.MyForms
+        Get
+            Return belnelor.My.MyProject.Forms
+        End Get
+    End Property
+
     Friend Shared Function ShownMainForm() As MainForm
-        If Not MainForm.Visible Then MainForm.Show()
+        If Not Forms.MainForm.Visible Then Forms.MainForm.Show()
         Pump(Function() IsMainFormLoaded_Boolean)
-        Return MainForm
+        Return Forms.MainForm
     End Function
 
     Friend Shared Function NewSoundFolder() As String
@@ -42,7 +49,7 @@ Public Class MainFormTests
         Assert.Contains("eSpeak-", Form.LabelVoiceName.Text)
         Assert.True(Form.AppNotifyIcon.Visible)
         Assert.NotNull(Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainTTSset"))
-        Assert.Equal(Application.ExecutablePath, Registry.LocalMachine.OpenSubKey("SOFTWARE\GalteZo").GetValue("MainExeFile"))
+        Assert.NotNull(Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & ClassInstallSet32_Reg_RightClickMenu_Speak_Str))
         ' German has no file here: English is loaded and ticked instead.
         Form.MainForm_MenuStrip1_LanguageUI_German.PerformClick()
         Assert.True(Form.MainForm_MenuStrip1_LanguageUI_English.Checked)
@@ -53,11 +60,14 @@ Public Class MainFormTests
     <Fact>
     Public Sub ChoosingAVoiceChangesTheLabelAndIsKept()
         Dim Form As MainForm = ShownMainForm()
-        Dim Rows As List(Of String) = SelectVoice.ListBox1.Items.Cast(Of Object).Select(Function(o) o.ToString).ToList()
+        Dim Rows As List(Of String) = Forms.SelectVoice.ListBox1.Items.Cast(Of Object).Select(Function(o) o.ToString).ToList()
         Assert.Contains(Rows, Function(r) r.StartsWith("eSpeak-") And r.EndsWith("(TTS4.0)"))
         Assert.Contains(Rows, Function(r) r.StartsWith("eSpeak-") And r.EndsWith("(TTS5.1)"))
         Dim Row_Integer As Integer = Rows.IndexOf("eSpeak-EN (TTS5.1)")
-        AddHandler SelectVoice.Shown, Sub() SelectVoice.ListBox1.SelectedIndex = Row_Integer : SelectVoice.Close()
+        AddHandler Forms.SelectVoice.Shown, Sub()
+                                          Forms.SelectVoice.ListBox1.SelectedIndex = Row_Integer
+                                          Forms.SelectVoice.Close()
+                                      End Sub
         Form.ButtonSelectVoice.PerformClick()
         Assert.Contains("eSpeak-EN (TTS5.1)", Form.LabelVoiceName.Text)
         Dim Key_RegistryKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainTTSset")

@@ -14,10 +14,10 @@ Public Class Module1Tests
     <Fact>
     Public Sub RatioBandFollowsTheRateControl()
         Dim Points() As Integer = Enumerable.Range(0, 21).ToArray()
-        MainForm.NumericUpDownRate.Minimum = 0
-        MainForm.NumericUpDownRate.Maximum = 100
+        MainFormTests.Forms.MainForm.NumericUpDownRate.Minimum = 0
+        MainFormTests.Forms.MainForm.NumericUpDownRate.Maximum = 100
         For Each Case_Integer() As Integer In {New Integer() {4, 0}, New Integer() {37, 7}, New Integer() {99, 19}, New Integer() {100, 20}}
-            MainForm.NumericUpDownRate.Value = Case_Integer(0)
+            MainFormTests.Forms.MainForm.NumericUpDownRate.Value = Case_Integer(0)
             Assert.Equal(Case_Integer(1), Module1.GetWavTextRatio_21Points(Points(0), Points(1), Points(2), Points(3), Points(4), Points(5), Points(6), Points(7), Points(8), Points(9), Points(10), Points(11), Points(12), Points(13), Points(14), Points(15), Points(16), Points(17), Points(18), Points(19), Points(20)))
         Next
         ChangeVoice_TTS_Set.ver_UInt16 = 51
