@@ -348,6 +348,7 @@ Partial Public Class MainForm
         DirectSSv40_01.Initialized = 1
         SelectVoice.LoadTTS()
         SetLabelTTSName()
+        LoadComboBoxSelectVoice()
 
         CInstallSet32 = New ClassInstallSet32
         CInstallSet32.AppInfo_RegWrite()
@@ -1175,5 +1176,68 @@ L0:
         Dim AdsPage_String As String = Trim(WebBrowserAdsCheck.Document.Body.InnerText)
         If AdsPage_String <> "" Then WebBrowserAds.Navigate(Ads_URLHeader_Str & AdsPage_String)
     End Sub
+
+    ''' <summary>
+    ''' Fills the voice-by-language list: its title, all languages, each language, add a voice and
+    ''' the unknown language.
+    ''' </summary>
+    Private Sub LoadComboBoxSelectVoice()
+        ComboBoxSelectVoice.Items.Clear()
+        ComboBoxSelectVoice.Items.Add(Select_Voice_by_Language_Str)
+        ComboBoxSelectVoice.Items.Add(All_Language_Str)
+        For i As Integer = 0 To LanguageNameIDCount_Int16
+            ComboBoxSelectVoice.Items.Add(AllWindowsLanguageNameID_Str(i, 0))
+        Next
+        ComboBoxSelectVoice.Items.Add(Add_Voice_Str)
+        ComboBoxSelectVoice.Items.Add(LanguageUnKnowName_Str)
+        ComboBoxSelectVoice.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' All languages opens the voice popup, add a voice the download page; a language (or the
+    ''' unknown one) makes its first SAPI 5.1 voice the current voice.
+    ''' </summary>
+    Private Sub ComboBoxSelectVoice_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxSelectVoice.SelectionChangeCommitted
+        On Error Resume Next
+        Dim Item_String As String = ComboBoxSelectVoice.Text
+        ComboBoxSelectVoice.SelectedIndex = 0
+        Select Case Item_String
+            Case Select_Voice_by_Language_Str
+                Exit Sub
+            Case All_Language_Str
+                MainForm_MenuStrip1_SelectVoice_SelectVoice_Click(MainForm_MenuStrip1_SelectVoice_SelectVoice, New EventArgs)
+                Exit Sub
+            Case Add_Voice_Str
+                MainForm_MenuStrip1_SelectVoice_DownLoadTTS_Click(MainForm_MenuStrip1_SelectVoice_DownLoadTTS, New EventArgs)
+                Exit Sub
+        End Select
+        Dim LanguageID_String As String = ""
+        For i As Integer = 0 To LanguageNameIDCount_Int16
+            If AllWindowsLanguageNameID_Str(i, 0) = Item_String Then LanguageID_String = AllWindowsLanguageNameID_Str(i, 1)
+        Next
+        Dim Index_Integer As Integer = 0
+        For Each Token As SpeechLib.ISpeechObjectToken In SpVoiceV5.GetVoices()
+            If GetVoiceLanguageID(Token) = LanguageID_String Then
+                ChangeVoice_TTS_Set.ver_UInt16 = 51
+                ChangeVoice_TTS_Set.id_UInt16 = Index_Integer
+                ChangeVoice_TTS_Set.name_String = Token.GetDescription()
+                SetLabelTTSName()
+                Exit Sub
+            End If
+            Index_Integer = Index_Integer + 1
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The primary language id, two hex digits as in AllWindowsLanguageNameID_Str, of the
+    ''' language code that ends the voice's id (e.g. "gmw/en-US" gives "09"); "" when unknown.
+    ''' </summary>
+    Private Function GetVoiceLanguageID(ByVal Token As SpeechLib.ISpeechObjectToken) As String
+        On Error GoTo L0
+        Dim Code_String As String = Token.Id.Substring(Token.Id.LastIndexOf("/") + 1).Split("+"c)(0)
+        Return Right("0" & Hex(New System.Globalization.CultureInfo(Code_String).LCID And &H3FF), 2)
+L0:
+        Return ""
+    End Function
 
 End Class
