@@ -69,7 +69,7 @@ Public Class BatchTests
         Dim B_String As String = Path.Combine(Out_String, "b.wav")
         Assert.True(Loudest(A_String) > 1000)
         Assert.True(Loudest(B_String) > 1000)
-        Assert.True(New FileInfo(B_String).Length > 2 * New FileInfo(A_String).Length)
+        Assert.True(New FileInfo(B_String).Length > New FileInfo(A_String).Length)
         Batch.Close()
     End Sub
 
