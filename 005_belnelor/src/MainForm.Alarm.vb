@@ -99,7 +99,7 @@ Partial Public Class MainForm
         Return Sentence_String & " " & Hour_String & " " & SentenceHour_String & " " & Minute_String & " " & SentenceMinute_String
     End Function
 
-    Private Sub TimerAlarmClock_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerAlarmClock.Tick
+    Friend Sub TimerAlarmClock_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerAlarmClock.Tick
         Dim Now_DateTime As Date = Now
         ' The timer ticks every 60 s from the start, not on the minute turn, so two ticks can fall
         ' in one minute: that minute sounds once.
@@ -115,15 +115,13 @@ Partial Public Class MainForm
         AlarmSayTimesLeft_UInt16 = Times_UInt16
         ' The stop button shows while the alarm sounds; the tray menu's alarm entry follows it.
         ButtonStopalarmClock.Visible = True
-        ' A reading in progress (the Speak button then offers Pause) waits for the alarm and goes
-        ' on when it ends.
-        isToRestoreSpeakingafterSayTime_Boolean = InStr(ButtonSpeak.Text, z(Pause_Integer)) > 0
+        ' It lies under the text-length label and the buttons below it until brought up.
+        ButtonStopalarmClock.BringToFront()
+        ' A reading in progress (StopOrPauseFromWhere_UInt16 1) waits for the alarm and goes on
+        ' when it ends.
+        isToRestoreSpeakingafterSayTime_Boolean = StopOrPauseFromWhere_UInt16 = 1
         If isToRestoreSpeakingafterSayTime_Boolean Then
-            If Form1_TTS_Set.ver_UInt16 = 51 Then
-                SpVoiceV5.Pause()
-            Else
-                DirectSSv40_01.AudioPause()
-            End If
+            If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioPause() Else SpVoiceV5.Pause()
         End If
         RingAndSayTime()
     End Sub
@@ -151,27 +149,27 @@ Partial Public Class MainForm
     ''' SAPI 4.0 through DirectSSv40_SayTime, or DirectSSv40_SayTimeTest for the test.
     ''' </summary>
     Private Sub SaySentence(ByVal Sentence_String As String, ByVal isTest_Boolean As Boolean)
-        If Form1_TTS_Set.ver_UInt16 = 51 Then
-            If SPVoicev51_01 Is Nothing Then SPVoicev51_01 = New SpeechLib.SpVoiceClass
-            SPVoicev51_01.Voice = SPVoicev51_01.GetVoices.Item(Form1_TTS_Set.id_UInt16)
-            SPVoicev51_01.Volume = Form1_TTS_Set.volume_Integer
-            ' rate_Integer is (Rate + 10) * 5.
-            SPVoicev51_01.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
-            SPVoicev51_01.Speak(Sentence_String, SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
-        ElseIf isTest_Boolean Then
+        If Form1_TTS_Set.ver_UInt16 = 40 And isTest_Boolean Then
             If DirectSSv40_SayTimeTest Is Nothing Then
                 DirectSSv40_SayTimeTest = New ACTIVEVOICEPROJECTLib.DirectSSClass
                 DirectSSv40_SayTimeTest.Initialized = 1
             End If
             SetSayTimeDirectSS(DirectSSv40_SayTimeTest)
             DirectSSv40_SayTimeTest.Speak(Sentence_String)
-        Else
+        ElseIf Form1_TTS_Set.ver_UInt16 = 40 Then
             If DirectSSv40_SayTime Is Nothing Then
                 DirectSSv40_SayTime = New ACTIVEVOICEPROJECTLib.DirectSSClass
                 DirectSSv40_SayTime.Initialized = 1
             End If
             SetSayTimeDirectSS(DirectSSv40_SayTime)
             DirectSSv40_SayTime.Speak(Sentence_String)
+        Else
+            If SPVoicev51_01 Is Nothing Then SPVoicev51_01 = New SpeechLib.SpVoiceClass
+            SPVoicev51_01.Voice = SPVoicev51_01.GetVoices.Item(Form1_TTS_Set.id_UInt16)
+            ' 5.1 rates run from -10 to 10, stored as (rate + 10) * 5.
+            SPVoicev51_01.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
+            SPVoicev51_01.Volume = Form1_TTS_Set.volume_Integer
+            SPVoicev51_01.Speak(Sentence_String, SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
         End If
     End Sub
 
@@ -185,11 +183,11 @@ Partial Public Class MainForm
         DirectSSv40.VolumeRight = Form1_TTS_Set.volume_Integer
     End Sub
 
-    Private Sub SPVoicev51_01_EndStream() Handles SPVoicev51_01.EndStream
+    Private Sub SPVoicev51_01_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles SPVoicev51_01.EndStream
         SayTimeEnd()
     End Sub
 
-    Private Sub DirectSSv40_SayTime_AudioStop() Handles DirectSSv40_SayTime.AudioStop
+    Private Sub DirectSSv40_SayTime_AudioStop(ByVal hi As Integer, ByVal lo As Integer) Handles DirectSSv40_SayTime.AudioStop
         SayTimeEnd()
     End Sub
 
@@ -212,11 +210,7 @@ Partial Public Class MainForm
     Private Sub RestoreSpeakingafterSayTime()
         If isToRestoreSpeakingafterSayTime_Boolean = False Then Exit Sub
         isToRestoreSpeakingafterSayTime_Boolean = False
-        If Form1_TTS_Set.ver_UInt16 = 51 Then
-            SpVoiceV5.Resume()
-        Else
-            DirectSSv40_01.AudioResume()
-        End If
+        If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioResume() Else SpVoiceV5.Resume()
     End Sub
 
     ''' <summary>
@@ -227,7 +221,7 @@ Partial Public Class MainForm
         isToStopalarmClock_Boolean = True
         ButtonStopalarmClock.Visible = False
         ' Speaking nothing with purge cuts what SAPI 5.1 is saying; AudioReset does it for 4.0.
-        If SPVoicev51_01 IsNot Nothing Then SPVoicev51_01.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+        If SPVoicev51_01 IsNot Nothing Then SPVoicev51_01.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
         If DirectSSv40_SayTime IsNot Nothing Then DirectSSv40_SayTime.AudioReset()
         RestoreSpeakingafterSayTime()
     End Sub
