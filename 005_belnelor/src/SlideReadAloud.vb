@@ -261,12 +261,12 @@ Public Class SlideReadAloud
         key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\GalteZo\SlideSpeak")
         key.SetValue("FileName_String", TextBoxFileName.Text, Microsoft.Win32.RegistryValueKind.String)
         key.SetValue("Interval_Integer", HScrollBar1.Value, Microsoft.Win32.RegistryValueKind.DWord)
-        key.SetValue("Random_Boolean", CheckBoxRandom.Checked, Microsoft.Win32.RegistryValueKind.String)
-        key.SetValue("FullWindow_Boolean", CheckBoxFullWindow.Checked, Microsoft.Win32.RegistryValueKind.String)
+        key.SetValue("Random_Boolean", CStr(CheckBoxRandom.Checked), Microsoft.Win32.RegistryValueKind.String)
+        key.SetValue("FullWindow_Boolean", CStr(CheckBoxFullWindow.Checked), Microsoft.Win32.RegistryValueKind.String)
         key.SetValue("BackColor_Integer", LabelWord.BackColor.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
         key.SetValue("FontName_String", LabelWord.Font.Name, Microsoft.Win32.RegistryValueKind.String)
-        key.SetValue("FontSize_Single", LabelWord.Font.Size, Microsoft.Win32.RegistryValueKind.String)
-        key.SetValue("FontStyle_Integer", LabelWord.Font.Style, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("FontSize_Single", CStr(LabelWord.Font.Size), Microsoft.Win32.RegistryValueKind.String)
+        key.SetValue("FontStyle_Integer", CInt(LabelWord.Font.Style), Microsoft.Win32.RegistryValueKind.DWord)
         key.Close()
         Exit Sub
 ErrHandler:
