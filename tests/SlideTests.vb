@@ -51,6 +51,7 @@ Public Class SlideTests
         f.TextBoxFileName.Text = WordFile("a", "b", "c")
         f.CheckBoxRandom.Checked = False
         f.CheckBoxFullWindow.Checked = True
+        Dim Bounds_Rectangle As System.Drawing.Rectangle = f.LabelWord.Bounds
         f.ButtonBegin.PerformClick()
         Assert.Equal(DockStyle.Fill, f.LabelWord.Dock)
         Assert.Equal("a", f.LabelWord.Text)
@@ -63,6 +64,7 @@ Public Class SlideTests
         Assert.Equal("a", f.LabelWord.Text)
         f.ButtonStop.PerformClick()
         Assert.Equal(DockStyle.None, f.LabelWord.Dock)
+        Assert.Equal(Bounds_Rectangle, f.LabelWord.Bounds)
         f.Close()
     End Sub
 

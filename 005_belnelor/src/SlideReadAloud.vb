@@ -16,16 +16,20 @@ Public Class SlideReadAloud
     ''' Words_String holds the lines in file order. Order_Integer holds this round's order as
     ''' indices into Words_String, and Position_Integer the place in Order_Integer of the word shown.
     ''' </summary>
-    Public Words_String() As String
-    Public Order_Integer() As Integer
-    Public Position_Integer As Integer
-    Public isPaused_Boolean As Boolean
+    Private Words_String() As String
+    Private Order_Integer() As Integer
+    Private Position_Integer As Integer
+    Private isPaused_Boolean As Boolean
+    ''' <summary>
+    ''' LabelWord's place in the window, taken at Load and given back when the full window ends.
+    ''' </summary>
+    Private LabelWordBounds_Rectangle As Rectangle
 
     ''' <summary>
     ''' Reads the non-blank lines of the file into Words_String. Returns "" when there are words,
     ''' otherwise the message for a missing or an empty file.
     ''' </summary>
-    Public Function LoadWords(ByVal FileName_String As String) As String
+    Friend Function LoadWords(ByVal FileName_String As String) As String
         If Not IO.File.Exists(FileName_String) Then
             Return FileName_String & " " & z(does_not_exist_Please_check_it_Integer)
         End If
@@ -44,7 +48,7 @@ Public Class SlideReadAloud
     ''' <summary>
     ''' Starts a round at its first word: file order, or with Random a shuffle (Fisher-Yates) of it.
     ''' </summary>
-    Public Sub NewRound()
+    Private Sub NewRound()
         Dim i As Integer
         ReDim Order_Integer(Words_String.Length - 1)
         For i = 0 To Order_Integer.Length - 1
@@ -67,7 +71,7 @@ Public Class SlideReadAloud
     ''' Moves Step_Integer words (1 next, -1 previous, 0 the same), shows the word and speaks it.
     ''' Past the last word a new round begins; before the first comes the last of this round.
     ''' </summary>
-    Public Sub ShowWord(ByVal Step_Integer As Integer)
+    Private Sub ShowWord(ByVal Step_Integer As Integer)
         Position_Integer = Position_Integer + Step_Integer
         If Position_Integer > Order_Integer.Length - 1 Then NewRound()
         If Position_Integer < 0 Then Position_Integer = Order_Integer.Length - 1
@@ -205,6 +209,7 @@ Public Class SlideReadAloud
     End Sub
     Private Sub ScreenNormal()
         LabelWord.Dock = DockStyle.None
+        LabelWord.Bounds = LabelWordBounds_Rectangle
         Me.WindowState = FormWindowState.Normal
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         ToolTip1.SetToolTip(LabelWord, z(Doubleclick_to_restore_the_full_window_Integer))
@@ -323,6 +328,7 @@ ErrHandler:
     End Sub
     Private Sub SlideReadAloud_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Language()
+        LabelWordBounds_Rectangle = LabelWord.Bounds
         ReadSlideSpeak()
     End Sub
 
