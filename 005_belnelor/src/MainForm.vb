@@ -1235,7 +1235,7 @@ L0:
     Private Function GetVoiceLanguageID(ByVal Token As SpeechLib.ISpeechObjectToken) As String
         On Error GoTo L0
         Dim Code_String As String = Token.Id.Substring(Token.Id.LastIndexOf("/") + 1).Split("+"c)(0)
-        Return Right("0" & Hex(New System.Globalization.CultureInfo(Code_String).LCID And &H3FF), 2)
+        Return Hex(New System.Globalization.CultureInfo(Code_String).LCID And &H3FF).PadLeft(2, "0"c)
 L0:
         Return ""
     End Function
