@@ -21,6 +21,12 @@ Partial Public Class MainForm
         End Select
         LabelSpeakFilesListFileName.Text = SpeakFilesListTextFileNameBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer)
         TextBox1.Text = System.IO.File.ReadAllText(SpeakFilesListTextFileBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer), TextEncoding_Encoding)
+        ' A reading still going on (the list was started during one) is stopped first, so that the
+        ' button starts this file instead of pausing; Stop ends lists, so the flag is set again.
+        If StopOrPauseFromWhere_UInt16 <> 0 Then
+            ButtonStop_Click(ButtonStop, New EventArgs)
+            isReadingAloudFileList_Boolean = True
+        End If
         ButtonSpeak_Click(ButtonSpeak, New EventArgs)
     End Sub
 
