@@ -6,7 +6,7 @@ Public Class SpeakFilesListTests
     ' The program's own FormSpeakFilesList (a new one after each Close), the one MainForm's menus show.
     Private Shared ReadOnly Property ListForm() As FormSpeakFilesList
         Get
-            Return belnelor.My.MyProject.Forms.FormSpeakFilesList
+            Return MainFormTests.Forms.FormSpeakFilesList
         End Get
     End Property
 
