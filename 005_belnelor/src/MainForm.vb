@@ -342,6 +342,7 @@ Partial Public Class MainForm
         LoadMainControlsSet()
         If MainControlsSet.UILanguageName_String = "" Then MainControlsSet.UILanguageName_String = GetDefaultLanguageName()
         LabguageUIVariable(MainControlsSet.UILanguageName_String)
+        LoadAlarmClockSet()
 
         SpVoiceV5 = New SpeechLib.SpVoiceClass
         DirectSSv40_01 = New ACTIVEVOICEPROJECTLib.DirectSSClass
