@@ -111,25 +111,18 @@ Partial Public Class MainForm
     ''' SoundFile_String: a name ending in ".wav" gets a WAV file, any other an MP3 file at
     ''' MainControlsSet.Mp3BitRate_UInt16 kbps (encoded from a temporary WAV file). Returns at once;
     ''' ProgressBar and LabelElapsedTime follow the work, and SoundFileSaved is raised at the end.
-    ''' A SAPI 4.0 voice is converted with the SAPI 5.1 voice of the same name; False is returned,
-    ''' and nothing is started, when there is none.
+    ''' Returns False, and starts nothing, for a SAPI 4.0 voice: those write files through a
+    ''' helper program that is not here.
     ''' </summary>
     Public Function SaveTextAsSoundFile(ByVal Text_String As String, ByVal SoundFile_String As String) As Boolean
-        Dim isFoundVoice_Boolean As Boolean = False
-        SPVoicev51_01 = New SpeechLib.SpVoice
-        For Each Token As SpeechLib.ISpeechObjectToken In SPVoicev51_01.GetVoices()
-            If Token.GetDescription() = Form1_TTS_Set.name_String Then
-                SPVoicev51_01.Voice = Token
-                isFoundVoice_Boolean = True
-                Exit For
-            End If
-        Next
-        If Not isFoundVoice_Boolean Then
+        If Form1_TTS_Set.ver_UInt16 = 40 Then
             Return False
         End If
-        ' NumericUpDownRate runs from 1 to 100 as (SAPI 5.1 rate + 10) * 5.
-        SPVoicev51_01.Rate = CInt(NumericUpDownRate.Value) \ 5 - 10
-        SPVoicev51_01.Volume = CInt(NumericUpDownVolume.Value)
+        ' A voice of its own, so reading aloud meanwhile does not reach the file.
+        SPVoicev51_01 = New SpeechLib.SpVoice
+        SPVoicev51_01.Voice = SPVoicev51_01.GetVoices.Item(Form1_TTS_Set.id_UInt16)
+        SPVoicev51_01.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
+        SPVoicev51_01.Volume = Form1_TTS_Set.volume_Integer
 
         T2FTextStr_String = Text_String
         T2FTextLen_Integer = Text_String.Length
@@ -141,11 +134,7 @@ Partial Public Class MainForm
             MP3File_String = SoundFile_String
             WavFile_String = IO.Path.GetTempFileName()
         End If
-        If Form1_TTS_Set.ver_UInt16 = 40 Then
-            EstimateWaveSize_Int64 = CLng(T2FTextLen_Integer) * GetWavTextRatio(Form1_TTS_Set.name_String & " (TTS4.0)")
-        Else
-            EstimateWaveSize_Int64 = CLng(T2FTextLen_Integer) * GetWavTextRatio(Form1_TTS_Set.name_String & " (TTS5.1)")
-        End If
+        EstimateWaveSize_Int64 = CLng(T2FTextLen_Integer) * GetWavTextRatio(Form1_TTS_Set.name_String & " (TTS5.1)")
 
         SpFileStreamV5 = New SpeechLib.SpFileStream
         SpFileStreamV5.Format.Type = SpeechLib.SpeechAudioFormatType.SAFT22kHz16BitMono
@@ -184,7 +173,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub TimerMonitortWavfileSize_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMonitortWavfileSize.Tick
         LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, ConvertStartTime_Date, Now))
-        If isConvertingToWaV Then
+        ' The estimate is 0 where the ratio table has no point for the rate (0).
+        If isConvertingToWaV And EstimateWaveSize_Int64 > 0 Then
             WavingFileSize_Int64 = myGetFileSize(WavFile_String)
             ProgressBarValue_Integer = Math.Min(99, WavingFileSize_Int64 * 100 \ EstimateWaveSize_Int64)
             ProgressBar.Value = ProgressBarValue_Integer
@@ -252,6 +242,7 @@ Partial Public Class MainForm
                 ' A new window, so the file and size shown are those of this conversion.
                 PlayConvertedFile.Close()
                 PlayConvertedFile.Show()
+                AfterReadingOrConversion()
             End If
         End If
         If OutputFileType_Integer = 1 Then
