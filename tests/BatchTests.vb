@@ -27,9 +27,19 @@ Public Class BatchTests
         Return Folder_String
     End Function
 
-    ' The form as it opens with these kept settings.
+    ' The form as it opens with these kept settings, the main window speaking with the SAPI 5.1
+    ' voice eSpeak-EN at normal rate and full volume.
     Private Shared Function OpenedForm(ByVal InputPath_String As String, ByVal OutputPath_String As String) As FormBatchText2Sound
-        MainFormTests.ShownMainForm()
+        Dim Form As MainForm = MainFormTests.ShownMainForm()
+        Dim Voices As SpeechLib.ISpeechObjectTokens = New SpeechLib.SpVoice().GetVoices()
+        For i As Integer = 0 To Voices.Count - 1
+            If Voices.Item(i).GetDescription() = "eSpeak-EN" Then ChangeVoice_TTS_Set.id_UInt16 = i
+        Next
+        ChangeVoice_TTS_Set.name_String = "eSpeak-EN"
+        ChangeVoice_TTS_Set.ver_UInt16 = 51
+        ChangeVoice_TTS_Set.rate_Integer = 50
+        ChangeVoice_TTS_Set.volume_Integer = 100
+        Form.SetLabelTTSName()
         Dim Key_RegistryKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\GalteZo\BatchText2SoundFiles")
         Key_RegistryKey.SetValue("InputPath_String", InputPath_String)
         Key_RegistryKey.SetValue("OutputPath_String", OutputPath_String)
@@ -39,14 +49,20 @@ Public Class BatchTests
         Return MainFormTests.Forms.FormBatchText2Sound
     End Function
 
-    ' The largest sample of a 16-bit WAV file's data.
-    Private Shared Function Loudest(ByVal WavFile_String As String) As Integer
-        Dim Bytes() As Byte = File.ReadAllBytes(WavFile_String)
-        Dim Max_Integer As Integer = 0
-        For i As Integer = 44 To Bytes.Length - 2 Step 2
-            Max_Integer = Math.Max(Max_Integer, Math.Abs(CInt(BitConverter.ToInt16(Bytes, i))))
-        Next
-        Return Max_Integer
+    ' The sound data of a WAV file.
+    Private Shared Function WavData(ByVal File_String As String) As Byte()
+        Dim Wave As New WaveLib.WaveStream(File_String)
+        Dim Data_Byte(CInt(Wave.Length) - 1) As Byte
+        Wave.Read(Data_Byte, 0, Data_Byte.Length)
+        Wave.Close()
+        Return Data_Byte
+    End Function
+
+    ' The sound data of the text as espeak-ng speaks it with the voice eSpeak-EN.
+    Private Shared Function EspeakData(ByVal Text_String As String) As Byte()
+        Dim File_String As String = Path.Combine(NewFolder(), "espeak.wav")
+        Process.Start(New ProcessStartInfo("espeak-ng", "-v en -w """ & File_String & """ """ & Text_String & """") With {.UseShellExecute = False}).WaitForExit()
+        Return WavData(File_String)
     End Function
 
     <Fact>
@@ -54,7 +70,7 @@ Public Class BatchTests
         Dim In_String As String = NewFolder()
         Dim Out_String As String = NewFolder()
         File.WriteAllText(Path.Combine(In_String, "a.txt"), "Héllo.", New Text.UTF8Encoding(False))
-        File.WriteAllText(Path.Combine(In_String, "b.txt"), "Good morning, this is the second file, which is longer.", Text.Encoding.Unicode)
+        File.WriteAllText(Path.Combine(In_String, "b.txt"), "Good morning, this is the second file.", Text.Encoding.Unicode)
         Dim Batch As FormBatchText2Sound = OpenedForm(In_String, Out_String)
         Assert.True(Batch.RadioButton4.Checked)
         Assert.Equal(2, Batch.ListBoxTextFiles.Items.Count)
@@ -65,11 +81,8 @@ Public Class BatchTests
                                                  End Sub)
         Assert.Equal({"The Conversion is complete."}, Texts.ToArray())
         Assert.Empty(Batch.ListBoxFailedFiles.Items)
-        Dim A_String As String = Path.Combine(Out_String, "a.wav")
-        Dim B_String As String = Path.Combine(Out_String, "b.wav")
-        Assert.True(Loudest(A_String) > 1000)
-        Assert.True(Loudest(B_String) > 1000)
-        Assert.True(New FileInfo(B_String).Length > New FileInfo(A_String).Length)
+        Assert.Equal(EspeakData("Héllo."), WavData(Path.Combine(Out_String, "a.wav")))
+        Assert.Equal(EspeakData("Good morning, this is the second file."), WavData(Path.Combine(Out_String, "b.wav")))
         Batch.Close()
     End Sub
 
