@@ -134,14 +134,14 @@ Public Class ConvertTests
         Form.TextBox1.Select(13, 16)
         Form.ToolStripMenuItem_ConvertSelectedText.PerformClick()
         Assert.Equal(z(Stop_Conversion_Integer), Form.ButtonConvert.Text)
-        MainFormTests.Pump(Function() belnelor.My.MyProject.Forms.PlayConvertedFile.Visible, 60)
+        MainFormTests.Pump(Function() MainFormTests.Forms.PlayConvertedFile.Visible, 60)
         Assert.Equal("(&C)" & z(Convert_Integer), Form.ButtonConvert.Text)
         Assert.Equal(Folder_String, Path.GetDirectoryName(WavFile_String))
-        Assert.Equal(WavFile_String, belnelor.My.MyProject.Forms.PlayConvertedFile.LabelFile.Text)
-        Assert.Equal(CLng(myGetFileSize(WavFile_String) / 1024) & " KB", belnelor.My.MyProject.Forms.PlayConvertedFile.LabelFileSize2.Text)
+        Assert.Equal(WavFile_String, MainFormTests.Forms.PlayConvertedFile.LabelFile.Text)
+        Assert.Equal(CLng(myGetFileSize(WavFile_String) / 1024) & " KB", MainFormTests.Forms.PlayConvertedFile.LabelFileSize2.Text)
         Run("espeak-ng", "-v " & Voice_String & " -w """ & Path.Combine(Folder_String, "espeak.wav") & """ ""Good day to you.""")
         Assert.Equal(WavData(Path.Combine(Folder_String, "espeak.wav")), WavData(WavFile_String))
-        belnelor.My.MyProject.Forms.PlayConvertedFile.Close()
+        MainFormTests.Forms.PlayConvertedFile.Close()
     End Sub
 
     <Fact>
@@ -189,19 +189,19 @@ Public Class ConvertTests
         Dim Folder_String As String = NewFolder()
         For Channels_Integer As Integer = 1 To 2
             Dim Wav_String As String = NewToneWav(Path.Combine(Folder_String, "tone" & Channels_Integer & ".wav"), Channels_Integer, 3.5)
-            belnelor.My.MyProject.Forms.WavToMp3.Show()
-            belnelor.My.MyProject.Forms.WavToMp3.TextBoxSourceWav.Text = Wav_String
-            belnelor.My.MyProject.Forms.WavToMp3.TextBoxTargetMP3.Text = Path.ChangeExtension(Wav_String, ".mp3")
-            belnelor.My.MyProject.Forms.WavToMp3.ButtonConvert.PerformClick()
-            MainFormTests.Pump(Function() belnelor.My.MyProject.Forms.WavToMp3.LabelCompress.Text = z(Complete_Integer))
-            Assert.Equal(z(Complete_Integer), belnelor.My.MyProject.Forms.WavToMp3.LabelCompress.Text)
+            MainFormTests.Forms.WavToMp3.Show()
+            MainFormTests.Forms.WavToMp3.TextBoxSourceWav.Text = Wav_String
+            MainFormTests.Forms.WavToMp3.TextBoxTargetMP3.Text = Path.ChangeExtension(Wav_String, ".mp3")
+            MainFormTests.Forms.WavToMp3.ButtonConvert.PerformClick()
+            MainFormTests.Pump(Function() MainFormTests.Forms.WavToMp3.LabelCompress.Text = z(Complete_Integer))
+            Assert.Equal(z(Complete_Integer), MainFormTests.Forms.WavToMp3.LabelCompress.Text)
             Assert.InRange(Mp3Samples(Path.ChangeExtension(Wav_String, ".mp3"), Channels_Integer), CInt(22050 * 3.5) - 576, CInt(22050 * 3.5) + 576)
-            belnelor.My.MyProject.Forms.WavToMp3.Close()
+            MainFormTests.Forms.WavToMp3.Close()
         Next
-        belnelor.My.MyProject.Forms.WavToMp3.Show()
-        Assert.Equal(Path.Combine(Folder_String, "tone2.wav"), belnelor.My.MyProject.Forms.WavToMp3.TextBoxSourceWav.Text)
-        Assert.Equal(Path.Combine(Folder_String, "tone2.mp3"), belnelor.My.MyProject.Forms.WavToMp3.TextBoxTargetMP3.Text)
-        belnelor.My.MyProject.Forms.WavToMp3.Close()
+        MainFormTests.Forms.WavToMp3.Show()
+        Assert.Equal(Path.Combine(Folder_String, "tone2.wav"), MainFormTests.Forms.WavToMp3.TextBoxSourceWav.Text)
+        Assert.Equal(Path.Combine(Folder_String, "tone2.mp3"), MainFormTests.Forms.WavToMp3.TextBoxTargetMP3.Text)
+        MainFormTests.Forms.WavToMp3.Close()
     End Sub
 
     <Fact>
@@ -211,23 +211,23 @@ Public Class ConvertTests
         Dim Wav_String As String = NewToneWav(Path.Combine(Folder_String, "long.wav"), 2, 120)
         Dim Texts_List As New List(Of String)
         Dim CloseMessage_Timer As Timer = CloseMessages(Texts_List)
-        belnelor.My.MyProject.Forms.WavToMp3.Show()
-        belnelor.My.MyProject.Forms.WavToMp3.TextBoxSourceWav.Text = Path.Combine(Folder_String, "none.wav")
-        belnelor.My.MyProject.Forms.WavToMp3.ButtonConvert.PerformClick()
-        belnelor.My.MyProject.Forms.WavToMp3.TextBoxSourceWav.Text = Wav_String
-        belnelor.My.MyProject.Forms.WavToMp3.TextBoxTargetMP3.Text = Path.Combine(Folder_String, "none", "long.mp3")
-        belnelor.My.MyProject.Forms.WavToMp3.ButtonConvert.PerformClick()
+        MainFormTests.Forms.WavToMp3.Show()
+        MainFormTests.Forms.WavToMp3.TextBoxSourceWav.Text = Path.Combine(Folder_String, "none.wav")
+        MainFormTests.Forms.WavToMp3.ButtonConvert.PerformClick()
+        MainFormTests.Forms.WavToMp3.TextBoxSourceWav.Text = Wav_String
+        MainFormTests.Forms.WavToMp3.TextBoxTargetMP3.Text = Path.Combine(Folder_String, "none", "long.mp3")
+        MainFormTests.Forms.WavToMp3.ButtonConvert.PerformClick()
         CloseMessage_Timer.Dispose()
         Assert.Equal(New String() {Path.Combine(Folder_String, "none.wav") & "  " & z(The_file_does_not_exist_please_check_it_Integer), Path.Combine(Folder_String, "none") & "  " & z(Folder_does_not_exist_Please_check_it_Integer)}, Texts_List.ToArray())
         ' Stop: no MP3 is left.
-        belnelor.My.MyProject.Forms.WavToMp3.TextBoxTargetMP3.Text = Path.Combine(Folder_String, "long.mp3")
-        belnelor.My.MyProject.Forms.WavToMp3.ButtonConvert.PerformClick()
-        MainFormTests.Pump(Function() belnelor.My.MyProject.Forms.WavToMp3.LabelCompress.Text <> "")
-        belnelor.My.MyProject.Forms.WavToMp3.ButtonStop.PerformClick()
-        MainFormTests.Pump(Function() belnelor.My.MyProject.Forms.WavToMp3.ButtonConvert.Enabled)
-        Assert.Equal(z(User_has_stopped_the_conversion_Integer), belnelor.My.MyProject.Forms.WavToMp3.LabelCompress.Text)
+        MainFormTests.Forms.WavToMp3.TextBoxTargetMP3.Text = Path.Combine(Folder_String, "long.mp3")
+        MainFormTests.Forms.WavToMp3.ButtonConvert.PerformClick()
+        MainFormTests.Pump(Function() MainFormTests.Forms.WavToMp3.LabelCompress.Text <> "")
+        MainFormTests.Forms.WavToMp3.ButtonStop.PerformClick()
+        MainFormTests.Pump(Function() MainFormTests.Forms.WavToMp3.ButtonConvert.Enabled)
+        Assert.Equal(z(User_has_stopped_the_conversion_Integer), MainFormTests.Forms.WavToMp3.LabelCompress.Text)
         Assert.False(File.Exists(Path.Combine(Folder_String, "long.mp3")))
-        belnelor.My.MyProject.Forms.WavToMp3.Close()
+        MainFormTests.Forms.WavToMp3.Close()
     End Sub
 
 End Class
