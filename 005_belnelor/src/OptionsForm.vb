@@ -71,7 +71,7 @@ Public Class OptionsForm
         CheckBoxDefaultColor.Checked = True
         If MainForm.TextBox1.ForeColor <> Color.White Then CheckBoxDefaultColor.Checked = False
         If MainForm.TextBox1.BackColor <> Color.Black Then CheckBoxDefaultColor.Checked = False
-        If MainForm.BackColor <> Color.DarkGray Then CheckBoxDefaultColor.Checked = False
+        If MainForm.BackColor <> Color.Silver Then CheckBoxDefaultColor.Checked = False
 
         If MainControlsSet.Watchclipboard_Boolean = True Then
             CheckBoxMonitorClipboard.Checked = True
