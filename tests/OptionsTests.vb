@@ -8,7 +8,7 @@ Public Class OptionsTests
     ''' </summary>
     Private Shared ReadOnly Property Options As OptionsForm
         Get
-            Return belnelor.My.MyProject.Forms.OptionsForm
+            Return MainFormTests.Forms.OptionsForm
         End Get
     End Property
 
