@@ -145,7 +145,9 @@ Public Class OptionsTests
         Dim Form As MainForm = MainFormTests.ShownMainForm()
         Dim Folder_String As String = MainFormTests.NewSoundFolder()
         Form.NumericUpDownSpeakTimes.Value = 1
-        Dim TextFile_String As String = Path.GetFullPath(Registry.LocalMachine.OpenSubKey("SOFTWARE\GalteZo").GetValue("TextFileToSpeak"))
+        ' The value as the install writes it (the machine part of Mono's registry is shared).
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\GalteZo").SetValue("TextFileToSpeak", "C:\galtezo.tmp")
+        Dim TextFile_String As String = Path.GetFullPath("C:\galtezo.tmp")
         Directory.CreateDirectory(Path.GetDirectoryName(TextFile_String))
         File.WriteAllText(TextFile_String, "Words from the browser.")
         MainFormTests.Pump(Function() Not File.Exists(TextFile_String), 10)
