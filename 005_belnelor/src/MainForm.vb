@@ -343,6 +343,8 @@ Partial Public Class MainForm
         If MainControlsSet.UILanguageName_String = "" Then MainControlsSet.UILanguageName_String = GetDefaultLanguageName()
         LabguageUIVariable(MainControlsSet.UILanguageName_String)
         LoadAlarmClockSet()
+        LoadSystemWideHotKeys()
+        SetClipboardWatch()
 
         SpVoiceV5 = New SpeechLib.SpVoiceClass
         DirectSSv40_01 = New ACTIVEVOICEPROJECTLib.DirectSSClass
@@ -524,6 +526,7 @@ Partial Public Class MainForm
             SaveMainControlsSet()
             SaveMainFormSet()
         End If
+        LeaveClipboardChain()
         AppNotifyIcon.Visible = False
         AppNotifyIcon.Dispose()
         End
@@ -976,6 +979,7 @@ Partial Public Class MainForm
     ''' Codes of WM_MyMsg sent by another copy (ModuleFirst) or by the browser and Explorer entries.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        If HandleSystemMessage(m) Then Exit Sub
         If m.Msg = WM_MyMsg Then
             Select Case m.WParam.ToInt32
                 Case 99
