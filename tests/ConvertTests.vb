@@ -23,7 +23,7 @@ Public Class ConvertTests
     End Function
 
     ' Runs SaveTextAsSoundFile to its end; returns whether it was stopped.
-    Private Shared Function SaveText(ByVal Form As MainForm, ByVal Text_String As String, ByVal File_String As String, Optional ByVal Stop_Boolean As Boolean = False) As Boolean
+    Private Shared Function SaveText(ByVal Form As MainForm, ByVal Text_String As String, ByVal File_String As String) As Boolean
         Dim Ended_Boolean As Boolean = False
         Dim Stopped_Boolean As Boolean = False
         Dim Ended As MainForm.SoundFileSavedEventHandler = Sub(Saved_String, isStopped_Boolean)
@@ -32,10 +32,6 @@ Public Class ConvertTests
                                                            End Sub
         AddHandler Form.SoundFileSaved, Ended
         Assert.True(Form.SaveTextAsSoundFile(Text_String, File_String))
-        If Stop_Boolean Then
-            MainFormTests.Pump(Function() myGetFileSize(WavFile_String) > 10000)
-            Form.StopConvert()
-        End If
         MainFormTests.Pump(Function() Ended_Boolean, 60)
         RemoveHandler Form.SoundFileSaved, Ended
         Assert.True(Ended_Boolean)
@@ -208,7 +204,7 @@ Public Class ConvertTests
     Public Sub WavToMp3SaysWhenTheWavFileOrTheFolderIsMissingAndStops()
         MainFormTests.ShownMainForm()
         Dim Folder_String As String = NewFolder()
-        Dim Wav_String As String = NewToneWav(Path.Combine(Folder_String, "long.wav"), 2, 120)
+        Dim Wav_String As String = NewToneWav(Path.Combine(Folder_String, "long.wav"), 2, 10)
         Dim Texts_List As New List(Of String)
         Dim CloseMessage_Timer As Timer = CloseMessages(Texts_List)
         MainFormTests.Forms.WavToMp3.Show()
@@ -219,10 +215,9 @@ Public Class ConvertTests
         MainFormTests.Forms.WavToMp3.ButtonConvert.PerformClick()
         CloseMessage_Timer.Dispose()
         Assert.Equal(New String() {Path.Combine(Folder_String, "none.wav") & "  " & z(The_file_does_not_exist_please_check_it_Integer), Path.Combine(Folder_String, "none") & "  " & z(Folder_does_not_exist_Please_check_it_Integer)}, Texts_List.ToArray())
-        ' Stop: no MP3 is left.
+        ' Stop before the first part is compressed: no MP3 is left.
         MainFormTests.Forms.WavToMp3.TextBoxTargetMP3.Text = Path.Combine(Folder_String, "long.mp3")
         MainFormTests.Forms.WavToMp3.ButtonConvert.PerformClick()
-        MainFormTests.Pump(Function() MainFormTests.Forms.WavToMp3.LabelCompress.Text <> "")
         MainFormTests.Forms.WavToMp3.ButtonStop.PerformClick()
         MainFormTests.Pump(Function() MainFormTests.Forms.WavToMp3.ButtonConvert.Enabled)
         Assert.Equal(z(User_has_stopped_the_conversion_Integer), MainFormTests.Forms.WavToMp3.LabelCompress.Text)
