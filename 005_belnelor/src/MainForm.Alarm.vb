@@ -5,6 +5,11 @@ Partial Public Class MainForm
     ''' SayatMinuteEveryDayTimes_UInt16 times in a row, every other alarm once.
     ''' </summary>
     Private AlarmSayTimesLeft_UInt16 As UInt16
+    ''' <summary>
+    ''' The SAPI 5.1 voice that says the time, beside DirectSSv40_SayTime for SAPI 4.0; the
+    ''' conversion has SPVoicev51_01.
+    ''' </summary>
+    Private WithEvents SpVoiceV5_SayTime As SpeechLib.SpVoice
 
     Private Sub MainForm_MenuStrip1_Settings_SetAlarmClock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Settings_SetAlarmClock.Click
         FormSetAlarmClock.Show()
@@ -145,7 +150,7 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Says the sentence with the current voice (Form1_TTS_Set): SAPI 5.1 through SPVoicev51_01,
+    ''' Says the sentence with the current voice (Form1_TTS_Set): SAPI 5.1 through SpVoiceV5_SayTime,
     ''' SAPI 4.0 through DirectSSv40_SayTime, or DirectSSv40_SayTimeTest for the test.
     ''' </summary>
     Private Sub SaySentence(ByVal Sentence_String As String, ByVal isTest_Boolean As Boolean)
@@ -164,12 +169,12 @@ Partial Public Class MainForm
             SetSayTimeDirectSS(DirectSSv40_SayTime)
             DirectSSv40_SayTime.Speak(Sentence_String)
         Else
-            If SPVoicev51_01 Is Nothing Then SPVoicev51_01 = New SpeechLib.SpVoiceClass
-            SPVoicev51_01.Voice = SPVoicev51_01.GetVoices.Item(Form1_TTS_Set.id_UInt16)
+            If SpVoiceV5_SayTime Is Nothing Then SpVoiceV5_SayTime = New SpeechLib.SpVoiceClass
+            SpVoiceV5_SayTime.Voice = SpVoiceV5_SayTime.GetVoices.Item(Form1_TTS_Set.id_UInt16)
             ' 5.1 rates run from -10 to 10, stored as (rate + 10) * 5.
-            SPVoicev51_01.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
-            SPVoicev51_01.Volume = Form1_TTS_Set.volume_Integer
-            SPVoicev51_01.Speak(Sentence_String, SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+            SpVoiceV5_SayTime.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
+            SpVoiceV5_SayTime.Volume = Form1_TTS_Set.volume_Integer
+            SpVoiceV5_SayTime.Speak(Sentence_String, SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
         End If
     End Sub
 
@@ -183,7 +188,7 @@ Partial Public Class MainForm
         DirectSSv40.VolumeRight = Form1_TTS_Set.volume_Integer
     End Sub
 
-    Private Sub SPVoicev51_01_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles SPVoicev51_01.EndStream
+    Private Sub SpVoiceV5_SayTime_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles SpVoiceV5_SayTime.EndStream
         SayTimeEnd()
     End Sub
 
@@ -221,7 +226,7 @@ Partial Public Class MainForm
         isToStopalarmClock_Boolean = True
         ButtonStopalarmClock.Visible = False
         ' Speaking nothing with purge cuts what SAPI 5.1 is saying; AudioReset does it for 4.0.
-        If SPVoicev51_01 IsNot Nothing Then SPVoicev51_01.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+        If SpVoiceV5_SayTime IsNot Nothing Then SpVoiceV5_SayTime.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
         If DirectSSv40_SayTime IsNot Nothing Then DirectSSv40_SayTime.AudioReset()
         RestoreSpeakingafterSayTime()
     End Sub
