@@ -10,4 +10,4 @@ cp "$(dirname "$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.con
 rm -rf "$here/.test-home" && mkdir -p "$here/.test-home"
 cd "$out"
 HOME="$here/.test-home" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
-  bash -c 'twm >/dev/null 2>&1 & mono xunit.console.exe belnelor.Tests.dll -noshadow -noappdomain -parallel none "$@"' test "$@"
+  bash -c 'openbox >/dev/null 2>&1 & sleep 1; mono xunit.console.exe belnelor.Tests.dll -noshadow -noappdomain -parallel none "$@"' test "$@"
