@@ -43,6 +43,7 @@ Public Class ClassInstallSet32
         Registry.CurrentUser.DeleteSubKey("Software\GalteZo\BatchText2SoundFiles")
         Registry.CurrentUser.DeleteSubKey("Software\GalteZo\ToFileTmp")
         Registry.CurrentUser.DeleteSubKey("Software\GalteZo\ToFilesTmp")
+        Registry.CurrentUser.DeleteSubKey("Software\GalteZo\SpeakFilesList")
 
         Registry.CurrentUser.DeleteSubKey("Software\GalteZo")
 
