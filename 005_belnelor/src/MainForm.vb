@@ -1245,4 +1245,738 @@ L0:
         Return ""
     End Function
 
+    ''' <summary>
+    ''' How many more times the sounding alarm rings and says its sentence; the daily alarm sounds
+    ''' SayatMinuteEveryDayTimes_UInt16 times in a row, every other alarm once.
+    ''' </summary>
+    Private AlarmSayTimesLeft_UInt16 As UInt16
+    ''' <summary>
+    ''' The SAPI 5.1 voice that says the time, beside DirectSSv40_SayTime for SAPI 4.0; the
+    ''' conversion has SPVoicev51_01.
+    ''' </summary>
+    Private WithEvents SpVoiceV5_SayTime As SpeechLib.SpVoice
+
+    Private Sub MainForm_MenuStrip1_Settings_SetAlarmClock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Settings_SetAlarmClock.Click
+        FormSetAlarmClock.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the alarm settings of Software\GalteZo\SetalarmClock into sTime; on a first start
+    ''' no alarm is set and the sentence parts come from the interface language, so this runs
+    ''' after the language file is read.
+    ''' </summary>
+    Friend Shared Sub LoadAlarmClockSet()
+        Dim key As Microsoft.Win32.RegistryKey
+        key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\GalteZo\SetalarmClock", False)
+        If key Is Nothing Then
+            sTime.SaySentence_String = z(Time_is_Integer)
+            sTime.SaySentenceHour_String = FormSetAlarmClock_TextBoxSaySentenceHour_Text_Str
+            sTime.SaySentenceMinute_String = z(minutes_Integer)
+            sTime.MusicFile_String = ""
+            sTime.SayatIntervalMinutes_Long = 60
+            sTime.SayatHourEveryDay_Integer = 7
+            sTime.SayatMinuteEveryDayTimes_UInt16 = 1
+        Else
+            sTime.isSayEveryHour_Boolean = key.GetValue("isSayEveryHour_Boolean")
+            sTime.isSayEveryHalf_Boolean = key.GetValue("isSayEveryHalf_Boolean")
+            sTime.isSayEveryQuarter_Boolean = key.GetValue("isSayEveryQuarter_Boolean")
+            sTime.SaySentence_String = key.GetValue("SaySentence_String")
+            sTime.SaySentenceHour_String = key.GetValue("SaySentenceHour_String")
+            sTime.SaySentenceMinute_String = key.GetValue("SaySentenceMinute_String")
+            sTime.MusicFile_String = key.GetValue("MusicFile_String")
+            sTime.isSayatIntervalsOfSomeMinutes_Boolean = key.GetValue("isSayatIntervalsOfSomeMinutes_Boolean")
+            sTime.SayatIntervalMinutes_Long = key.GetValue("SayatIntervalMinutes_Long")
+            sTime.isSayatMinuteofEveryHour_Boolean = key.GetValue("isSayatMinuteofEveryHour_Boolean")
+            sTime.SayatMinuteOfEveryHour_Integer = key.GetValue("SayatMinuteOfEveryHour_Integer")
+            sTime.isSayatTimeEveryDay_Boolean = key.GetValue("isSayatTimeEveryDay_Boolean")
+            sTime.SayatHourEveryDay_Integer = key.GetValue("SayatHourEveryDay_Integer")
+            sTime.SayatMinuteEveryDay_Integer = key.GetValue("SayatMinuteEveryDay_Integer")
+            sTime.SayatMinuteEveryDayTimes_UInt16 = key.GetValue("SayatMinuteEveryDayTimes_UInt16")
+            key.Close()
+        End If
+        ' The intervals of N minutes count from the start of the program.
+        AlarmBegin_DateTime = Now
+    End Sub
+
+    ''' <summary>
+    ''' Keeps sTime in Software\GalteZo\SetalarmClock, one value per field; flags and numbers as
+    ''' DWORD, the minutes interval as QWORD.
+    ''' </summary>
+    Friend Shared Sub SaveAlarmClockSet()
+        Dim key As Microsoft.Win32.RegistryKey
+        key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\GalteZo\SetalarmClock")
+        key.SetValue("isSayEveryHour_Boolean", sTime.isSayEveryHour_Boolean, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("isSayEveryHalf_Boolean", sTime.isSayEveryHalf_Boolean, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("isSayEveryQuarter_Boolean", sTime.isSayEveryQuarter_Boolean, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("SaySentence_String", sTime.SaySentence_String, Microsoft.Win32.RegistryValueKind.String)
+        key.SetValue("SaySentenceHour_String", sTime.SaySentenceHour_String, Microsoft.Win32.RegistryValueKind.String)
+        key.SetValue("SaySentenceMinute_String", sTime.SaySentenceMinute_String, Microsoft.Win32.RegistryValueKind.String)
+        key.SetValue("MusicFile_String", sTime.MusicFile_String, Microsoft.Win32.RegistryValueKind.String)
+        key.SetValue("isSayatIntervalsOfSomeMinutes_Boolean", sTime.isSayatIntervalsOfSomeMinutes_Boolean, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("SayatIntervalMinutes_Long", sTime.SayatIntervalMinutes_Long, Microsoft.Win32.RegistryValueKind.QWord)
+        key.SetValue("isSayatMinuteofEveryHour_Boolean", sTime.isSayatMinuteofEveryHour_Boolean, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("SayatMinuteOfEveryHour_Integer", sTime.SayatMinuteOfEveryHour_Integer, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("isSayatTimeEveryDay_Boolean", sTime.isSayatTimeEveryDay_Boolean, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("SayatHourEveryDay_Integer", sTime.SayatHourEveryDay_Integer, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("SayatMinuteEveryDay_Integer", sTime.SayatMinuteEveryDay_Integer, Microsoft.Win32.RegistryValueKind.DWord)
+        key.SetValue("SayatMinuteEveryDayTimes_UInt16", sTime.SayatMinuteEveryDayTimes_UInt16, Microsoft.Win32.RegistryValueKind.DWord)
+        key.Close()
+    End Sub
+
+    ''' <summary>
+    ''' How many times the alarm sounds in the minute of Now_DateTime under sTime: 0 when no
+    ''' setting matches, the set number of times at the daily time, else 1.
+    ''' </summary>
+    Friend Shared Function AlarmTimes_UInt16(ByVal Now_DateTime As Date) As UInt16
+        Dim Minute_Integer As Integer = Now_DateTime.Minute
+        If sTime.isSayatTimeEveryDay_Boolean And Now_DateTime.Hour = sTime.SayatHourEveryDay_Integer And Minute_Integer = sTime.SayatMinuteEveryDay_Integer Then Return sTime.SayatMinuteEveryDayTimes_UInt16
+        If sTime.isSayEveryHour_Boolean And Minute_Integer = 0 Then Return 1
+        If sTime.isSayEveryHalf_Boolean And Minute_Integer Mod 30 = 0 Then Return 1
+        If sTime.isSayEveryQuarter_Boolean And Minute_Integer Mod 15 = 0 Then Return 1
+        If sTime.isSayatMinuteofEveryHour_Boolean And Minute_Integer = sTime.SayatMinuteOfEveryHour_Integer Then Return 1
+        If sTime.isSayatIntervalsOfSomeMinutes_Boolean Then
+            ' Minute turns passed since AlarmBegin_DateTime; an interval of 1 sounds at every turn.
+            Dim Passed_Long As Long = Now_DateTime.Ticks \ TimeSpan.TicksPerMinute - AlarmBegin_DateTime.Ticks \ TimeSpan.TicksPerMinute
+            If Passed_Long > 0 And Passed_Long Mod sTime.SayatIntervalMinutes_Long = 0 Then Return 1
+        End If
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' The spoken sentence, e.g. "Time is 14 o'clock 5 minutes".
+    ''' </summary>
+    Friend Shared Function SayTimeSentence_String(ByVal Sentence_String As String, ByVal Hour_String As String, ByVal SentenceHour_String As String, ByVal Minute_String As String, ByVal SentenceMinute_String As String) As String
+        Return Sentence_String & " " & Hour_String & " " & SentenceHour_String & " " & Minute_String & " " & SentenceMinute_String
+    End Function
+
+    Friend Sub TimerAlarmClock_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerAlarmClock.Tick
+        Dim Now_DateTime As Date = Now
+        ' The timer ticks every 60 s from the start, not on the minute turn, so two ticks can fall
+        ' in one minute: that minute sounds once.
+        If Format(Now_DateTime, "yyyyMMddHHmm") = LastSayTime_String Then Exit Sub
+        Dim Times_UInt16 As UInt16 = AlarmTimes_UInt16(Now_DateTime)
+        If Times_UInt16 = 0 Then Exit Sub
+        ' An alarm still sounding is left to finish.
+        If ButtonStopalarmClock.Visible = True Then Exit Sub
+        LastSayTime_String = Format(Now_DateTime, "yyyyMMddHHmm")
+        SayHour_String = CStr(Now_DateTime.Hour)
+        SayMinute_String = CStr(Now_DateTime.Minute)
+        isToStopalarmClock_Boolean = False
+        AlarmSayTimesLeft_UInt16 = Times_UInt16
+        ' The stop button shows while the alarm sounds; the tray menu's alarm entry follows it.
+        ButtonStopalarmClock.Visible = True
+        ' It lies under the text-length label and the buttons below it until brought up.
+        ButtonStopalarmClock.BringToFront()
+        ' A reading in progress (StopOrPauseFromWhere_UInt16 1) waits for the alarm and goes on
+        ' when it ends.
+        isToRestoreSpeakingafterSayTime_Boolean = StopOrPauseFromWhere_UInt16 = 1
+        If isToRestoreSpeakingafterSayTime_Boolean Then
+            If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioPause() Else SpVoiceV5.Pause()
+        End If
+        RingAndSayTime()
+    End Sub
+
+    ''' <summary>
+    ''' Rings the bell, then says the time sentence. SND_ASYNC_UInt32 is 0, so PlaySound returns
+    ''' when the bell has played.
+    ''' </summary>
+    Private Sub RingAndSayTime()
+        If sTime.MusicFile_String <> "" Then PlaySound(sTime.MusicFile_String, IntPtr.Zero, SND_FILENaME_UInt32 Or SND_ASYNC_UInt32)
+        SaySentence(SayTimeSentence_String(sTime.SaySentence_String, SayHour_String, sTime.SaySentenceHour_String, SayMinute_String, sTime.SaySentenceMinute_String), False)
+    End Sub
+
+    ''' <summary>
+    ''' Rings TestBellSoundFile_String and says TestSayTime_String at once (FormSetAlarmClock's
+    ''' Test button).
+    ''' </summary>
+    Public Sub SayTimeTest()
+        If TestBellSoundFile_String <> "" Then PlaySound(TestBellSoundFile_String, IntPtr.Zero, SND_FILENaME_UInt32 Or SND_ASYNC_UInt32)
+        SaySentence(TestSayTime_String, True)
+    End Sub
+
+    ''' <summary>
+    ''' Says the sentence with the current voice (Form1_TTS_Set): SAPI 5.1 through SpVoiceV5_SayTime,
+    ''' SAPI 4.0 through DirectSSv40_SayTime, or DirectSSv40_SayTimeTest for the test.
+    ''' </summary>
+    Private Sub SaySentence(ByVal Sentence_String As String, ByVal isTest_Boolean As Boolean)
+        If Form1_TTS_Set.ver_UInt16 = 40 And isTest_Boolean Then
+            If DirectSSv40_SayTimeTest Is Nothing Then
+                DirectSSv40_SayTimeTest = New ACTIVEVOICEPROJECTLib.DirectSSClass
+                DirectSSv40_SayTimeTest.Initialized = 1
+            End If
+            SetSayTimeDirectSS(DirectSSv40_SayTimeTest)
+            DirectSSv40_SayTimeTest.Speak(Sentence_String)
+        ElseIf Form1_TTS_Set.ver_UInt16 = 40 Then
+            If DirectSSv40_SayTime Is Nothing Then
+                DirectSSv40_SayTime = New ACTIVEVOICEPROJECTLib.DirectSSClass
+                DirectSSv40_SayTime.Initialized = 1
+            End If
+            SetSayTimeDirectSS(DirectSSv40_SayTime)
+            DirectSSv40_SayTime.Speak(Sentence_String)
+        Else
+            If SpVoiceV5_SayTime Is Nothing Then SpVoiceV5_SayTime = New SpeechLib.SpVoiceClass
+            SpVoiceV5_SayTime.Voice = SpVoiceV5_SayTime.GetVoices.Item(Form1_TTS_Set.id_UInt16)
+            ' 5.1 rates run from -10 to 10, stored as (rate + 10) * 5.
+            SpVoiceV5_SayTime.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
+            SpVoiceV5_SayTime.Volume = Form1_TTS_Set.volume_Integer
+            SpVoiceV5_SayTime.Speak(Sentence_String, SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' For SAPI 4.0 rate_Integer is the engine's Speed and volume_Integer its VolumeLeft.
+    ''' </summary>
+    Private Sub SetSayTimeDirectSS(ByVal DirectSSv40 As ACTIVEVOICEPROJECTLib.DirectSS)
+        DirectSSv40.Select(Form1_TTS_Set.id_UInt16)
+        DirectSSv40.Speed = Form1_TTS_Set.rate_Integer
+        DirectSSv40.VolumeLeft = Form1_TTS_Set.volume_Integer
+        DirectSSv40.VolumeRight = Form1_TTS_Set.volume_Integer
+    End Sub
+
+    Private Sub SpVoiceV5_SayTime_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles SpVoiceV5_SayTime.EndStream
+        SayTimeEnd()
+    End Sub
+
+    Private Sub DirectSSv40_SayTime_AudioStop(ByVal hi As Integer, ByVal lo As Integer) Handles DirectSSv40_SayTime.AudioStop
+        SayTimeEnd()
+    End Sub
+
+    ''' <summary>
+    ''' The sentence has been said: the alarm sounds again while it has times left, else it ends
+    ''' and the paused reading goes on. The test and a stopped alarm leave the stop button hidden
+    ''' and end here.
+    ''' </summary>
+    Private Sub SayTimeEnd()
+        If ButtonStopalarmClock.Visible = False Then Exit Sub
+        AlarmSayTimesLeft_UInt16 = AlarmSayTimesLeft_UInt16 - 1
+        If AlarmSayTimesLeft_UInt16 > 0 And isToStopalarmClock_Boolean = False Then
+            RingAndSayTime()
+            Exit Sub
+        End If
+        ButtonStopalarmClock.Visible = False
+        RestoreSpeakingafterSayTime()
+    End Sub
+
+    Private Sub RestoreSpeakingafterSayTime()
+        If isToRestoreSpeakingafterSayTime_Boolean = False Then Exit Sub
+        isToRestoreSpeakingafterSayTime_Boolean = False
+        If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioResume() Else SpVoiceV5.Resume()
+    End Sub
+
+    ''' <summary>
+    ''' Stops the sounding alarm: cuts the sentence and lets a paused reading go on. FormTrayMenu
+    ''' and MenuForm call it for their "Stop telling time" entry.
+    ''' </summary>
+    Public Sub ButtonStopalarmClock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonStopalarmClock.Click
+        isToStopalarmClock_Boolean = True
+        ButtonStopalarmClock.Visible = False
+        ' Speaking nothing with purge cuts what SAPI 5.1 is saying; AudioReset does it for 4.0.
+        If SpVoiceV5_SayTime IsNot Nothing Then SpVoiceV5_SayTime.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+        If DirectSSv40_SayTime IsNot Nothing Then DirectSSv40_SayTime.AudioReset()
+        RestoreSpeakingafterSayTime()
+    End Sub
+
+    ''' <summary>
+    ''' Reads aloud the next file of the list that FormSpeakFilesList filled (slots 1 to
+    ''' SpeakFilesListSelectedFilesNumberBatch_Integer): its text goes into TextBox1 in the chosen
+    ''' encoding, its name into LabelSpeakFilesListFileName, and the reading starts.
+    ''' </summary>
+    Public Sub SpeakFilesList()
+        SpeakFilesListCurrentFilesIndexBatch_Integer += 1
+        Dim TextEncoding_Encoding As System.Text.Encoding
+        ' 1 Default, 2 Unicode, 3 Unicode big endian, 4 UTF8: the radio buttons of FormSpeakFilesList.
+        Select Case SpeakFilesListEncoding_UShort
+            Case 2
+                TextEncoding_Encoding = System.Text.Encoding.Unicode
+            Case 3
+                TextEncoding_Encoding = System.Text.Encoding.BigEndianUnicode
+            Case 4
+                TextEncoding_Encoding = System.Text.Encoding.UTF8
+            Case Else
+                TextEncoding_Encoding = System.Text.Encoding.Default
+        End Select
+        LabelSpeakFilesListFileName.Text = SpeakFilesListTextFileNameBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer)
+        TextBox1.Text = System.IO.File.ReadAllText(SpeakFilesListTextFileBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer), TextEncoding_Encoding)
+        ' A reading still going on (the list was started during one) is stopped first, so that the
+        ' button starts this file instead of pausing; Stop ends lists, so the flag is set again.
+        If StopOrPauseFromWhere_UInt16 <> 0 Then
+            ButtonStop_Click(ButtonStop, New EventArgs)
+            isReadingAloudFileList_Boolean = True
+        End If
+        ButtonSpeak_Click(ButtonSpeak, New EventArgs)
+    End Sub
+
+    ''' <summary>
+    ''' Called when a reading ends while isReadingAloudFileList_Boolean is set: reads the next
+    ''' selected file, or ends the list after the last one.
+    ''' </summary>
+    Public Sub SpeakFilesListNext()
+        If SpeakFilesListCurrentFilesIndexBatch_Integer < SpeakFilesListSelectedFilesNumberBatch_Integer Then
+            SpeakFilesList()
+        Else
+            isReadingAloudFileList_Boolean = False
+            LabelSpeakFilesListFileName.Text = ""
+        End If
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Speak_SpeakFilesList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Speak_SpeakFilesList.Click
+        FormSpeakFilesList.Show()
+    End Sub
+
+    Private Sub ToolStripMenuItem_SpeakFilesList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_SpeakFilesList.Click
+        FormSpeakFilesList.Show()
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Speak_SlideSpeakWords_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Speak_SlideSpeakWords.Click
+        SlideReadAloud.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Raised when SaveTextAsSoundFile has finished its file, or has been stopped (the file is then
+    ''' deleted). FormBatchText2Sound starts its next file from here.
+    ''' </summary>
+    Public Event SoundFileSaved(ByVal SoundFile_String As String, ByVal isStopped_Boolean As Boolean)
+
+    Private m_Writer As MP3MMedia.Mp3Writer
+    Private ButtonConvertText_String As String
+    ''' <summary>
+    ''' True when the conversion was started by this window's Convert commands, which show the
+    ''' result in PlayConvertedFile; False when another window called SaveTextAsSoundFile.
+    ''' </summary>
+    Private isConvertText_Boolean As Boolean
+
+    Private Sub ButtonConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonConvert.Click, MainForm_MenuStrip1_File_Convert.Click
+        ' While converting, the button reads "Stop Conversion".
+        If TimerMonitortWavfile.Enabled Then
+            StopConvert()
+            Exit Sub
+        End If
+        ConvertText(TextBox1.Text)
+    End Sub
+
+    Private Sub ConvertSelectedText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_ConvertSelectedText.Click, ToolStripMenuItem_ConvertSelectedText.Click
+        ConvertText(TextBox1.SelectedText)
+    End Sub
+
+    Private Sub ConvertParagraphCircularly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly.Click, ToolStripMenuItem_ConvertParagraphCircularly.Click
+        If NumericUpDownSpeakTimes.Value < 2 Then
+            MessageBox.Show(z(Convert_text_to_MP3_or_WAV_file_in_accordance_with_Integer), MyApp.Msg_BoxTitle_String, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        ConvertText(GetParagraphCircularlyText(TextBox1.Text, NumericUpDownSpeakTimes.Value))
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_File_Wav2Mp3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_Wav2Mp3.Click
+        WavToMp3.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Each non-empty paragraph (line) of the text, Times_Integer times in a row, in order.
+    ''' </summary>
+    Public Function GetParagraphCircularlyText(ByVal Text_String As String, ByVal Times_Integer As Integer) As String
+        Dim Paragraphs_String As New System.Text.StringBuilder
+        For Each Paragraph_String As String In Split(Text_String.Replace(vbCr, ""), vbLf)
+            If Paragraph_String.Trim() <> "" Then
+                For i As Integer = 1 To Times_Integer
+                    Paragraphs_String.Append(Paragraph_String & vbCrLf)
+                Next
+            End If
+        Next
+        Return Paragraphs_String.ToString()
+    End Function
+
+    ''' <summary>
+    ''' Asks for the target file in the Save As dialog (MP3 or WAV, bit rate) and converts the text.
+    ''' </summary>
+    Private Sub ConvertText(ByVal Text_String As String)
+        If TimerMonitortWavfile.Enabled Then
+            Exit Sub
+        End If
+        If Text_String.Trim() = "" Then
+            MessageBox.Show(z(Text_can_not_be_converted_to_an_audio_file_Integer), MyApp.Msg_BoxTitle_String, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        If Text_String.Length > LimitedMaxLength_Int Then
+            MessageBox.Show(z(Text_is_too_long_to_convert_Integer), MyApp.Msg_BoxTitle_String, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+
+        If MainControlsSet.SavePath_String = "" Then
+            MainControlsSet.SavePath_String = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+        End If
+        Dim SaveAs_Dialog As New DialogClass.SaveAs
+        SaveAs_Dialog.SaveAsTitle_Str = z(Convert_text_to_MP3_or_WAV_file_Integer)
+        SaveAs_Dialog.SaveAsEncodingText_Str = DialogClass_SaveAs_Encoding_Text_Str
+        SaveAs_Dialog.SaveAsMp3BitRateText_Str = DialogClass_SaveAs_Mp3BitRate_Text_Str
+        SaveAs_Dialog.Filter = "MP3 (*.mp3)|*.mp3|WAV (*.wav)|*.wav"
+        SaveAs_Dialog.FilterIndex = MainControlsSet.SaveFileExt_Integer
+        SaveAs_Dialog.lpstrInitialDir = MainControlsSet.SavePath_String
+        ' Proposes a name made of the date and time, with the extension of the type used last.
+        If MainControlsSet.SaveFileExt_Integer = 2 Then
+            SaveAs_Dialog.DefaultExt = "wav"
+        Else
+            SaveAs_Dialog.DefaultExt = "mp3"
+        End If
+        SaveAs_Dialog.FileName = IO.Path.Combine(MainControlsSet.SavePath_String, GetaUniqueStr() & "." & SaveAs_Dialog.DefaultExt)
+        SaveAs_Dialog.Mp3BitRate_UInt16 = MainControlsSet.Mp3BitRate_UInt16
+        SaveAs_Dialog.RadioIndexMp3TextEncodingType_UInt16 = MainControlsSet.RadioIndexMp3TextEncodingType_UInt16
+        If SaveAs_Dialog.ShowDialog() <> DialogResult.OK Then
+            Exit Sub
+        End If
+        MainControlsSet.SaveFileExt_Integer = SaveAs_Dialog.FilterIndex
+        MainControlsSet.SavePath_String = IO.Path.GetDirectoryName(SaveAs_Dialog.FileName)
+        MainControlsSet.Mp3BitRate_UInt16 = SaveAs_Dialog.Mp3BitRate_UInt16
+        MainControlsSet.RadioIndexMp3TextEncodingType_UInt16 = SaveAs_Dialog.RadioIndexMp3TextEncodingType_UInt16
+
+        If Not SaveTextAsSoundFile(Text_String, SaveAs_Dialog.FileName) Then
+            MessageBox.Show(z(TTS4_failed_to_create_the_audio_file_Integer), MyApp.Msg_BoxTitle_String, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        isConvertText_Boolean = True
+        ButtonConvertText_String = ButtonConvert.Text
+        ButtonConvert.Text = z(Stop_Conversion_Integer)
+    End Sub
+
+    ''' <summary>
+    ''' Starts writing the speech of the text, in the current voice, volume and rate, into
+    ''' SoundFile_String: a name ending in ".wav" gets a WAV file, any other an MP3 file at
+    ''' MainControlsSet.Mp3BitRate_UInt16 kbps (encoded from a temporary WAV file). Returns at once;
+    ''' ProgressBar and LabelElapsedTime follow the work, and SoundFileSaved is raised at the end.
+    ''' Returns False, and starts nothing, for a SAPI 4.0 voice: those write files through a
+    ''' helper program that is not here.
+    ''' </summary>
+    Public Function SaveTextAsSoundFile(ByVal Text_String As String, ByVal SoundFile_String As String) As Boolean
+        If Form1_TTS_Set.ver_UInt16 = 40 Then
+            Return False
+        End If
+        ' A voice of its own, so reading aloud meanwhile does not reach the file.
+        SPVoicev51_01 = New SpeechLib.SpVoice
+        SPVoicev51_01.Voice = SPVoicev51_01.GetVoices.Item(Form1_TTS_Set.id_UInt16)
+        SPVoicev51_01.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
+        SPVoicev51_01.Volume = Form1_TTS_Set.volume_Integer
+
+        T2FTextStr_String = Text_String
+        T2FTextLen_Integer = Text_String.Length
+        If LCase(IO.Path.GetExtension(SoundFile_String)) = ".wav" Then
+            OutputFileType_Integer = 2
+            WavFile_String = SoundFile_String
+        Else
+            OutputFileType_Integer = 1
+            MP3File_String = SoundFile_String
+            WavFile_String = IO.Path.GetTempFileName()
+        End If
+        EstimateWaveSize_Int64 = CLng(T2FTextLen_Integer) * GetWavTextRatio(Form1_TTS_Set.name_String & " (TTS5.1)")
+
+        SpFileStreamV5 = New SpeechLib.SpFileStream
+        SpFileStreamV5.Format.Type = SpeechLib.SpeechAudioFormatType.SAFT22kHz16BitMono
+        SpFileStreamV5.Open(WavFile_String, SpeechLib.SpeechStreamFileMode.SSFMCreateForWrite, False)
+        SPVoicev51_01.AudioOutputStream = SpFileStreamV5
+
+        isConvertText_Boolean = False
+        isToStopConvert = False
+        isConvertingToWaV = True
+        ConvertStartTime_Date = Now
+        ProgressBar.Value = 0
+        LabelElapsedTime.Text = GetTimeStr(0)
+        SPVoicev51_01.Speak(Text_String, SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync)
+        TimerMonitortWavfileSize.Enabled = True
+        TimerMonitortWavfile.Enabled = True
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Stops the running conversion; the partly written file is deleted.
+    ''' </summary>
+    Public Sub StopConvert()
+        isToStopConvert = True
+        If isConvertingToWaV Then
+            SPVoicev51_01.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+            isConvertingToWaV = False
+        End If
+    End Sub
+
+    Private Sub SPVoicev51_01_EndStream() Handles SPVoicev51_01.EndStream
+        isConvertingToWaV = False
+    End Sub
+
+    ''' <summary>
+    ''' The progress bar follows the growing WAV file against its estimated size.
+    ''' </summary>
+    Private Sub TimerMonitortWavfileSize_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMonitortWavfileSize.Tick
+        LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, ConvertStartTime_Date, Now))
+        ' The estimate is 0 where the ratio table has no point for the rate (0).
+        If isConvertingToWaV And EstimateWaveSize_Int64 > 0 Then
+            WavingFileSize_Int64 = myGetFileSize(WavFile_String)
+            ProgressBarValue_Integer = Math.Min(99, WavingFileSize_Int64 * 100 \ EstimateWaveSize_Int64)
+            ProgressBar.Value = ProgressBarValue_Integer
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Waits for the voice to finish the WAV file; for MP3, then compresses it a part on each tick.
+    ''' </summary>
+    Private Sub TimerMonitortWavfile_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMonitortWavfile.Tick
+        If isConvertingToWaV Then
+            Exit Sub
+        End If
+        If InStr_WaveStream Is Nothing Then
+            SpFileStreamV5.Close()
+            If isToStopConvert Or OutputFileType_Integer = 2 Then
+                EndConvert()
+                Exit Sub
+            End If
+            InStr_WaveStream = New WaveLib.WaveStream(WavFile_String)
+            m_Config = New MP3MMedia.Mp3WriterConfig(InStr_WaveStream.Format, MainControlsSet.Mp3BitRate_UInt16)
+            If Mp3Tag_WriteTag_Boolean Then
+                AddMp3ID3TagHead(MP3File_String, Mp3Tag_Title_String, Mp3Tag_Artists_String, Mp3Tag_Year_String)
+                m_Writer = New MP3MMedia.Mp3Writer(New IO.FileStream(MP3File_String, IO.FileMode.Append), m_Config)
+            Else
+                m_Writer = New MP3MMedia.Mp3Writer(New IO.FileStream(MP3File_String, IO.FileMode.Create), m_Config)
+            End If
+            total_Long = InStr_WaveStream.Length
+            read_Long = 0
+        End If
+
+        Dim Buffer_Byte(1048575) As Byte
+        actual_Long = InStr_WaveStream.Read(Buffer_Byte, 0, Buffer_Byte.Length)
+        If actual_Long > 0 And Not isToStopConvert Then
+            m_Writer.Write(Buffer_Byte, 0, actual_Long)
+            read_Long = read_Long + actual_Long
+            ProgressBar.Value = read_Long * 100 \ total_Long
+            Exit Sub
+        End If
+        m_Writer.Close()
+        InStr_WaveStream.Close()
+        InStr_WaveStream = Nothing
+        If isToStopConvert Then
+            IO.File.Delete(MP3File_String)
+        ElseIf Mp3Tag_WriteTag_Boolean Then
+            addMp3ID3TagEnd(MP3File_String, Mp3Tag_Title_String, Mp3Tag_Artists_String, Mp3Tag_Year_String)
+        End If
+        EndConvert()
+    End Sub
+
+    Private Sub EndConvert()
+        TimerMonitortWavfile.Enabled = False
+        TimerMonitortWavfileSize.Enabled = False
+        LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, ConvertStartTime_Date, Now))
+        ProgressBar.Value = 0
+        ' The temporary WAV file of an MP3, or the unfinished WAV file.
+        If isToStopConvert Or OutputFileType_Integer = 1 Then
+            IO.File.Delete(WavFile_String)
+        End If
+        If isConvertText_Boolean Then
+            ButtonConvert.Text = ButtonConvertText_String
+            If isToStopConvert Then
+                MessageBox.Show(z(User_has_stopped_the_conversion_Integer), MyApp.Msg_BoxTitle_String, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                ' A new window, so the file and size shown are those of this conversion.
+                PlayConvertedFile.Close()
+                PlayConvertedFile.Show()
+                AfterReadingOrConversion()
+            End If
+        End If
+        If OutputFileType_Integer = 1 Then
+            RaiseEvent SoundFileSaved(MP3File_String, isToStopConvert)
+        Else
+            RaiseEvent SoundFileSaved(WavFile_String, isToStopConvert)
+        End If
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_File_TextFiles2SoundFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_TextFiles2SoundFiles.Click
+        FormBatchText2Sound.Show()
+    End Sub
+
+    ''' <summary>
+    ''' True while the main window is in the clipboard viewer chain, so it joins and leaves it once.
+    ''' </summary>
+    Private IsInClipboardChain_Boolean As Boolean
+
+    ''' <summary>
+    ''' SendMessage with a window handle in lParam, to pass the clipboard chain messages on.
+    ''' </summary>
+    Private Declare Function SendMessageHWnd Lib "user32" Alias "SendMessage" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
+
+    Private Sub MainForm_MenuStrip1_Settings_Options_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Settings_Options.Click
+        OptionsForm.ShowDialog()
+        ' The settings take the colours Options gave the window, so they are saved at exit.
+        MainControlsSet.ForeColor_Color = TextBox1.ForeColor
+        MainControlsSet.TextBackColor_Color = TextBox1.BackColor
+        MainControlsSet.BackColor_Color = Me.BackColor
+        MainControlsSet.MiddleTextColor_Color = LabelDeclare.ForeColor
+        MainControlsSet.BottomTextColor_Color = LabelVolume.ForeColor
+        SetClipboardWatch()
+    End Sub
+
+    Private Sub MainForm_MenuStrip1_Settings_MonitorClipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Settings_MonitorClipboard.Click, ToolStripMenuItem_Clipboard.Click
+        MainControlsSet.Watchclipboard_Boolean = Not MainControlsSet.Watchclipboard_Boolean
+        SetClipboardWatch()
+    End Sub
+
+    ''' <summary>
+    ''' The two Watch Clipboard ticks follow MainControlsSet.Watchclipboard_Boolean, and the main
+    ''' window joins or leaves the clipboard viewer chain with it.
+    ''' </summary>
+    Private Sub SetClipboardWatch()
+        MainForm_MenuStrip1_Settings_MonitorClipboard.Checked = MainControlsSet.Watchclipboard_Boolean
+        ToolStripMenuItem_Clipboard.Checked = MainControlsSet.Watchclipboard_Boolean
+        If MainControlsSet.Watchclipboard_Boolean Then
+            If IsInClipboardChain_Boolean Then Exit Sub
+            NextClipBoardViewerHWnd_IntPtr = SetClipboardViewer(Me.Handle)
+            IsInClipboardChain_Boolean = True
+        Else
+            LeaveClipboardChain()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Takes the main window out of the clipboard viewer chain, joining its neighbours.
+    ''' </summary>
+    Private Sub LeaveClipboardChain()
+        If Not IsInClipboardChain_Boolean Then Exit Sub
+        ChangeClipboardChain(Me.Handle, NextClipBoardViewerHWnd_IntPtr)
+        NextClipBoardViewerHWnd_IntPtr = IntPtr.Zero
+        IsInClipboardChain_Boolean = False
+    End Sub
+
+    ''' <summary>
+    ''' WM_HOTKEY of the speak or stop hotkey, and the clipboard chain messages. True when the
+    ''' message was handled here.
+    ''' </summary>
+    Private Function HandleSystemMessage(ByRef m As Message) As Boolean
+        Select Case m.Msg
+            Case WM_HOTKEY
+                If HotKey.Speak_Boolean And m.WParam.ToInt32 = HotKey.SpeakHotKeyID_Int32 Then
+                    ButtonSpeak_Click(ButtonSpeak, New EventArgs)
+                    Return True
+                End If
+                If HotKey.Stop_Boolean And m.WParam.ToInt32 = HotKey.StopHotKeyID_Int32 Then
+                    ButtonStop_Click(ButtonStop, New EventArgs)
+                    Return True
+                End If
+            Case WM_DRAWCLIPBOARD
+                If MainControlsSet.Watchclipboard_Boolean And Clipboard.ContainsText Then SpeakNewText(Clipboard.GetText)
+                If NextClipBoardViewerHWnd_IntPtr <> IntPtr.Zero Then SendMessageHWnd(NextClipBoardViewerHWnd_IntPtr, m.Msg, m.WParam, m.LParam)
+                Return True
+            Case WM_CHANGECBCHAIN
+                ' wParam is the window leaving the chain, lParam the one after it.
+                If m.WParam = NextClipBoardViewerHWnd_IntPtr Then
+                    NextClipBoardViewerHWnd_IntPtr = m.LParam
+                ElseIf NextClipBoardViewerHWnd_IntPtr <> IntPtr.Zero Then
+                    SendMessageHWnd(NextClipBoardViewerHWnd_IntPtr, m.Msg, m.WParam, m.LParam)
+                End If
+                Return True
+        End Select
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Puts a text from outside (the clipboard, the IE entry's file) in the box and reads it aloud
+    ''' from its start, in place of any reading going on.
+    ''' </summary>
+    Private Sub SpeakNewText(ByVal Text_String As String)
+        ButtonStop_Click(ButtonStop, New EventArgs)
+        TextBox1.Text = Text_String
+        TextBox1.Select(0, 0)
+        ButtonSpeak_Click(ButtonSpeak, New EventArgs)
+    End Sub
+
+    ''' <summary>
+    ''' The IE entry's page writes the text to speak to the TextFileToSpeak file of the install
+    ''' key (AppInfo_RegWrite); when that file is there, its text is read aloud and it is deleted.
+    ''' </summary>
+    Private Sub TimerIERightClick_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerIERightClick.Tick
+        On Error Resume Next
+        Dim RegK As Microsoft.Win32.RegistryKey
+        If OS_Bit_UInt16 = 64 Then
+            RegK = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWaRE\Wow6432Node\GalteZo", False)
+        Else
+            RegK = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWaRE\GalteZo", False)
+        End If
+        If RegK Is Nothing Then Exit Sub
+        ' The full path, as the file functions take it (Mono maps a backslashed path only when it
+        ' is absolute).
+        Dim TextFile_String As String = System.IO.Path.GetFullPath(RegK.GetValue("TextFileToSpeak", ""))
+        RegK.Close()
+        If Not System.IO.File.Exists(TextFile_String) Then Exit Sub
+        SpeakNewText(ReadTextFile(TextFile_String, 1))
+        System.IO.File.Delete(TextFile_String)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the speak and stop hotkeys from Software\GalteZo\MainControlsSet and registers them
+    ''' for the main window. Load calls it.
+    ''' </summary>
+    Public Sub LoadSystemWideHotKeys()
+        On Error Resume Next
+        Dim RegK As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainControlsSet", False)
+        If Not RegK Is Nothing Then
+            HotKey.Speak_Boolean = RegK.GetValue("Speak_Boolean", 0) <> 0
+            HotKey.SpeakModifiers_String = RegK.GetValue("SpeakModifiers_String", "")
+            HotKey.SpeakKey_String = RegK.GetValue("SpeakKey_String", "")
+            HotKey.Stop_Boolean = RegK.GetValue("Stop_Boolean", 0) <> 0
+            HotKey.StopModifiers_String = RegK.GetValue("StopModifiers_String", "")
+            HotKey.StopKey_String = RegK.GetValue("StopKey_String", "")
+            RegK.Close()
+        End If
+        RegSystemWideHotKeySpeak()
+        RegSystemWideHotKeyStop()
+    End Sub
+
+    Public Sub SaveSystemWideHotKeyStop()
+        On Error Resume Next
+        Dim RegK As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\GalteZo\MainControlsSet")
+        RegK.SetValue("Stop_Boolean", CInt(HotKey.Stop_Boolean And 1))
+        RegK.SetValue("StopModifiers_String", HotKey.StopModifiers_String & "")
+        RegK.SetValue("StopKey_String", HotKey.StopKey_String & "")
+        RegK.Close()
+    End Sub
+
+    Public Sub SaveSystemWideHotKeySpeak()
+        On Error Resume Next
+        Dim RegK As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\GalteZo\MainControlsSet")
+        RegK.SetValue("Speak_Boolean", CInt(HotKey.Speak_Boolean And 1))
+        RegK.SetValue("SpeakModifiers_String", HotKey.SpeakModifiers_String & "")
+        RegK.SetValue("SpeakKey_String", HotKey.SpeakKey_String & "")
+        RegK.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Registers the stop hotkey for the main window under a global atom's id; switched off, the
+    ''' atom is given back (the caller has already unregistered the old hotkey).
+    ''' </summary>
+    Public Sub RegSystemWideHotKeyStop()
+        If HotKey.Stop_Boolean Then
+            If HotKey.StopHotKeyID_Int32 = 0 Then HotKey.StopHotKeyID_Int32 = GlobalAddAtom(AppLatinName_Str & "StopHotKey") And &HFFFF
+            HotKey.StopModifiers_UShort = GetModifiers(HotKey.StopModifiers_String)
+            RegisterHotKey(Me.Handle.ToInt32, HotKey.StopHotKeyID_Int32, HotKey.StopModifiers_UShort, GetKeyCode(HotKey.StopKey_String))
+        ElseIf HotKey.StopHotKeyID_Int32 <> 0 Then
+            GlobalDeleteAtom(HotKey.StopHotKeyID_Int32)
+            HotKey.StopHotKeyID_Int32 = 0
+        End If
+    End Sub
+
+    Public Sub RegSystemWideHotKeySpeak()
+        If HotKey.Speak_Boolean Then
+            If HotKey.SpeakHotKeyID_Int32 = 0 Then HotKey.SpeakHotKeyID_Int32 = GlobalAddAtom(AppLatinName_Str & "SpeakHotKey") And &HFFFF
+            HotKey.SpeakModifiers_UShort = GetModifiers(HotKey.SpeakModifiers_String)
+            RegisterHotKey(Me.Handle.ToInt32, HotKey.SpeakHotKeyID_Int32, HotKey.SpeakModifiers_UShort, GetKeyCode(HotKey.SpeakKey_String))
+        ElseIf HotKey.SpeakHotKeyID_Int32 <> 0 Then
+            UnregisterHotKey(Me.Handle.ToInt32, HotKey.SpeakHotKeyID_Int32)
+            GlobalDeleteAtom(HotKey.SpeakHotKeyID_Int32)
+            HotKey.SpeakHotKeyID_Int32 = 0
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' MOD_* flags of a modifiers text of the Options list, e.g. "Ctrl + Alt" gives MOD_Ctrl Or
+    ''' MOD_Alt.
+    ''' </summary>
+    Private Function GetModifiers(ByVal Modifiers_String As String) As UInt16
+        GetModifiers = 0
+        If InStr(Modifiers_String, "Shift") > 0 Then GetModifiers = GetModifiers Or MOD_Shift
+        If InStr(Modifiers_String, "Ctrl") > 0 Then GetModifiers = GetModifiers Or MOD_Ctrl
+        If InStr(Modifiers_String, "Alt") > 0 Then GetModifiers = GetModifiers Or MOD_Alt
+    End Function
+
 End Class
