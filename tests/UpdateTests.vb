@@ -1,0 +1,29 @@
+Imports belnelor
+
+' The update check and the ads (job 22): the servers are not here, so the page text is given.
+Public Class UpdateTests
+
+    <Fact>
+    Public Sub OnlyANewerVersionShowsTheLink()
+        Dim Form As MainForm = MainFormTests.ShownMainForm()
+        Assert.True(Form.IsNewerVersion("Latest version: 20991231"))
+        Assert.False(Form.IsNewerVersion("Latest version: " & AppVersion_String))
+        Assert.False(Form.IsNewerVersion("Latest version: 20080101"))
+        Assert.False(Form.IsNewerVersion("no version here"))
+    End Sub
+
+    <Fact>
+    Public Sub AdsAreNotShownWhilePausedOrDisabled()
+        Dim Form As MainForm = MainFormTests.ShownMainForm()
+        Form.WebBrowserAds.Visible = True
+        isPauseAds_Boolean = True
+        Form.TimerAdsShow_Tick(Form.TimerAdsShow, EventArgs.Empty)
+        Assert.False(Form.WebBrowserAds.Visible)
+        isPauseAds_Boolean = False
+        Form.WebBrowserAds.Visible = True
+        MainControlsSet.DisableAds_Boolean = True
+        Form.TimerAdsShow_Tick(Form.TimerAdsShow, EventArgs.Empty)
+        Assert.False(Form.WebBrowserAds.Visible)
+        MainControlsSet.DisableAds_Boolean = False
+    End Sub
+End Class
