@@ -9,5 +9,8 @@ out="$here/tests/bin/Debug/net48"
 cp "$(dirname "$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472" -name xunit.console.exe)")"/* "$out/"
 rm -rf "$here/.test-home" && mkdir -p "$here/.test-home"
 cd "$out"
+rc=0
 HOME="$here/.test-home" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
-  bash -c 'openbox >/dev/null 2>&1 & sleep 1; mono xunit.console.exe belnelor.Tests.dll -noshadow -noappdomain -parallel none "$@"' test "$@"
+  bash -c 'openbox >/dev/null 2>&1 & sleep 1; mono xunit.console.exe belnelor.Tests.dll -noshadow -noappdomain -parallel none -xml results.xml "$@"' test "$@" || rc=$?
+python3 -c "import xml.etree.ElementTree as E; a=E.parse('results.xml').getroot().find('assembly'); print(int(a.get('passed')), 'passed,', int(a.get('failed'))+int(a.get('errors')), 'failed')" || true
+exit $rc
