@@ -11,6 +11,9 @@ Public Class ConvertTests
     ' the espeak-ng voice it speaks with.
     Private Shared Function ShownMainFormWithVoice(ByRef Form As MainForm) As String
         Form = MainFormTests.ShownMainForm()
+        ' A user clicks in the main window first: the Save As dialog belongs to the active window.
+        Form.Activate()
+        MainFormTests.Pump(Function() System.Windows.Forms.Form.ActiveForm IsNot Nothing, 10)
         Dim Voices As SpeechLib.ISpeechObjectTokens = New SpeechLib.SpVoice().GetVoices()
         For i As Integer = 0 To Voices.Count - 1
             If Voices.Item(i).GetDescription() = "eSpeak-EN" Then Form1_TTS_Set.id_UInt16 = i

@@ -99,4 +99,14 @@ Public Class MainFormTests
         Assert.Equal("(&R)Read aloud", Form.ButtonSpeak.Text)
         Assert.Equal(0, Form.StopOrPauseFromWhere_UInt16)
     End Sub
+    <Fact>
+    Public Sub VoiceByLanguageTakesAVoiceOfThatLanguage()
+        Dim Form As MainForm = ShownMainForm()
+        Assert.Equal(Select_Voice_by_Language_Str, Form.ComboBoxSelectVoice.Text)
+        Form.ComboBoxSelectVoice.SelectedIndex = Form.ComboBoxSelectVoice.Items.IndexOf("英语")
+        GetType(MainForm).GetMethod("ComboBoxSelectVoice_SelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, New Object() {Form.ComboBoxSelectVoice, EventArgs.Empty})
+        Assert.Equal(51, CInt(Form1_TTS_Set.ver_UInt16))
+        Assert.StartsWith("eSpeak-EN", Form1_TTS_Set.name_String)
+        Assert.Equal(0, Form.ComboBoxSelectVoice.SelectedIndex)
+    End Sub
 End Class
