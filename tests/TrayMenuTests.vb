@@ -36,4 +36,27 @@ Public Class TrayMenuTests
         Assert.False(Directory.Exists(UserKeys_String))
         Assert.False(Directory.Exists("/etc/mono/registry/LocalMachine/software/galtezo"))
     End Sub
+    <Fact>
+    Public Sub CodeOneShowsOnlyTheVoicePopupAndKeepsTheChoice()
+        Dim Home_String As String = Path.Combine(Path.GetTempPath(), "home" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Home_String)
+        Dim Program_ProcessStartInfo As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "belnelor.exe") & """ 215C16F7337A4F609D5B36E09D06A915_01")
+        Program_ProcessStartInfo.UseShellExecute = False
+        Program_ProcessStartInfo.EnvironmentVariables("HOME") = Home_String
+        Dim Program_Process As Process = Process.Start(Program_ProcessStartInfo)
+        ' The user picks the last voice of the popup with the keyboard.
+        Dim Search_Process As Process
+        For i As Integer = 1 To 100
+            Search_Process = Process.Start(New ProcessStartInfo("xdotool", "search --name ""^Select Voice$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Search_Process.WaitForExit()
+            If Search_Process.ExitCode = 0 Then Exit For
+            Threading.Thread.Sleep(300)
+        Next
+        Threading.Thread.Sleep(1000)
+        Process.Start(New ProcessStartInfo("xdotool", "key End Return") With {.UseShellExecute = False}).WaitForExit()
+        Assert.True(Program_Process.WaitForExit(30000))
+        Dim Choice_String As String = File.ReadAllText(Path.Combine(Home_String, ".mono/registry/CurrentUser/software/galtezo/mainttsset/values.xml"))
+        Assert.Contains(">51<", Choice_String)
+        Assert.False(Directory.Exists(Path.Combine(Home_String, ".mono/registry/CurrentUser/software/galtezo/maincontrolsset")))
+    End Sub
 End Class
