@@ -1404,33 +1404,40 @@ L0:
                 DirectSSv40_SayTimeTest = New ACTIVEVOICEPROJECTLib.DirectSSClass
                 DirectSSv40_SayTimeTest.Initialized = 1
             End If
-            SetSayTimeDirectSS(DirectSSv40_SayTimeTest)
+            SetDirectSSv40ToCurrentVoice(DirectSSv40_SayTimeTest)
             DirectSSv40_SayTimeTest.Speak(Sentence_String)
         ElseIf Form1_TTS_Set.ver_UInt16 = 40 Then
             If DirectSSv40_SayTime Is Nothing Then
                 DirectSSv40_SayTime = New ACTIVEVOICEPROJECTLib.DirectSSClass
                 DirectSSv40_SayTime.Initialized = 1
             End If
-            SetSayTimeDirectSS(DirectSSv40_SayTime)
+            SetDirectSSv40ToCurrentVoice(DirectSSv40_SayTime)
             DirectSSv40_SayTime.Speak(Sentence_String)
         Else
             If SpVoiceV5_SayTime Is Nothing Then SpVoiceV5_SayTime = New SpeechLib.SpVoiceClass
-            SpVoiceV5_SayTime.Voice = SpVoiceV5_SayTime.GetVoices.Item(Form1_TTS_Set.id_UInt16)
-            ' 5.1 rates run from -10 to 10, stored as (rate + 10) * 5.
-            SpVoiceV5_SayTime.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
-            SpVoiceV5_SayTime.Volume = Form1_TTS_Set.volume_Integer
+            SetSpVoiceV5ToCurrentVoice(SpVoiceV5_SayTime)
             SpVoiceV5_SayTime.Speak(Sentence_String, SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
         End If
     End Sub
 
     ''' <summary>
-    ''' For SAPI 4.0 rate_Integer is the engine's Speed and volume_Integer its VolumeLeft.
+    ''' Gives a voice object of its own the current voice (Form1_TTS_Set). For SAPI 4.0
+    ''' rate_Integer is the engine's Speed and volume_Integer its VolumeLeft.
     ''' </summary>
-    Private Sub SetSayTimeDirectSS(ByVal DirectSSv40 As ACTIVEVOICEPROJECTLib.DirectSS)
+    Friend Shared Sub SetDirectSSv40ToCurrentVoice(ByVal DirectSSv40 As ACTIVEVOICEPROJECTLib.DirectSS)
         DirectSSv40.Select(Form1_TTS_Set.id_UInt16)
         DirectSSv40.Speed = Form1_TTS_Set.rate_Integer
         DirectSSv40.VolumeLeft = Form1_TTS_Set.volume_Integer
         DirectSSv40.VolumeRight = Form1_TTS_Set.volume_Integer
+    End Sub
+
+    ''' <summary>
+    ''' The same for SAPI 5.1, whose rates run from -10 to 10, stored as (rate + 10) * 5.
+    ''' </summary>
+    Friend Shared Sub SetSpVoiceV5ToCurrentVoice(ByVal SpVoice As SpeechLib.SpVoice)
+        SpVoice.Voice = SpVoice.GetVoices.Item(Form1_TTS_Set.id_UInt16)
+        SpVoice.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
+        SpVoice.Volume = Form1_TTS_Set.volume_Integer
     End Sub
 
     Private Sub SpVoiceV5_SayTime_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles SpVoiceV5_SayTime.EndStream
@@ -1483,20 +1490,9 @@ L0:
     ''' </summary>
     Public Sub SpeakFilesList()
         SpeakFilesListCurrentFilesIndexBatch_Integer += 1
-        Dim TextEncoding_Encoding As System.Text.Encoding
-        ' 1 Default, 2 Unicode, 3 Unicode big endian, 4 UTF8: the radio buttons of FormSpeakFilesList.
-        Select Case SpeakFilesListEncoding_UShort
-            Case 2
-                TextEncoding_Encoding = System.Text.Encoding.Unicode
-            Case 3
-                TextEncoding_Encoding = System.Text.Encoding.BigEndianUnicode
-            Case 4
-                TextEncoding_Encoding = System.Text.Encoding.UTF8
-            Case Else
-                TextEncoding_Encoding = System.Text.Encoding.Default
-        End Select
         LabelSpeakFilesListFileName.Text = SpeakFilesListTextFileNameBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer)
-        TextBox1.Text = System.IO.File.ReadAllText(SpeakFilesListTextFileBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer), TextEncoding_Encoding)
+        ' The encoding is the radio index of FormSpeakFilesList, as ReadTextFile takes it.
+        TextBox1.Text = ReadTextFile(SpeakFilesListTextFileBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer), SpeakFilesListEncoding_UShort)
         ' A reading still going on (the list was started during one) is stopped first, so that the
         ' button starts this file instead of pausing; Stop ends lists, so the flag is set again.
         If StopOrPauseFromWhere_UInt16 <> 0 Then
@@ -1519,11 +1515,7 @@ L0:
         End If
     End Sub
 
-    Private Sub MainForm_MenuStrip1_Speak_SpeakFilesList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Speak_SpeakFilesList.Click
-        FormSpeakFilesList.Show()
-    End Sub
-
-    Private Sub ToolStripMenuItem_SpeakFilesList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_SpeakFilesList.Click
+    Private Sub MainForm_MenuStrip1_Speak_SpeakFilesList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Speak_SpeakFilesList.Click, ToolStripMenuItem_SpeakFilesList.Click
         FormSpeakFilesList.Show()
     End Sub
 
@@ -1651,9 +1643,7 @@ L0:
         End If
         ' A voice of its own, so reading aloud meanwhile does not reach the file.
         SPVoicev51_01 = New SpeechLib.SpVoice
-        SPVoicev51_01.Voice = SPVoicev51_01.GetVoices.Item(Form1_TTS_Set.id_UInt16)
-        SPVoicev51_01.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
-        SPVoicev51_01.Volume = Form1_TTS_Set.volume_Integer
+        SetSpVoiceV5ToCurrentVoice(SPVoicev51_01)
 
         T2FTextStr_String = Text_String
         T2FTextLen_Integer = Text_String.Length

@@ -100,18 +100,12 @@ Public Class SlideReadAloud
                     DirectSSv40_Slide = New ACTIVEVOICEPROJECTLib.DirectSSClass
                     DirectSSv40_Slide.Initialized = 1
                 End If
-                DirectSSv40_Slide.Select(Form1_TTS_Set.id_UInt16)
-                DirectSSv40_Slide.Speed = Form1_TTS_Set.rate_Integer
-                DirectSSv40_Slide.VolumeLeft = Form1_TTS_Set.volume_Integer
-                DirectSSv40_Slide.VolumeRight = Form1_TTS_Set.volume_Integer
+                MainForm.SetDirectSSv40ToCurrentVoice(DirectSSv40_Slide)
             Case 51
                 If SpVoiceV5_Slide Is Nothing Then
                     SpVoiceV5_Slide = New SpeechLib.SpVoiceClass
                 End If
-                SpVoiceV5_Slide.Voice = SpVoiceV5_Slide.GetVoices.Item(Form1_TTS_Set.id_UInt16)
-                ' rate_Integer is (Rate + 10) * 5, so 50 gives Rate 0.
-                SpVoiceV5_Slide.Rate = Form1_TTS_Set.rate_Integer \ 5 - 10
-                SpVoiceV5_Slide.Volume = Form1_TTS_Set.volume_Integer
+                MainForm.SetSpVoiceV5ToCurrentVoice(SpVoiceV5_Slide)
         End Select
     End Sub
     Private Sub ButtonBegin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBegin.Click
