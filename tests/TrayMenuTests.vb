@@ -21,20 +21,27 @@ Public Class TrayMenuTests
 
     <Fact>
     Public Sub CodeNinetyNineRemovesTheRegistryEntries()
-        ' The user's registry after a normal start is copied, so that this test's own stays.
+        ' The user's and the machine's registry after a normal start are copied, so that this
+        ' test process's own (and its registry cache) stay as they are.
         MainFormTests.ShownMainForm()
+        ' The install info the start wrote, again, in case another test took it away.
+        CInstallSet32.AppInfo_RegWrite()
         Dim Home_String As String = Path.Combine(Path.GetTempPath(), "home" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Home_String)
         Process.Start("cp", "-r """ & Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".mono") & """ """ & Home_String & "/""").WaitForExit()
+        Process.Start("cp", "-r """ & Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH") & """ """ & Home_String & "/machine""").WaitForExit()
         Dim UserKeys_String As String = Path.Combine(Home_String, ".mono/registry/CurrentUser/software/galtezo")
+        Dim MachineKeys_String As String = Path.Combine(Home_String, "machine/LocalMachine/software/galtezo")
         Assert.True(Directory.Exists(UserKeys_String))
+        Assert.True(Directory.Exists(MachineKeys_String))
         Dim Program_ProcessStartInfo As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "belnelor.exe") & """ 215C16F7337A4F609D5B36E09D06A915_99")
         Program_ProcessStartInfo.UseShellExecute = False
         Program_ProcessStartInfo.EnvironmentVariables("HOME") = Home_String
+        Program_ProcessStartInfo.EnvironmentVariables("MONO_REGISTRY_PATH") = Path.Combine(Home_String, "machine")
         Dim Program_Process As Process = Process.Start(Program_ProcessStartInfo)
         Assert.True(Program_Process.WaitForExit(60000))
         Assert.False(Directory.Exists(UserKeys_String))
-        Assert.False(Directory.Exists("/etc/mono/registry/LocalMachine/software/galtezo"))
+        Assert.False(Directory.Exists(MachineKeys_String))
     End Sub
     <Fact>
     Public Sub CodeOneShowsOnlyTheVoicePopupAndKeepsTheChoice()
