@@ -87,6 +87,24 @@ Public Class BatchTests
     End Sub
 
     <Fact>
+    Public Sub TheMainConvertButtonLeavesTheBatchAndShutDownFollowsIt()
+        Dim In_String As String = NewFolder()
+        Dim Out_String As String = NewFolder()
+        File.WriteAllText(Path.Combine(In_String, "a.txt"), "Good morning, this is the only file.")
+        Dim Batch As FormBatchText2Sound = OpenedForm(In_String, Out_String)
+        Batch.CheckBoxAllTextFile.Checked = True
+        Dim Texts As List(Of String) = Nothing
+        Assert.True(MainFormTests.ShowsShutDown(Sub() Texts = Messages(Sub()
+                                                                           Batch.ButtonToWAV.PerformClick()
+                                                                           MainFormTests.Forms.MainForm.ButtonConvert.PerformClick()
+                                                                           MainFormTests.Pump(Function() Not Batch.ButtonStopConvert.Enabled, 60)
+                                                                       End Sub)))
+        Assert.Equal({"The Conversion is complete."}, Texts.ToArray())
+        Assert.True(File.Exists(Path.Combine(Out_String, "a.wav")))
+        Batch.Close()
+    End Sub
+
+    <Fact>
     Public Sub NoFileOrNoFolderGivesItsMessage()
         Dim In_String As String = NewFolder()
         File.WriteAllText(Path.Combine(In_String, "a.txt"), "Hello.")

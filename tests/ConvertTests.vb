@@ -204,6 +204,19 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub WavToMp3EndsWithTheAfterConversionAction()
+        Dim Wav_String As String = NewToneWav(Path.Combine(NewFolder(), "tone.wav"), 1, 1)
+        Assert.True(MainFormTests.ShowsShutDown(Sub()
+                                                    MainFormTests.Forms.WavToMp3.Show()
+                                                    MainFormTests.Forms.WavToMp3.TextBoxSourceWav.Text = Wav_String
+                                                    MainFormTests.Forms.WavToMp3.TextBoxTargetMP3.Text = Path.ChangeExtension(Wav_String, ".mp3")
+                                                    MainFormTests.Forms.WavToMp3.ButtonConvert.PerformClick()
+                                                    MainFormTests.Pump(Function() MainFormTests.Forms.WavToMp3.ButtonConvert.Enabled)
+                                                End Sub))
+        MainFormTests.Forms.WavToMp3.Close()
+    End Sub
+
+    <Fact>
     Public Sub WavToMp3SaysWhenTheWavFileOrTheFolderIsMissingAndStops()
         MainFormTests.ShownMainForm()
         Dim Folder_String As String = NewFolder()

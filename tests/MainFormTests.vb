@@ -31,6 +31,16 @@ Public Class MainFormTests
         Return Folder_String
     End Function
 
+    ' Runs Action with "Shut down after reading or conversion" ticked; tells whether the countdown then shows.
+    Friend Shared Function ShowsShutDown(ByVal Action As Action) As Boolean
+        Dim Form As MainForm = ShownMainForm()
+        Form.MainForm_MenuStrip1_Settings_ShutDown.Checked = True
+        Action()
+        Form.MainForm_MenuStrip1_Settings_ShutDown.Checked = False
+        ShowsShutDown = Forms.FormShutDown.Visible
+        Forms.FormShutDown.Close()
+    End Function
+
     Private Shared Function ReadAloud(ByVal Text_String As String, ByVal Times_Integer As Integer, ByVal ByParagraph_Boolean As Boolean) As String()
         Dim Form As MainForm = ShownMainForm()
         Dim Folder_String As String = NewSoundFolder()
@@ -48,6 +58,8 @@ Public Class MainFormTests
         Assert.Equal("(&R)Read aloud", Form.ButtonSpeak.Text)
         Assert.Contains("eSpeak-", Form.LabelVoiceName.Text)
         Assert.True(Form.AppNotifyIcon.Visible)
+        ' Mono's own menu would hide the designer's right-click menu.
+        Assert.Null(Form.TextBox1.ContextMenu)
         Assert.NotNull(Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainTTSset"))
         Assert.NotNull(Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & ClassInstallSet32_Reg_RightClickMenu_Speak_Str))
         ' German has no file here: English is loaded and ticked instead.
@@ -99,6 +111,38 @@ Public Class MainFormTests
         Assert.Equal("(&R)Read aloud", Form.ButtonSpeak.Text)
         Assert.Equal(0, Form.StopOrPauseFromWhere_UInt16)
     End Sub
+
+    <Fact>
+    Public Sub PauseThenStopLeavesTheVoiceAbleToReadAgain()
+        Dim Form As MainForm = ShownMainForm()
+        Dim Text_String As String = "Hello there. Good day to you."
+        For Each Ver_UInt16 As UInt16 In New UInt16() {40, 51}
+            Form1_TTS_Set.ver_UInt16 = Ver_UInt16
+            Dim Full_Long As Long = New FileInfo(ReadAloud(Text_String, 1, False).Single()).Length
+            Form.ButtonSpeak.PerformClick()
+            Pump(Function() False, 1)
+            Form.ButtonSpeak.PerformClick()
+            Form.ButtonStop.PerformClick()
+            Assert.Equal(Full_Long, New FileInfo(ReadAloud(Text_String, 1, False).Last()).Length)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ParagraphsAfterACutTTS40ReadingEndAfterTheLastParagraph()
+        Dim Form As MainForm = ShownMainForm()
+        Form1_TTS_Set.ver_UInt16 = 40
+        Dim Folder_String As String = NewSoundFolder()
+        Form.NumericUpDownSpeakTimes.Value = 1
+        Form.TextBox1.Text = "One." & vbCrLf & "Two."
+        Form.TextBox1.Select(0, 0)
+        Form.ButtonSpeak.PerformClick()
+        Pump(Function() Directory.GetFiles(Folder_String, "*.wav").Length > 0)
+        Form.MainForm_MenuStrip1_Speak_SpeakParagraphCircularly.PerformClick()
+        Pump(Function() Form.StopOrPauseFromWhere_UInt16 = 0, 60)
+        ' The cut reading, then both paragraphs, each sound whole when the reading ends.
+        Assert.Equal(3, Directory.GetFiles(Folder_String, "*.wav").Length)
+    End Sub
+
     <Fact>
     Public Sub VoiceByLanguageTakesAVoiceOfThatLanguage()
         Dim Form As MainForm = ShownMainForm()

@@ -90,6 +90,24 @@ Public Class SpeakFilesListTests
         Assert.False(Form.isReadingAloudFileList_Boolean)
         Assert.Equal("First file.", Form.TextBox1.Text)
         Assert.Equal(0, Form.StopOrPauseFromWhere_UInt16)
+        Assert.Equal("", Form.LabelSpeakFilesListFileName.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyFileIsSkippedAndTheAfterReadingActionFollowsTheLastFile()
+        Dim Form As MainForm = MainFormTests.ShownMainForm()
+        Form.NumericUpDownSpeakTimes.Value = 1
+        Dim Sound_String As String = MainFormTests.NewSoundFolder()
+        File.WriteAllText(Path.Combine(ShowFormWithTextFolder(), "b.txt"), "")
+        ListForm.CheckBoxAllTextFile.Checked = True
+        Dim ReadingAtShutDown_Boolean As Boolean = True
+        Assert.True(MainFormTests.ShowsShutDown(Sub()
+                                                    ListForm.ButtonSpeak.PerformClick()
+                                                    MainFormTests.Pump(Function() MainFormTests.Forms.FormShutDown.Visible, 60)
+                                                    ReadingAtShutDown_Boolean = Form.isReadingAloudFileList_Boolean
+                                                End Sub))
+        Assert.False(ReadingAtShutDown_Boolean)
+        Assert.Equal(2, Directory.GetFiles(Sound_String, "*.wav").Length)
     End Sub
 
     <Fact>

@@ -65,6 +65,8 @@ Public Class FormBatchText2Sound
         Loop
         EndBatch()
         ProgressBar1.Value = ProgressBar1.Maximum
+        ' Before the message, which waits for the user.
+        MainForm.AfterReadingOrConversion()
         MessageBox.Show(z(The_Conversion_is_complete_Integer), MyApp.Msg_BoxTitle_String)
     End Sub
     Private Function StartFile(ByVal TextFile_String As String) As Boolean

@@ -361,6 +361,8 @@ Partial Public Class MainForm
 
         AppNotifyIcon.Text = AppLatinName_Str
         AppNotifyIcon.Visible = True
+        ' Mono's TextBox has a built-in ContextMenu that wins over the designer's ContextMenuStrip.
+        TextBox1.ContextMenu = Nothing
         TimerLoadMainFormSet.Enabled = True
         TimerAdsShow.Enabled = Ads_IncludeAds_Boolean
         IsMainFormLoaded_Boolean = True
@@ -878,6 +880,7 @@ Partial Public Class MainForm
         StopOrPauseFromWhere_UInt16 = 1
         SetButtonSpeakText(z(Pause_Integer), z(Pause_reading_Integer))
         If Form1_TTS_Set.ver_UInt16 = 40 Then
+            isDirectSSv40Started_Boolean = False
             DirectSSv40_01.Speak(GetSpeakText())
         Else
             SpeakStreamNumber_Integer = SpVoiceV5.Speak(GetSpeakText(), SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
@@ -888,8 +891,18 @@ Partial Public Class MainForm
         If StreamNumber = SpeakStreamNumber_Integer Then SpeakEnded()
     End Sub
 
+    ''' <summary>
+    ''' SAPI 4.0 names no stream: a stop before the current text's AudioStart is that of a reading
+    ''' that was cut.
+    ''' </summary>
+    Private isDirectSSv40Started_Boolean As Boolean
+
+    Private Sub DirectSSv40_01_AudioStart(ByVal hi As Integer, ByVal lo As Integer) Handles DirectSSv40_01.AudioStart
+        isDirectSSv40Started_Boolean = True
+    End Sub
+
     Private Sub DirectSSv40_01_AudioStop(ByVal hi As Integer, ByVal lo As Integer) Handles DirectSSv40_01.AudioStop
-        SpeakEnded()
+        If isDirectSSv40Started_Boolean Then SpeakEnded()
     End Sub
 
     ''' <summary>
@@ -949,13 +962,17 @@ Partial Public Class MainForm
     Public Sub ButtonStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonStop.Click, MainForm_MenuStrip1_Speak_Stop.Click, ToolStripMenuItem_Stop.Click
         On Error Resume Next
         isReadingAloudFileList_Boolean = False
+        LabelSpeakFilesListFileName.Text = ""
         Dim WasReading_Boolean As Boolean = StopOrPauseFromWhere_UInt16 <> 0
         ResetSpeakState()
         If Not WasReading_Boolean Then Exit Sub
+        ' A paused voice is resumed once emptied, so that the next reading is heard.
         If Form1_TTS_Set.ver_UInt16 = 40 Then
             DirectSSv40_01.AudioReset()
+            DirectSSv40_01.AudioResume()
         Else
             SpeakStreamNumber_Integer = SpVoiceV5.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+            SpVoiceV5.Resume()
         End If
     End Sub
 
@@ -1490,7 +1507,6 @@ L0:
     ''' </summary>
     Public Sub SpeakFilesList()
         SpeakFilesListCurrentFilesIndexBatch_Integer += 1
-        LabelSpeakFilesListFileName.Text = SpeakFilesListTextFileNameBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer)
         ' The encoding is the radio index of FormSpeakFilesList, as ReadTextFile takes it.
         TextBox1.Text = ReadTextFile(SpeakFilesListTextFileBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer), SpeakFilesListEncoding_UShort)
         ' A reading still going on (the list was started during one) is stopped first, so that the
@@ -1499,12 +1515,15 @@ L0:
             ButtonStop_Click(ButtonStop, New EventArgs)
             isReadingAloudFileList_Boolean = True
         End If
+        LabelSpeakFilesListFileName.Text = SpeakFilesListTextFileNameBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer)
         ButtonSpeak_Click(ButtonSpeak, New EventArgs)
+        ' An empty file starts no reading, so no end comes for it: the list goes on at once.
+        If StopOrPauseFromWhere_UInt16 = 0 Then SpeakFilesListNext()
     End Sub
 
     ''' <summary>
     ''' Called when a reading ends while isReadingAloudFileList_Boolean is set: reads the next
-    ''' selected file, or ends the list after the last one.
+    ''' selected file, or ends the list after the last one, and the after-reading action runs.
     ''' </summary>
     Public Sub SpeakFilesListNext()
         If SpeakFilesListCurrentFilesIndexBatch_Integer < SpeakFilesListSelectedFilesNumberBatch_Integer Then
@@ -1512,6 +1531,7 @@ L0:
         Else
             isReadingAloudFileList_Boolean = False
             LabelSpeakFilesListFileName.Text = ""
+            AfterReadingOrConversion()
         End If
     End Sub
 
@@ -1538,8 +1558,8 @@ L0:
     Private isConvertText_Boolean As Boolean
 
     Private Sub ButtonConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonConvert.Click, MainForm_MenuStrip1_File_Convert.Click
-        ' While converting, the button reads "Stop Conversion".
-        If TimerMonitortWavfile.Enabled Then
+        ' While converting its own text, the button reads "Stop Conversion"; a batch's file is not its own.
+        If TimerMonitortWavfile.Enabled And isConvertText_Boolean Then
             StopConvert()
             Exit Sub
         End If

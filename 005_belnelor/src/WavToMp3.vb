@@ -97,6 +97,7 @@ ErrorHandle:
             LabelCompress.Text = z(User_has_stopped_the_conversion_Integer)
         Else
             LabelCompress.Text = z(Complete_Integer)
+            MainForm.AfterReadingOrConversion()
         End If
         ButtonConvert.Enabled = True
     End Sub
