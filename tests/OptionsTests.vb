@@ -97,7 +97,7 @@ Public Class OptionsTests
         Assert.True(MainControlsSet.Watchclipboard_Boolean)
         Assert.True(Form.ToolStripMenuItem_Clipboard.Checked)
         Clipboard.SetText("Copied words to read.")
-        SendToMainForm(Form, WM_DRAWCLIPBOARD, IntPtr.Zero, IntPtr.Zero)
+        MainFormTests.Pump(Function() Form.TextBox1.Text = "Copied words to read.", 10)
         Assert.Equal("Copied words to read.", Form.TextBox1.Text)
         MainFormTests.Pump(Function() Form.StopOrPauseFromWhere_UInt16 = 0, 60)
         Assert.Single(Directory.GetFiles(Folder_String, "*.wav"))

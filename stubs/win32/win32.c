@@ -3,6 +3,7 @@
 #include <dirent.h>
 #include <errno.h>
 #include <fcntl.h>
+#include <poll.h>
 #include <pthread.h>
 #include <signal.h>
 #include <spawn.h>
@@ -16,6 +17,8 @@
 #include <time.h>
 #include <unistd.h>
 #include <X11/Xlib.h>
+#include <X11/keysym.h>
+#include <X11/extensions/Xfixes.h>
 
 extern char **environ;
 
@@ -117,25 +120,170 @@ int ExitWindowsEx(int flg, int rea)
     return 1;
 }
 
-/* ---------------- user32: hotkeys, clipboard chain, other windows ---------------- */
+/* ---------------- user32: hotkeys and the clipboard chain, through X11 ---------------- */
 
-int RegisterHotKey(int hwnd, int id, int fsModifiers, int vkey) { return 1; }
-int UnregisterHotKey(int hwnd, int id) { return 1; }
+#define WM_DRAWCLIPBOARD 0x0308
+#define WM_HOTKEY 0x0312
 
+/* One X connection of our own, served by x_thread; x_mu guards it and the tables below. */
+static Display *xd;
+static pthread_mutex_t x_mu = PTHREAD_MUTEX_INITIALIZER;
+static int x_wake[2], x_fixes_event, x_error;
+static Atom x_post;
+static XErrorHandler x_prev_handler;
+static struct { int hwnd, id, vkey, mods; KeyCode code; unsigned state; } hotkeys[64];
+static int nhotkeys;
 static intptr_t clipboard_viewer; /* head of the clipboard viewer chain */
+
+/* Errors of our connection (a key another client holds) are noted; others go to Mono's handler. */
+static int x_error_handler(Display *d, XErrorEvent *e)
+{
+    if (d != xd) return x_prev_handler ? x_prev_handler(d, e) : 0;
+    x_error = e->error_code;
+    return 0;
+}
+
+/* Mono's X11 Windows Forms takes a _SWF_PostMessageAtom client message as a posted message. */
+static void post(intptr_t hwnd, long msg, long wParam, long lParam)
+{
+    XEvent e;
+    memset(&e, 0, sizeof e);
+    e.xclient.type = ClientMessage;
+    e.xclient.window = hwnd;
+    e.xclient.message_type = x_post;
+    e.xclient.format = 32;
+    e.xclient.data.l[0] = hwnd;
+    e.xclient.data.l[1] = msg;
+    e.xclient.data.l[2] = wParam;
+    e.xclient.data.l[3] = lParam;
+    XSendEvent(xd, hwnd, False, 0, &e);
+    XFlush(xd);
+}
+
+/* Grabbed key presses post WM_HOTKEY, a new owner of CLIPBOARD posts WM_DRAWCLIPBOARD. */
+static void *x_thread(void *arg)
+{
+    for (;;) {
+        struct pollfd p[2] = {{ConnectionNumber(xd), POLLIN, 0}, {x_wake[0], POLLIN, 0}};
+        char buf[64];
+        poll(p, 2, -1);
+        if (p[1].revents && read(x_wake[0], buf, sizeof buf) < 0) {}
+        pthread_mutex_lock(&x_mu);
+        while (XPending(xd)) {
+            XEvent e;
+            XNextEvent(xd, &e);
+            if (e.type == KeyPress) {
+                for (int i = 0; i < nhotkeys; i++)
+                    if (hotkeys[i].code == e.xkey.keycode && hotkeys[i].state == (e.xkey.state & (ShiftMask | ControlMask | Mod1Mask)))
+                        post(hotkeys[i].hwnd, WM_HOTKEY, hotkeys[i].id, hotkeys[i].vkey << 16 | hotkeys[i].mods);
+            } else if (e.type == x_fixes_event + XFixesSelectionNotify && clipboard_viewer &&
+                       ((XFixesSelectionNotifyEvent *)&e)->owner != None) {
+                post(clipboard_viewer, WM_DRAWCLIPBOARD, 0, 0);
+            }
+        }
+        pthread_mutex_unlock(&x_mu);
+    }
+    return NULL;
+}
+
+/* Takes x_mu, opening the connection and starting its thread the first time; 0 without a display. */
+static int x_lock(void)
+{
+    int err;
+    pthread_t t;
+    pthread_mutex_lock(&x_mu);
+    if (xd) return 1;
+    if (!(xd = XOpenDisplay(NULL))) return 0;
+    if (!XFixesQueryExtension(xd, &x_fixes_event, &err) || pipe(x_wake)) { XCloseDisplay(xd); xd = NULL; return 0; }
+    x_post = XInternAtom(xd, "_SWF_PostMessageAtom", False);
+    XFixesSelectSelectionInput(xd, DefaultRootWindow(xd), XInternAtom(xd, "CLIPBOARD", False), XFixesSetSelectionOwnerNotifyMask);
+    x_prev_handler = XSetErrorHandler(x_error_handler);
+    pthread_create(&t, NULL, x_thread, NULL);
+    pthread_detach(t);
+    return 1;
+}
+
+/* Wakes the thread for events our requests read in, and gives x_mu back. */
+static void x_unlock(void)
+{
+    if (xd && write(x_wake[1], "", 1) < 0) {}
+    pthread_mutex_unlock(&x_mu);
+}
+
+/* The grab holds with CapsLock (Lock) and NumLock (Mod2) on as well. */
+static void grab(KeyCode code, unsigned state, int on)
+{
+    static const unsigned locks[] = {0, LockMask, Mod2Mask, LockMask | Mod2Mask};
+    for (int i = 0; i < 4; i++)
+        if (on) XGrabKey(xd, code, state | locks[i], DefaultRootWindow(xd), False, GrabModeAsync, GrabModeAsync);
+        else XUngrabKey(xd, code, state | locks[i], DefaultRootWindow(xd));
+}
+
+/* The key codes GetKeyCode gives: digits, letters, F1-F12 (112-123). */
+static KeySym vk_keysym(int vk)
+{
+    if (vk >= '0' && vk <= '9') return vk;
+    if (vk >= 'A' && vk <= 'Z') return vk + 'a' - 'A';
+    if (vk >= 112 && vk <= 123) return XK_F1 + vk - 112;
+    return NoSymbol;
+}
+
+/* Fails, as on Windows, for a key already registered or held by another client. */
+int RegisterHotKey(int hwnd, int id, int fsModifiers, int vkey)
+{
+    unsigned state = (fsModifiers & 1 ? Mod1Mask : 0) | (fsModifiers & 2 ? ControlMask : 0) | (fsModifiers & 4 ? ShiftMask : 0);
+    int ok = x_lock() && vk_keysym(vkey) != NoSymbol && nhotkeys < 64;
+    KeyCode code = ok ? XKeysymToKeycode(xd, vk_keysym(vkey)) : 0;
+    ok = code != 0;
+    for (int i = 0; ok && i < nhotkeys; i++) ok = hotkeys[i].code != code || hotkeys[i].state != state;
+    if (ok) {
+        x_error = 0;
+        grab(code, state, 1);
+        XSync(xd, False);
+        ok = !x_error;
+        if (!ok) grab(code, state, 0);
+    }
+    if (ok) {
+        hotkeys[nhotkeys].hwnd = hwnd; hotkeys[nhotkeys].id = id;
+        hotkeys[nhotkeys].vkey = vkey; hotkeys[nhotkeys].mods = fsModifiers;
+        hotkeys[nhotkeys].code = code; hotkeys[nhotkeys++].state = state;
+    }
+    x_unlock();
+    return ok;
+}
+
+int UnregisterHotKey(int hwnd, int id)
+{
+    int found = 0;
+    x_lock();
+    for (int i = nhotkeys - 1; i >= 0; i--)
+        if (hotkeys[i].hwnd == hwnd && hotkeys[i].id == id) {
+            grab(hotkeys[i].code, hotkeys[i].state, 0);
+            hotkeys[i] = hotkeys[--nhotkeys];
+            found = 1;
+        }
+    x_unlock();
+    return found;
+}
 
 intptr_t SetClipboardViewer(intptr_t hwnd)
 {
+    x_lock();
     intptr_t next = clipboard_viewer;
     clipboard_viewer = hwnd;
+    x_unlock();
     return next;
 }
 
 int ChangeClipboardChain(intptr_t hwnd, intptr_t hwndNext)
 {
+    pthread_mutex_lock(&x_mu);
     if (clipboard_viewer == hwnd) clipboard_viewer = hwndNext;
+    pthread_mutex_unlock(&x_mu);
     return 0;
 }
+
+/* ---------------- user32: other windows ---------------- */
 
 /* No other copy's window can be found through X11 here. */
 int FindWindowEx(int hWnd1, int hWnd2, const char *lpsz1, const char *lpsz2) { return 0; }
