@@ -103,10 +103,19 @@ Public Class MainFormTests
     Public Sub VoiceByLanguageTakesAVoiceOfThatLanguage()
         Dim Form As MainForm = ShownMainForm()
         Assert.Equal(Select_Voice_by_Language_Str, Form.ComboBoxSelectVoice.Text)
+        ' The opened list is wide enough to read its items, not the arrow's width.
+        Assert.InRange(Form.ComboBoxSelectVoice.DropDownWidth, 60, 400)
+        ' After a SAPI 4.0 voice (its rate and volume beyond the 5.1 range), as on a first start.
+        ChangeVoice_TTS_Set = New TTS_Set With {.ver_UInt16 = 40, .id_UInt16 = 1, .name_String = "eSpeak-AF", .rate_Integer = 175, .volume_Integer = 65535}
+        Form.SetLabelTTSName()
         Form.ComboBoxSelectVoice.SelectedIndex = Form.ComboBoxSelectVoice.Items.IndexOf("英语")
         GetType(MainForm).GetMethod("ComboBoxSelectVoice_SelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, New Object() {Form.ComboBoxSelectVoice, EventArgs.Empty})
         Assert.Equal(51, CInt(Form1_TTS_Set.ver_UInt16))
         Assert.StartsWith("eSpeak-EN", Form1_TTS_Set.name_String)
         Assert.Equal(0, Form.ComboBoxSelectVoice.SelectedIndex)
+        ' The 5.1 default rate (0, kept as (0 + 10) * 5) and the voice's volume.
+        Assert.Equal(50, Form1_TTS_Set.rate_Integer)
+        Assert.Equal(0, Form.SpVoiceV5.Rate)
+        Assert.Equal(100, Form1_TTS_Set.volume_Integer)
     End Sub
 End Class

@@ -1196,6 +1196,8 @@ L0:
         ComboBoxSelectVoice.Items.Add(Add_Voice_Str)
         ComboBoxSelectVoice.Items.Add(LanguageUnKnowName_Str)
         ComboBoxSelectVoice.SelectedIndex = 0
+        ' The list opens wide enough for its widest item, beside the narrow arrow.
+        ComboBoxSelectVoice.DropDownWidth = ComboBoxSelectVoice.Items.Cast(Of String).Max(Function(Item_String) TextRenderer.MeasureText(Item_String, ComboBoxSelectVoice.Font).Width) + SystemInformation.VerticalScrollBarWidth
     End Sub
 
     ''' <summary>
@@ -1226,6 +1228,8 @@ L0:
                 ChangeVoice_TTS_Set.ver_UInt16 = 51
                 ChangeVoice_TTS_Set.id_UInt16 = Index_Integer
                 ChangeVoice_TTS_Set.name_String = Token.GetDescription()
+                ChangeVoice_TTS_Set.rate_Integer = (0 + 10) * 5
+                ChangeVoice_TTS_Set.volume_Integer = SpVoiceV5.Volume
                 SetLabelTTSName()
                 Exit Sub
             End If
