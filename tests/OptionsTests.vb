@@ -121,8 +121,14 @@ Public Class OptionsTests
     <Fact>
     Public Sub OptionsSaveColoursAndStopEntries()
         Dim Form As MainForm = MainFormTests.ShownMainForm()
-        Dim IEKey_String As String = "Software\Microsoft\Internet Explorer\MenuExt\" & OptionsForm_IEMenuExtStopSpeakCommand_Str
+        ' The install key the first start wrote, again, in case another test took it away.
+        CInstallSet32.AppInfo_RegWrite()
+        ' The IE stop entry as ClassInstallSet32 writes it: Options shows it ticked and keeps one entry.
+        Dim IEKey_String As String = "Software\Microsoft\Internet Explorer\MenuExt\" & ClassInstallSet32_Reg_RightClickMenu_Stop_Str
+        Registry.CurrentUser.CreateSubKey(IEKey_String).Close()
+        Dim IETicked_Boolean As Boolean
         SaveOptions(Form, Sub()
+                              IETicked_Boolean = Options.CheckBoxIERightMenuStopSpeak.Checked
                               Options.CheckBoxDefaultColor.Checked = False
                               Options.LabelBackColorTest.BackColor = System.Drawing.Color.Teal
                               Options.CheckBoxIERightMenuStopSpeak.Checked = True
@@ -130,7 +136,10 @@ Public Class OptionsTests
                           End Sub)
         Assert.Equal(System.Drawing.Color.Teal.ToArgb, Form.BackColor.ToArgb)
         Assert.Equal(System.Drawing.Color.Teal.ToArgb, MainControlsSet.BackColor_Color.ToArgb)
+        Assert.True(IETicked_Boolean)
         Assert.Equal(MyApp.MainAppPath_String & "\IEStop.htm", Registry.CurrentUser.OpenSubKey(IEKey_String).GetValue(""))
+        Assert.Null(Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & OptionsForm_IEMenuExtStopSpeakCommand_Str))
+        Assert.Equal(ClassInstallSet32_Reg_RightClickMenu_Stop_Str, Registry.ClassesRoot.OpenSubKey("*\shell\GalteZoStop").GetValue(""))
         Assert.Equal(MyApp.MainExeFile_String & " 215C16F7337A4F609D5B36E09D06A915_03", Registry.ClassesRoot.OpenSubKey("*\shell\GalteZoStop\command").GetValue(""))
         SaveOptions(Form, Sub()
                               Options.CheckBoxIERightMenuStopSpeak.Checked = False
@@ -138,6 +147,19 @@ Public Class OptionsTests
                           End Sub)
         Assert.Null(Registry.CurrentUser.OpenSubKey(IEKey_String))
         Assert.Null(Registry.ClassesRoot.OpenSubKey("*\shell\GalteZoStop"))
+        ' A later start leaves the entries as Options set them.
+        GetType(MainForm).GetMethod("MainForm_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, New Object() {Form, EventArgs.Empty})
+        Assert.Null(Registry.CurrentUser.OpenSubKey(IEKey_String))
+        Assert.Null(Registry.ClassesRoot.OpenSubKey("*\shell\GalteZoStop"))
+    End Sub
+
+    <Fact>
+    Public Sub OptionsOpenedAgainListEachKeyOnce()
+        Dim Form As MainForm = MainFormTests.ShownMainForm()
+        SaveOptions(Form, Sub() Options.CheckBoxStop.Checked = False)
+        SaveOptions(Form, Sub() Options.CheckBoxStop.Checked = False)
+        Assert.Equal(6, Options.ComboBoxStopModifiers.Items.Count)
+        Assert.Equal(48, Options.ComboBoxStopKey.Items.Count)
     End Sub
 
     <Fact>

@@ -58,7 +58,8 @@ Public Class ClassInstallSet32
     End Sub
 
     ''' <summary>
-    ''' Writes install info to HKLM, which normally needs administrator rights. Errors are ignored.
+    ''' Writes install info to HKLM, which normally needs administrator rights, and the IE toolbar,
+    ''' IE menu and Explorer entries, when the install key is created. Errors are ignored.
     ''' </summary>
     Public Sub AppInfo_RegWrite()
 
@@ -100,6 +101,10 @@ Public Class ClassInstallSet32
             RegK.SetValue("WebSite", MyApp.AppSiteUrl_String, RegistryValueKind.String)
             RegK.SetValue("TextFileToSpeak", "C:\galtezo.tmp", RegistryValueKind.String)
 
+            ' The IE and Explorer entries too: later starts leave them as Options set them.
+            IEToolBar_RegWrite()
+            IERightClick_RegWrite()
+            TxtFileRightClick_RegWrite()
         End If
 
         ' Closes whichever key was used, either the read-only key that was found or the newly

@@ -355,9 +355,6 @@ Partial Public Class MainForm
 
         CInstallSet32 = New ClassInstallSet32
         CInstallSet32.AppInfo_RegWrite()
-        CInstallSet32.IEToolBar_RegWrite()
-        CInstallSet32.IERightClick_RegWrite()
-        CInstallSet32.TxtFileRightClick_RegWrite()
 
         AppNotifyIcon.Text = AppLatinName_Str
         AppNotifyIcon.Visible = True

@@ -81,7 +81,7 @@ Public Class OptionsForm
 
         Dim regkey As RegistryKey
         ' Only the key's presence is read; its value is not checked.
-        regkey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & OptionsForm_IEMenuExtStopSpeakCommand_Str)
+        regkey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & ClassInstallSet32_Reg_RightClickMenu_Stop_Str)
         If regkey Is Nothing Then
             CheckBoxIERightMenuStopSpeak.Checked = False
         Else
@@ -140,13 +140,13 @@ Public Class OptionsForm
             Dim regkey As RegistryKey
             ' IE shows the key name under MenuExt as the menu entry text. The key's default value
             ' is the page IE opens when that entry is picked.
-            regkey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & OptionsForm_IEMenuExtStopSpeakCommand_Str)
+            regkey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & ClassInstallSet32_Reg_RightClickMenu_Stop_Str)
             regkey.SetValue("", MyApp.MainAppPath_String & "\" & "IEStop.htm")
             regkey.Close()
         Else
             ' This throws when the key does not exist. That is absorbed by On Error Resume Next
             ' above.
-            Registry.CurrentUser.DeleteSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & OptionsForm_IEMenuExtStopSpeakCommand_Str)
+            Registry.CurrentUser.DeleteSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & ClassInstallSet32_Reg_RightClickMenu_Stop_Str)
         End If
 
         If CheckBoxExploreRightMenuStopSpeak.Checked = True Then
@@ -155,7 +155,7 @@ Public Class OptionsForm
             ' subkey's default value is the command line that is run. Both keys are needed for the
             ' entry to work. The key under * applies to every file type.
             regkey = Registry.ClassesRoot.CreateSubKey("*\shell\GalteZoStop")
-            regkey.SetValue("", OptionsForm_ExploreRightMenuStopSpeakCommand_Str)
+            regkey.SetValue("", ClassInstallSet32_Reg_RightClickMenu_Stop_Str)
             regkey.Close()
 
             regkey = Registry.ClassesRoot.CreateSubKey("*\shell\GalteZoStop\command")
@@ -329,10 +329,11 @@ Public Class OptionsForm
     End Sub
 
     ''' <summary>
-    ''' Load is the only caller shown. Calling this a second time on the same form would add every
-    ''' item twice.
+    ''' Load calls this at each opening of the same (default) form, so the lists start empty.
     ''' </summary>
     Private Sub ComboBoxsAddItems()
+        ComboBoxStopModifiers.Items.Clear()
+        ComboBoxStopKey.Items.Clear()
         ComboBoxStopModifiers.Items.Add("Shift")
         ComboBoxStopModifiers.Items.Add("Ctrl")
         ComboBoxStopModifiers.Items.Add("Alt")
