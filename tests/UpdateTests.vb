@@ -13,6 +13,15 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Public Sub TheShownLinkIsInFrontOfTheLogo()
+        Dim Form As MainForm = MainFormTests.ShownMainForm()
+        Form.LinkLabelNewVersion.Visible = True
+        Dim Middle_Point As New System.Drawing.Point(Form.LinkLabelNewVersion.Left + Form.LinkLabelNewVersion.Width \ 2, Form.LinkLabelNewVersion.Top + Form.LinkLabelNewVersion.Height \ 2)
+        Assert.Same(Form.LinkLabelNewVersion, Form.GroupBoxButton.GetChildAtPoint(Middle_Point, GetChildAtPointSkip.Invisible))
+        Form.LinkLabelNewVersion.Visible = False
+    End Sub
+
+    <Fact>
     Public Sub AdsAreNotShownWhilePausedOrDisabled()
         Dim Form As MainForm = MainFormTests.ShownMainForm()
         Form.WebBrowserAds.Visible = True

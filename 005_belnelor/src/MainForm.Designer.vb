@@ -181,9 +181,9 @@ Partial Class MainForm
         Me.GroupBoxButton.Controls.Add(Me.LabelVolume)
         Me.GroupBoxButton.Controls.Add(Me.LabelRate)
         Me.GroupBoxButton.Controls.Add(Me.LabelElapsedTime)
+        Me.GroupBoxButton.Controls.Add(Me.LinkLabelNewVersion)
         Me.GroupBoxButton.Controls.Add(Me.PictureBoxLogo)
         Me.GroupBoxButton.Controls.Add(Me.ButtonStopalarmClock)
-        Me.GroupBoxButton.Controls.Add(Me.LinkLabelNewVersion)
         Me.GroupBoxButton.Cursor = System.Windows.Forms.Cursors.Default
         Me.GroupBoxButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
         Me.GroupBoxButton.ForeColor = System.Drawing.Color.Black
