@@ -69,6 +69,26 @@ Public Class SlideTests
     End Sub
 
     <Fact>
+    Public Sub DoubleClickBackFromTheFullWindowShowsTheButtons()
+        belnelor.Form1_TTS_Set.ver_UInt16 = 0
+        Dim f As New belnelor.SlideReadAloud
+        f.Show()
+        Dim Client_Size As System.Drawing.Size = f.ClientSize
+        Dim Label_Size As System.Drawing.Size = f.LabelWord.ClientSize
+        f.TextBoxFileName.Text = WordFile("a")
+        f.CheckBoxFullWindow.Checked = True
+        f.ButtonBegin.PerformClick()
+        MainFormTests.Pump(Function() False, 1)
+        GetType(belnelor.SlideReadAloud).GetMethod("LabelWord_DoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {f.LabelWord, EventArgs.Empty})
+        MainFormTests.Pump(Function() False, 1)
+        ' The label's own window on screen (not only its Bounds) has its old size again.
+        Dim Geometry_Process As Process = Process.Start(New ProcessStartInfo("xdotool", "getwindowgeometry " & f.LabelWord.Handle.ToInt64()) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Assert.Contains("Geometry: " & Label_Size.Width & "x" & Label_Size.Height, Geometry_Process.StandardOutput.ReadToEnd())
+        Assert.Equal(Client_Size, f.ClientSize)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub RandomVisitsEveryLineOncePerRound()
         belnelor.Form1_TTS_Set.ver_UInt16 = 0
         Dim Lines_String() As String = {"l1", "l2", "l3", "l4", "l5", "l6", "l7"}

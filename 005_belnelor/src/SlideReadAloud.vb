@@ -21,9 +21,11 @@ Public Class SlideReadAloud
     Private Position_Integer As Integer
     Private isPaused_Boolean As Boolean
     ''' <summary>
-    ''' LabelWord's place in the window, taken at Load and given back when the full window ends.
+    ''' LabelWord's place in the window and the window's client size, taken at Load and given back
+    ''' when the full window ends.
     ''' </summary>
     Private LabelWordBounds_Rectangle As Rectangle
+    Private ClientSize_Size As Size
 
     ''' <summary>
     ''' Reads the non-blank lines of the file into Words_String. Returns "" when there are words,
@@ -203,9 +205,14 @@ Public Class SlideReadAloud
     End Sub
     Private Sub ScreenNormal()
         LabelWord.Dock = DockStyle.None
+        ' Under Mono the undocked label already says its old bounds while its window keeps the full
+        ' size; a change of bounds first makes the window take the old place and size again.
+        LabelWord.Bounds = Rectangle.Empty
         LabelWord.Bounds = LabelWordBounds_Rectangle
         Me.WindowState = FormWindowState.Normal
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        ' Mono keeps the borderless size, so the frame would take its room from the buttons.
+        Me.ClientSize = ClientSize_Size
         ToolTip1.SetToolTip(LabelWord, z(Doubleclick_to_restore_the_full_window_Integer))
     End Sub
     Private Sub LabelWord_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelWord.DoubleClick
@@ -323,6 +330,7 @@ ErrHandler:
     Private Sub SlideReadAloud_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Language()
         LabelWordBounds_Rectangle = LabelWord.Bounds
+        ClientSize_Size = Me.ClientSize
         ReadSlideSpeak()
     End Sub
 
