@@ -44,6 +44,25 @@ Public Class TrayMenuTests
         Assert.False(Directory.Exists(MachineKeys_String))
     End Sub
     <Fact>
+    Public Sub GaltezoTmpFileIsReadAloudAndDeleted()
+        Dim Home_String As String = Path.Combine(Path.GetTempPath(), "home" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Home_String)
+        Dim File_String As String = Path.Combine(Home_String, "notegaltezo.tmp")
+        File.WriteAllText(File_String, "Words from a page.")
+        Dim Program_ProcessStartInfo As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "belnelor.exe") & """ " & File_String)
+        Program_ProcessStartInfo.UseShellExecute = False
+        For Each Name_String As String In {"HOME", "TMPDIR", "BELNELOR_SOUND_DIR"}
+            Program_ProcessStartInfo.EnvironmentVariables(Name_String) = Home_String
+        Next
+        Program_ProcessStartInfo.EnvironmentVariables("MONO_REGISTRY_PATH") = Path.Combine(Home_String, "machine")
+        Dim Program_Process As Process = Process.Start(Program_ProcessStartInfo)
+        MainFormTests.Pump(Function() Directory.GetFiles(Home_String, "*.wav").Length > 0, 60)
+        Program_Process.Kill()
+        Assert.NotEmpty(Directory.GetFiles(Home_String, "*.wav"))
+        Assert.False(File.Exists(File_String))
+    End Sub
+
+    <Fact>
     Public Sub CodeOneShowsOnlyTheVoicePopupAndKeepsTheChoice()
         Dim Home_String As String = Path.Combine(Path.GetTempPath(), "home" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Home_String)

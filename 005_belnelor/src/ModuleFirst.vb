@@ -148,9 +148,9 @@ Module ModuleFirst
 
             isEndWithTmp = False
 
-            ' 13 is the length of "galtezo.tmp". Only files with that ending are deleted after
+            ' 11 is the length of "galtezo.tmp". Only files with that ending are deleted after
             ' being read.
-            If Right(Command_String, 13) = "galtezo.tmp" Then
+            If Right(Command_String, 11) = "galtezo.tmp" Then
                 isEndWithTmp = True
             End If
 
