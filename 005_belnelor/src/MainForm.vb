@@ -355,9 +355,6 @@ Partial Public Class MainForm
 
         CInstallSet32 = New ClassInstallSet32
         CInstallSet32.AppInfo_RegWrite()
-        CInstallSet32.IEToolBar_RegWrite()
-        CInstallSet32.IERightClick_RegWrite()
-        CInstallSet32.TxtFileRightClick_RegWrite()
 
         AppNotifyIcon.Text = AppLatinName_Str
         AppNotifyIcon.Visible = True
@@ -1213,6 +1210,8 @@ L0:
         ComboBoxSelectVoice.Items.Add(Add_Voice_Str)
         ComboBoxSelectVoice.Items.Add(LanguageUnKnowName_Str)
         ComboBoxSelectVoice.SelectedIndex = 0
+        ' The list opens wide enough for its widest item, beside the narrow arrow.
+        ComboBoxSelectVoice.DropDownWidth = ComboBoxSelectVoice.Items.Cast(Of String).Max(Function(Item_String) TextRenderer.MeasureText(Item_String, ComboBoxSelectVoice.Font).Width) + SystemInformation.VerticalScrollBarWidth
     End Sub
 
     ''' <summary>
@@ -1243,6 +1242,8 @@ L0:
                 ChangeVoice_TTS_Set.ver_UInt16 = 51
                 ChangeVoice_TTS_Set.id_UInt16 = Index_Integer
                 ChangeVoice_TTS_Set.name_String = Token.GetDescription()
+                ChangeVoice_TTS_Set.rate_Integer = (0 + 10) * 5
+                ChangeVoice_TTS_Set.volume_Integer = SpVoiceV5.Volume
                 SetLabelTTSName()
                 Exit Sub
             End If
