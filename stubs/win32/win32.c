@@ -160,9 +160,11 @@ static void post(intptr_t hwnd, long msg, long wParam, long lParam)
     XFlush(xd);
 }
 
-/* Grabbed key presses post WM_HOTKEY, a new owner of CLIPBOARD posts WM_DRAWCLIPBOARD. */
+/* Grabbed key presses post WM_HOTKEY, a new owner of CLIPBOARD posts WM_DRAWCLIPBOARD: once a
+   copy, as Mono takes the selection again for each format of one copy, at the same time stamp. */
 static void *x_thread(void *arg)
 {
+    Time copied = 0;
     for (;;) {
         struct pollfd p[2] = {{ConnectionNumber(xd), POLLIN, 0}, {x_wake[0], POLLIN, 0}};
         char buf[64];
@@ -177,7 +179,9 @@ static void *x_thread(void *arg)
                     if (hotkeys[i].code == e.xkey.keycode && hotkeys[i].state == (e.xkey.state & (ShiftMask | ControlMask | Mod1Mask)))
                         post(hotkeys[i].hwnd, WM_HOTKEY, hotkeys[i].id, hotkeys[i].vkey << 16 | hotkeys[i].mods);
             } else if (e.type == x_fixes_event + XFixesSelectionNotify && clipboard_viewer &&
-                       ((XFixesSelectionNotifyEvent *)&e)->owner != None) {
+                       ((XFixesSelectionNotifyEvent *)&e)->owner != None &&
+                       ((XFixesSelectionNotifyEvent *)&e)->selection_timestamp != copied) {
+                copied = ((XFixesSelectionNotifyEvent *)&e)->selection_timestamp;
                 post(clipboard_viewer, WM_DRAWCLIPBOARD, 0, 0);
             }
         }
