@@ -147,8 +147,8 @@ Public Class OptionsTests
                           End Sub)
         Assert.Null(Registry.CurrentUser.OpenSubKey(IEKey_String))
         Assert.Null(Registry.ClassesRoot.OpenSubKey("*\shell\GalteZoStop"))
-        ' A later start leaves the entries as Options set them.
-        GetType(MainForm).GetMethod("MainForm_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, New Object() {Form, EventArgs.Empty})
+        ' A later start (its install call) leaves the entries as Options set them.
+        CInstallSet32.AppInfo_RegWrite()
         Assert.Null(Registry.CurrentUser.OpenSubKey(IEKey_String))
         Assert.Null(Registry.ClassesRoot.OpenSubKey("*\shell\GalteZoStop"))
     End Sub
