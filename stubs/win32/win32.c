@@ -3,7 +3,6 @@
 #include <dirent.h>
 #include <errno.h>
 #include <fcntl.h>
-#include <poll.h>
 #include <pthread.h>
 #include <signal.h>
 #include <spawn.h>
@@ -128,7 +127,7 @@ int ExitWindowsEx(int flg, int rea)
 /* One X connection of our own, served by x_thread; x_mu guards it and the tables below. */
 static Display *xd;
 static pthread_mutex_t x_mu = PTHREAD_MUTEX_INITIALIZER;
-static int x_wake[2], x_fixes_event, x_error;
+static int x_fixes_event, x_error;
 static Atom x_post;
 static XErrorHandler x_prev_handler;
 static struct { int hwnd, id, vkey, mods; KeyCode code; unsigned state; } hotkeys[64];
@@ -166,24 +165,18 @@ static void *x_thread(void *arg)
 {
     Time copied = 0;
     for (;;) {
-        struct pollfd p[2] = {{ConnectionNumber(xd), POLLIN, 0}, {x_wake[0], POLLIN, 0}};
-        char buf[64];
-        poll(p, 2, -1);
-        if (p[1].revents && read(x_wake[0], buf, sizeof buf) < 0) {}
+        XEvent e;
+        XNextEvent(xd, &e); /* Xlib (1.8) is thread-safe: the other threads' requests go on meanwhile */
         pthread_mutex_lock(&x_mu);
-        while (XPending(xd)) {
-            XEvent e;
-            XNextEvent(xd, &e);
-            if (e.type == KeyPress) {
-                for (int i = 0; i < nhotkeys; i++)
-                    if (hotkeys[i].code == e.xkey.keycode && hotkeys[i].state == (e.xkey.state & (ShiftMask | ControlMask | Mod1Mask)))
-                        post(hotkeys[i].hwnd, WM_HOTKEY, hotkeys[i].id, hotkeys[i].vkey << 16 | hotkeys[i].mods);
-            } else if (e.type == x_fixes_event + XFixesSelectionNotify && clipboard_viewer &&
-                       ((XFixesSelectionNotifyEvent *)&e)->owner != None &&
-                       ((XFixesSelectionNotifyEvent *)&e)->selection_timestamp != copied) {
-                copied = ((XFixesSelectionNotifyEvent *)&e)->selection_timestamp;
-                post(clipboard_viewer, WM_DRAWCLIPBOARD, 0, 0);
-            }
+        if (e.type == KeyPress) {
+            for (int i = 0; i < nhotkeys; i++)
+                if (hotkeys[i].code == e.xkey.keycode && hotkeys[i].state == (e.xkey.state & (ShiftMask | ControlMask | Mod1Mask)))
+                    post(hotkeys[i].hwnd, WM_HOTKEY, hotkeys[i].id, hotkeys[i].vkey << 16 | hotkeys[i].mods);
+        } else if (e.type == x_fixes_event + XFixesSelectionNotify && clipboard_viewer &&
+                   ((XFixesSelectionNotifyEvent *)&e)->owner != None &&
+                   ((XFixesSelectionNotifyEvent *)&e)->selection_timestamp != copied) {
+            copied = ((XFixesSelectionNotifyEvent *)&e)->selection_timestamp;
+            post(clipboard_viewer, WM_DRAWCLIPBOARD, 0, 0);
         }
         pthread_mutex_unlock(&x_mu);
     }
@@ -198,7 +191,7 @@ static int x_lock(void)
     pthread_mutex_lock(&x_mu);
     if (xd) return 1;
     if (!(xd = XOpenDisplay(NULL))) return 0;
-    if (!XFixesQueryExtension(xd, &x_fixes_event, &err) || pipe(x_wake)) { XCloseDisplay(xd); xd = NULL; return 0; }
+    if (!XFixesQueryExtension(xd, &x_fixes_event, &err)) { XCloseDisplay(xd); xd = NULL; return 0; }
     x_post = XInternAtom(xd, "_SWF_PostMessageAtom", False);
     XFixesSelectSelectionInput(xd, DefaultRootWindow(xd), XInternAtom(xd, "CLIPBOARD", False), XFixesSetSelectionOwnerNotifyMask);
     x_prev_handler = XSetErrorHandler(x_error_handler);
@@ -207,10 +200,9 @@ static int x_lock(void)
     return 1;
 }
 
-/* Wakes the thread for events our requests read in, and gives x_mu back. */
 static void x_unlock(void)
 {
-    if (xd && write(x_wake[1], "", 1) < 0) {}
+    if (xd) XFlush(xd);
     pthread_mutex_unlock(&x_mu);
 }
 
