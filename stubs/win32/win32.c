@@ -200,6 +200,7 @@ static int x_lock(void)
     return 1;
 }
 
+/* Sends the caller's requests to the X server and gives x_mu back. */
 static void x_unlock(void)
 {
     if (xd) XFlush(xd);
