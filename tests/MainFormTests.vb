@@ -128,6 +128,34 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub StopAfterAChangeOfVoiceKindStopsTheVoiceThatReads()
+        Dim Form As MainForm = ShownMainForm()
+        Dim Voice51_TTS_Set As New TTS_Set With {.ver_UInt16 = 51, .id_UInt16 = 1, .name_String = "eSpeak-AF", .rate_Integer = 50, .volume_Integer = 100}
+        ChangeVoice_TTS_Set = Voice51_TTS_Set
+        Form.SetLabelTTSName()
+        Dim Text_String As String = "Hello there. Good day to you."
+        Dim Full_Long As Long = New FileInfo(ReadAloud(Text_String, 1, False).Single()).Length
+        ' Reading on, then paused: a 4.0 voice is chosen before Stop, then the 5.1 voice again.
+        For Each Pause_Boolean As Boolean In New Boolean() {False, True}
+            Dim Folder_String As String = NewSoundFolder()
+            Form.TextBox1.Text = "This is a rather long sentence that takes a few seconds to read aloud for the test, and then some more."
+            Form.ButtonSpeak.PerformClick()
+            Pump(Function() Directory.GetFiles(Folder_String, "*.wav").Length > 0)
+            If Pause_Boolean Then Form.ButtonSpeak.PerformClick()
+            ChangeVoice_TTS_Set = New TTS_Set With {.ver_UInt16 = 40, .id_UInt16 = 1, .name_String = "eSpeak-AF", .rate_Integer = 175, .volume_Integer = 65535}
+            Form.SetLabelTTSName()
+            Form.ButtonStop.PerformClick()
+            Pump(Function() False, 1)
+            Dim Stopped_Long As Long = New FileInfo(Directory.GetFiles(Folder_String, "*.wav").Single()).Length
+            Pump(Function() False, 1)
+            Assert.Equal(Stopped_Long, New FileInfo(Directory.GetFiles(Folder_String, "*.wav").Single()).Length)
+            ChangeVoice_TTS_Set = Voice51_TTS_Set
+            Form.SetLabelTTSName()
+            Assert.Equal(Full_Long, New FileInfo(ReadAloud(Text_String, 1, False).Single()).Length)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ParagraphsAfterACutTTS40ReadingEndAfterTheLastParagraph()
         Dim Form As MainForm = ShownMainForm()
         Form1_TTS_Set.ver_UInt16 = 40

@@ -154,6 +154,25 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub DefaultColourTickFollowsTheColoursOfTheLastStart()
+        Dim Form As MainForm = MainFormTests.ShownMainForm()
+        Dim Ticked_Boolean As Boolean
+        For Each Default_Boolean As Boolean In New Boolean() {True, False}
+            SaveOptions(Form, Sub()
+                                  Options.CheckBoxDefaultColor.Checked = Default_Boolean
+                                  Options.LabelBackColorTest.BackColor = System.Drawing.Color.Teal
+                              End Sub)
+            ' Saved as at Exit and read back as at the next start.
+            For Each Name_String As String In New String() {"SaveMainControlsSet", "LoadMainControlsSet"}
+                GetType(MainForm).GetMethod(Name_String, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form, Nothing)
+            Next
+            SaveOptions(Form, Sub() Ticked_Boolean = Options.CheckBoxDefaultColor.Checked)
+            Assert.Equal(Default_Boolean, Ticked_Boolean)
+        Next
+        Assert.Equal(System.Drawing.Color.Teal.ToArgb, Form.BackColor.ToArgb)
+    End Sub
+
+    <Fact>
     Public Sub OptionsOpenedAgainListEachKeyOnce()
         Dim Form As MainForm = MainFormTests.ShownMainForm()
         SaveOptions(Form, Sub() Options.CheckBoxStop.Checked = False)

@@ -411,6 +411,10 @@ Partial Public Class MainForm
                 .BackColor_Color = Color.FromArgb(RegK.GetValue("BackColor_Color", .BackColor_Color.ToArgb))
                 .MiddleTextColor_Color = Color.FromArgb(RegK.GetValue("MiddleTextColor_Color", .MiddleTextColor_Color.ToArgb))
                 .BottomTextColor_Color = Color.FromArgb(RegK.GetValue("BottomTextColor_Color", .BottomTextColor_Color.ToArgb))
+                ' The default colours by name, as Options compares them.
+                If .ForeColor_Color.ToArgb = Color.White.ToArgb Then .ForeColor_Color = Color.White
+                If .TextBackColor_Color.ToArgb = Color.Black.ToArgb Then .TextBackColor_Color = Color.Black
+                If .BackColor_Color.ToArgb = Color.Silver.ToArgb Then .BackColor_Color = Color.Silver
                 .SpeakTimes_UInt16 = RegK.GetValue("SpeakTimes_UInt16", .SpeakTimes_UInt16)
                 .Watchclipboard_Boolean = RegK.GetValue("Watchclipboard_Boolean", 0) <> 0
                 .ShutDown_Boolean = RegK.GetValue("ShutDown_Boolean", 0) <> 0
@@ -963,14 +967,13 @@ Partial Public Class MainForm
         Dim WasReading_Boolean As Boolean = StopOrPauseFromWhere_UInt16 <> 0
         ResetSpeakState()
         If Not WasReading_Boolean Then Exit Sub
-        ' A paused voice is resumed once emptied, so that the next reading is heard.
-        If Form1_TTS_Set.ver_UInt16 = 40 Then
-            DirectSSv40_01.AudioReset()
-            DirectSSv40_01.AudioResume()
-        Else
-            SpeakStreamNumber_Integer = SpVoiceV5.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
-            SpVoiceV5.Resume()
-        End If
+        ' The voice may have changed kind during the reading: both are emptied, and a paused
+        ' voice is resumed once emptied, so that the next reading is heard. No stream is awaited.
+        DirectSSv40_01.AudioReset()
+        DirectSSv40_01.AudioResume()
+        SpVoiceV5.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+        SpVoiceV5.Resume()
+        SpeakStreamNumber_Integer = 0
     End Sub
 
     ''' <summary>
