@@ -194,6 +194,7 @@ static int x_lock(void)
     if (!XFixesQueryExtension(xd, &x_fixes_event, &err)) { XCloseDisplay(xd); xd = NULL; return 0; }
     x_post = XInternAtom(xd, "_SWF_PostMessageAtom", False);
     XFixesSelectSelectionInput(xd, DefaultRootWindow(xd), XInternAtom(xd, "CLIPBOARD", False), XFixesSetSelectionOwnerNotifyMask);
+    XSync(xd, False); /* in force before the caller goes on, so that its next copy is seen */
     x_prev_handler = XSetErrorHandler(x_error_handler);
     pthread_create(&t, NULL, x_thread, NULL);
     pthread_detach(t);
