@@ -18,8 +18,8 @@ namespace DialogClass
         /// </summary>
         private struct NMHDR
         {
-            public int HwndFrom;
-            public int IdFrom;
+            public IntPtr HwndFrom;
+            public IntPtr IdFrom;
             public int Code;
         }
 
@@ -150,7 +150,7 @@ namespace DialogClass
         /// the encoding and bit-rate rows on WM_INITDIALOG, reads them back on WM_NOTIFY, and
         /// destroys them on WM_DESTROY.
         /// </summary>
-        private int HookProc(int hdlg, int msg, int wParam, int lParam)
+        private int HookProc(int hdlg, int msg, int wParam, IntPtr lParam)
         {
             switch (msg)
             {
@@ -397,10 +397,10 @@ namespace DialogClass
 
                 case WM_NOTIFY:
                     {
-                        NMHDR nmhdr = (NMHDR)Marshal.PtrToStructure(new IntPtr(lParam), typeof(NMHDR));
-                        // The bit rate is written back only when the user confirms with
-                        // CDN_FILEOK. If no button is checked, Mp3BitRate_UInt16 keeps its earlier
-                        // value.
+                        NMHDR nmhdr = (NMHDR)Marshal.PtrToStructure(lParam, typeof(NMHDR));
+                        // The bit rate and the encoding are written back only when the user
+                        // confirms with CDN_FILEOK. If no button is checked, the field keeps its
+                        // earlier value.
                         if (nmhdr.Code == CDN_FILEOK)
                         {
                             // User has pressed FileOpen or FileSave
@@ -419,31 +419,31 @@ namespace DialogClass
                             {
                                 Mp3BitRate_UInt16 = 128;
                             }
-                        }
 
-                        // get the radio buttons' check status
-                        int selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType1_Handle, BM_GETCHECK, 0, 0);
-                        if (selectionIndex == 1)
-                        {
-                            RadioIndexMp3TextEncodingType_UInt16 = 1;
-                        }
+                            // get the radio buttons' check status
+                            int selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType1_Handle, BM_GETCHECK, 0, 0);
+                            if (selectionIndex == 1)
+                            {
+                                RadioIndexMp3TextEncodingType_UInt16 = 1;
+                            }
 
-                        selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType2_Handle, BM_GETCHECK, 0, 0);
-                        if (selectionIndex == 1)
-                        {
-                            RadioIndexMp3TextEncodingType_UInt16 = 2;
-                        }
+                            selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType2_Handle, BM_GETCHECK, 0, 0);
+                            if (selectionIndex == 1)
+                            {
+                                RadioIndexMp3TextEncodingType_UInt16 = 2;
+                            }
 
-                        selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType3_Handle, BM_GETCHECK, 0, 0);
-                        if (selectionIndex == 1)
-                        {
-                            RadioIndexMp3TextEncodingType_UInt16 = 3;
-                        }
+                            selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType3_Handle, BM_GETCHECK, 0, 0);
+                            if (selectionIndex == 1)
+                            {
+                                RadioIndexMp3TextEncodingType_UInt16 = 3;
+                            }
 
-                        selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType4_Handle, BM_GETCHECK, 0, 0);
-                        if (selectionIndex == 1)
-                        {
-                            RadioIndexMp3TextEncodingType_UInt16 = 4;
+                            selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType4_Handle, BM_GETCHECK, 0, 0);
+                            if (selectionIndex == 1)
+                            {
+                                RadioIndexMp3TextEncodingType_UInt16 = 4;
+                            }
                         }
                     }
                     break;
@@ -661,6 +661,6 @@ namespace DialogClass
 			int hdlg,
 			int msg,
 			int wParam,
-			int lParam);
+			IntPtr lParam);
 	}
 }

@@ -11,7 +11,6 @@
 #include <stdlib.h>
 #include <string.h>
 #include <strings.h>
-#include <sys/mman.h>
 #include <sys/wait.h>
 #include <time.h>
 #include <unistd.h>
@@ -501,7 +500,7 @@ int SendMessage(int hWnd, int Msg, int wParam, intptr_t lParam)
 /* ---------------- comdlg32: GetSaveFileName ---------------- */
 
 /* OPENFILENAME as DialogClass.SaveAs lays it out (int where Windows has handles and LPARAM). */
-typedef int (*HookProc)(int hdlg, int msg, int wParam, int lParam);
+typedef int (*HookProc)(int hdlg, int msg, int wParam, intptr_t lParam);
 typedef struct {
     int32_t lStructSize;
     intptr_t hwndOwner;
@@ -522,9 +521,9 @@ typedef struct {
     int32_t pvReserved, dwReserved, FlagsEx;
 } OpenFileName;
 
-/* The notify header as SaveAs reads it: three ints, Code last. */
+/* The notify header as on Windows: two pointer-sized fields, then the code. */
 typedef struct {
-    struct { int32_t hwndFrom, idFrom, code; } hdr;
+    struct { intptr_t hwndFrom, idFrom; int32_t code; } hdr;
     OpenFileName *lpOFN;
     char *pszFile;
 } OfNotify;
@@ -555,19 +554,13 @@ static void to_slashes(char *s)
 }
 
 /* Shows nothing: the user accepts the proposed name and the chosen file type; the hook sees the
-   dialog's windows and messages as on Windows. The hook takes lParam as an int, so what it is
-   handed lies in the low 2 GB. */
+   dialog's windows and messages as on Windows. */
 int GetSaveFileName(OpenFileName *ofn)
 {
-    static struct { OpenFileName ofn; OfNotify nfy; } *low;
     HookProc hook = (ofn->Flags & OFN_ENABLEHOOK) ? ofn->lpfnHook : NULL;
     OpenFileName *o = ofn;
+    OfNotify nfy;
     dlg_error = 0;
-    if (hook) {
-        if (!low) low = mmap(NULL, sizeof *low, PROT_READ | PROT_WRITE, MAP_PRIVATE | MAP_ANONYMOUS | MAP_32BIT, -1, 0);
-        memcpy(&low->ofn, ofn, ofn->lStructSize);
-        o = &low->ofn;
-    }
 
     /* The Save As window, its hook child dialog and the controls a user works with. */
     int frame = CreateWindowEx(0, "#32770", o->lpstrTitle ? o->lpstrTitle : "Save As",
@@ -597,7 +590,7 @@ int GetSaveFileName(OpenFileName *ofn)
     }
     SendMessage(types, CB_SETCURSEL, o->nFilterIndex > 0 ? o->nFilterIndex - 1 : 0, 0);
 
-    if (hook) hook(hdlg, WM_INITDIALOG, 0, (int)(intptr_t)o);
+    if (hook) hook(hdlg, WM_INITDIALOG, 0, (intptr_t)o);
 
     /* The user presses Save: the name in the box becomes a full path with the type's extension. */
     char path[8192];
@@ -635,12 +628,12 @@ int GetSaveFileName(OpenFileName *ofn)
         o->nFilterIndex = index;
         if (o->lpstrFileTitle && strlen(base) < (size_t)o->nMaxFileTitle) strcpy(o->lpstrFileTitle, base);
         if (hook) {
-            low->nfy.hdr.hwndFrom = frame;
-            low->nfy.hdr.idFrom = 0;
-            low->nfy.hdr.code = CDN_FILEOK;
-            low->nfy.lpOFN = o;
-            low->nfy.pszFile = NULL;
-            hook(hdlg, WM_NOTIFY, 0, (int)(intptr_t)&low->nfy);
+            nfy.hdr.hwndFrom = frame;
+            nfy.hdr.idFrom = 0;
+            nfy.hdr.code = CDN_FILEOK;
+            nfy.lpOFN = o;
+            nfy.pszFile = NULL;
+            hook(hdlg, WM_NOTIFY, 0, (intptr_t)&nfy);
         }
     } else {
         dlg_error = FNERR_BUFFERTOOSMALL;
@@ -648,7 +641,6 @@ int GetSaveFileName(OpenFileName *ofn)
 
     if (hook) hook(hdlg, WM_DESTROY, 0, 0);
     DestroyWindow(frame);
-    if (hook) memcpy(ofn, &low->ofn, ofn->lStructSize);
     return ok;
 }
 
