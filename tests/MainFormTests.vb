@@ -62,6 +62,10 @@ Public Class MainFormTests
         Assert.Null(Form.TextBox1.ContextMenu)
         Assert.NotNull(Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainTTSset"))
         Assert.NotNull(Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & ClassInstallSet32_Reg_RightClickMenu_Speak_Str))
+        ' The entries again where the old menu names were never written; the program's path is quoted.
+        CInstallSet32.IERightClick_RegWrite()
+        CInstallSet32.TxtFileRightClick_RegWrite()
+        Assert.Equal("""" & MyApp.MainExeFile_String & """ %1", Registry.ClassesRoot.OpenSubKey("txtfile\shell\GalteZo\command").GetValue(""))
         ' German has no file here: English is loaded and ticked instead.
         Form.MainForm_MenuStrip1_LanguageUI_German.PerformClick()
         Assert.True(Form.MainForm_MenuStrip1_LanguageUI_English.Checked)
@@ -85,6 +89,10 @@ Public Class MainFormTests
         Dim Key_RegistryKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\GalteZo\MainTTSset")
         Assert.Equal("eSpeak-EN", Key_RegistryKey.GetValue("name_String"))
         Assert.Equal(51, Key_RegistryKey.GetValue("ver_UInt16"))
+        ' As at the next start: the stored rate (0..100) reaches the voice as -10..10.
+        Forms.SelectVoice.LoadTTSset()
+        Assert.Equal(50, ChangeVoice_TTS_Set.rate_Integer)
+        Assert.Equal(0, Forms.SelectVoice.SPVoicev51_00.Rate)
     End Sub
 
     <Fact>

@@ -140,7 +140,7 @@ Public Class OptionsTests
         Assert.Equal(MyApp.MainAppPath_String & "\IEStop.htm", Registry.CurrentUser.OpenSubKey(IEKey_String).GetValue(""))
         Assert.Null(Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\MenuExt\" & OptionsForm_IEMenuExtStopSpeakCommand_Str))
         Assert.Equal(ClassInstallSet32_Reg_RightClickMenu_Stop_Str, Registry.ClassesRoot.OpenSubKey("*\shell\GalteZoStop").GetValue(""))
-        Assert.Equal(MyApp.MainExeFile_String & " 215C16F7337A4F609D5B36E09D06A915_03", Registry.ClassesRoot.OpenSubKey("*\shell\GalteZoStop\command").GetValue(""))
+        Assert.Equal("""" & MyApp.MainExeFile_String & """ 215C16F7337A4F609D5B36E09D06A915_03", Registry.ClassesRoot.OpenSubKey("*\shell\GalteZoStop\command").GetValue(""))
         SaveOptions(Form, Sub()
                               Options.CheckBoxIERightMenuStopSpeak.Checked = False
                               Options.CheckBoxExploreRightMenuStopSpeak.Checked = False

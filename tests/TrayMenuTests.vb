@@ -63,6 +63,22 @@ Public Class TrayMenuTests
     End Sub
 
     <Fact>
+    Public Sub InstallingGuideOfCodeZeroClearsOnlyTheProgramsTmpFolder()
+        MainFormTests.ShownMainForm()
+        Dim Work_String As String = Path.Combine(Path.GetTempPath(), "work" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Path.Combine(Work_String, "tmp"))
+        Directory.CreateDirectory(Path.Combine(Application.StartupPath, "tmp"))
+        Dim Kept_String As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Work_String
+        Dim Guide As New FormInstallingShow
+        Guide.Show()
+        Environment.CurrentDirectory = Kept_String
+        Guide.Dispose()
+        Assert.True(Directory.Exists(Path.Combine(Work_String, "tmp")))
+        Assert.False(Directory.Exists(Path.Combine(Application.StartupPath, "tmp")))
+    End Sub
+
+    <Fact>
     Public Sub CodeOneShowsOnlyTheVoicePopupAndKeepsTheChoice()
         Dim Home_String As String = Path.Combine(Path.GetTempPath(), "home" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Home_String)

@@ -166,9 +166,9 @@ Public Class ClassInstallSet32
 
         ''' ---------------------------------------------------------------
 
-        Registry.CurrentUser.DeleteSubKey("Software\Microsoft\Internet Explorer\MenuExt\Speak by GalteZo")
-        ' Removes entries stored under these fixed menu names.
-        Registry.CurrentUser.DeleteSubKey("Software\Microsoft\Internet Explorer\MenuExt\Stop GalteZo speaking")
+        Registry.CurrentUser.DeleteSubKey("Software\Microsoft\Internet Explorer\MenuExt\Speak by GalteZo", False)
+        ' Removes entries stored under these fixed menu names, where they exist.
+        Registry.CurrentUser.DeleteSubKey("Software\Microsoft\Internet Explorer\MenuExt\Stop GalteZo speaking", False)
 
     End Sub
 
@@ -367,8 +367,9 @@ Public Class ClassInstallSet32
 
 
         RegK = Registry.ClassesRoot.CreateSubKey("txtfile\shell\GalteZo\command")
-        ' Explorer replaces %1 with the path of the clicked file.
-        RegK.SetValue("", MyApp.MainExeFile_String & " %1")
+        ' Explorer replaces %1 with the path of the clicked file. The program's path is quoted, as it
+        ' may hold spaces.
+        RegK.SetValue("", """" & MyApp.MainExeFile_String & """ %1")
         RegK.Close()
 
 
@@ -383,7 +384,7 @@ Public Class ClassInstallSet32
         RegK = Registry.ClassesRoot.CreateSubKey("*\shell\GalteZoStop\command")
         ' No %1 is passed here. This fixed token is the whole argument the main exe receives from
         ' the Stop entry.
-        RegK.SetValue("", MyApp.MainExeFile_String & " 215C16F7337A4F609D5B36E09D06A915_03")
+        RegK.SetValue("", """" & MyApp.MainExeFile_String & """ 215C16F7337A4F609D5B36E09D06A915_03")
         RegK.Close()
 
     End Sub

@@ -4,9 +4,9 @@ Public Class FormInstallingShow
 
     Private Sub FormInstallingShow_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         
-        ' Every close attempt is cancelled, whatever its reason, until ButtonNext2 has been
-        ' confirmed. The title-bar close and Alt+F4 cannot close the form.
-        If Not isCnClose Then e.Cancel = True
+        ' Every close attempt but the system's shutdown or logoff is cancelled until ButtonNext2
+        ' has been confirmed. The title-bar close and Alt+F4 cannot close the form.
+        If Not isCnClose And e.CloseReason <> CloseReason.WindowsShutDown Then e.Cancel = True
 
     End Sub
 
@@ -27,9 +27,9 @@ Public Class FormInstallingShow
         ' quarter of the free height down: Height 600 and picture 516 give Top 21.
         Me.PictureBox1.Top = (Me.Height - Me.PictureBox1.Height) / 4
         Me.ImageID_Integer = 1
-        ' The path is relative to the current directory. Under On Error Resume Next, a missing or
+        ' The tmp folder in the program's own folder. Under On Error Resume Next, a missing or
         ' locked folder is silently skipped.
-        System.IO.Directory.Delete("tmp", True)
+        System.IO.Directory.Delete(Application.StartupPath & "\tmp", True)
     End Sub
 
     Private Sub Language()

@@ -102,6 +102,8 @@ Public Class FormTrayMenu
                     Me.Width = ButtonSpeakFilesList.Right
                 End If
             End If
+            ' Opened to the left, the right edge stays at the pointer with the new width.
+            If OpenMenuMousePosition_UShort = 0 Then Me.Left = System.Windows.Forms.Control.MousePosition.X - Me.Width
         End If
     End Sub
 

@@ -1398,20 +1398,20 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Rings the bell, then says the time sentence. SND_ASYNC_UInt32 is 0, so PlaySound returns
+    ''' Rings the bell, then says the time sentence. Without SND_ASYNC_UInt32, PlaySound returns
     ''' when the bell has played.
     ''' </summary>
     Private Sub RingAndSayTime()
-        If sTime.MusicFile_String <> "" Then PlaySound(sTime.MusicFile_String, IntPtr.Zero, SND_FILENaME_UInt32 Or SND_ASYNC_UInt32)
+        If sTime.MusicFile_String <> "" Then PlaySound(sTime.MusicFile_String, IntPtr.Zero, SND_FILENaME_UInt32)
         SaySentence(SayTimeSentence_String(sTime.SaySentence_String, SayHour_String, sTime.SaySentenceHour_String, SayMinute_String, sTime.SaySentenceMinute_String), False)
     End Sub
 
     ''' <summary>
-    ''' Rings TestBellSoundFile_String and says TestSayTime_String at once (FormSetAlarmClock's
-    ''' Test button).
+    ''' Rings TestBellSoundFile_String, then says TestSayTime_String (FormSetAlarmClock's Test
+    ''' button).
     ''' </summary>
     Public Sub SayTimeTest()
-        If TestBellSoundFile_String <> "" Then PlaySound(TestBellSoundFile_String, IntPtr.Zero, SND_FILENaME_UInt32 Or SND_ASYNC_UInt32)
+        If TestBellSoundFile_String <> "" Then PlaySound(TestBellSoundFile_String, IntPtr.Zero, SND_FILENaME_UInt32)
         SaySentence(TestSayTime_String, True)
     End Sub
 

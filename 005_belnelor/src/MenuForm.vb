@@ -63,7 +63,7 @@ Public Class MenuForm
         ToolTip1.SetToolTip(ButtonSpeakFileList, MenuForm_ButtonSpeakFileListTip_Str)
 
         ButtonOpen.Text = MenuForm_ButtonOpenText_Str
-        ToolTip1.SetToolTip(ButtonOpen, MenuForm_ButtonOpen_PaintX)
+        ToolTip1.SetToolTip(ButtonOpen, MenuForm_ButtonOpenTip_Str)
 
         ButtonHelp.Text = MenuForm_ButtonHelpText_Str
         ToolTip1.SetToolTip(ButtonHelp, MenuForm_ButtonHelpTip_Str)

@@ -305,6 +305,7 @@ L0:
             OS_Bit_UInt16 = 32
         Else
             OS_Bit_UInt16 = 64
+            key.Close()
         End If
         ' Cleared before detection, so a branch that does not set it leaves isOSVista False; the
         ' name strings start empty for the same reason.

@@ -44,6 +44,7 @@ Public Class OptionsForm
             ' Draws the access-key underline by hand as a horizontal line from X to X + 11 at
             ' height Y. Each button uses its own position variables and length.
             e.Graphics.DrawLine(myPen, OptionsForm_ButtonClose_PaintX, OptionsForm_ButtonClose_PaintY, OptionsForm_ButtonClose_PaintX + 11, OptionsForm_ButtonClose_PaintY)
+            myPen.Dispose()
         End If
     End Sub
 
@@ -159,9 +160,9 @@ Public Class OptionsForm
             regkey.Close()
 
             regkey = Registry.ClassesRoot.CreateSubKey("*\shell\GalteZoStop\command")
-            ' The executable path is followed by one fixed argument. The program's start-up code
-            ' must recognise this exact string.
-            regkey.SetValue("", MyApp.MainExeFile_String & " " & "215C16F7337A4F609D5B36E09D06A915_03")
+            ' The executable path, quoted as it may hold spaces, is followed by one fixed argument.
+            ' The program's start-up code must recognise this exact string.
+            regkey.SetValue("", """" & MyApp.MainExeFile_String & """" & " " & "215C16F7337A4F609D5B36E09D06A915_03")
             regkey.Close()
         Else
             ' The command subkey must go before its parent, since DeleteSubKey throws on a key
@@ -178,6 +179,7 @@ Public Class OptionsForm
             Dim myPen As Pen
             myPen = New Pen(Color.Black)
             e.Graphics.DrawLine(myPen, OptionsForm_ButtonSaveOptions_PaintX, OptionsForm_ButtonSaveOptions_PaintY, OptionsForm_ButtonSaveOptions_PaintX + 9, OptionsForm_ButtonSaveOptions_PaintY)
+            myPen.Dispose()
         End If
     End Sub
 
@@ -267,6 +269,7 @@ Public Class OptionsForm
             Dim myPen As Pen
             myPen = New Pen(Color.Black)
             e.Graphics.DrawLine(myPen, OptionsForm_ButtonMainBackColor_PaintX, OptionsForm_ButtonMainBackColor_PaintY, OptionsForm_ButtonMainBackColor_PaintX + 11, OptionsForm_ButtonMainBackColor_PaintY)
+            myPen.Dispose()
         End If
     End Sub
     Private Sub ButtonMiddleTextColor_Paint(ByVal sender As Object _
@@ -275,6 +278,7 @@ Public Class OptionsForm
             Dim myPen As Pen
             myPen = New Pen(Color.Black)
             e.Graphics.DrawLine(myPen, OptionsForm_ButtonMiddleTextColor_PaintX, OptionsForm_ButtonMiddleTextColor_PaintY, OptionsForm_ButtonMiddleTextColor_PaintX + 12, OptionsForm_ButtonMiddleTextColor_PaintY)
+            myPen.Dispose()
         End If
     End Sub
 
@@ -284,6 +288,7 @@ Public Class OptionsForm
             Dim myPen As Pen
             myPen = New Pen(Color.Black)
             e.Graphics.DrawLine(myPen, OptionsForm_ButtonBottomTextColor_PaintX, OptionsForm_ButtonBottomTextColor_PaintY, OptionsForm_ButtonBottomTextColor_PaintX + 9, OptionsForm_ButtonBottomTextColor_PaintY)
+            myPen.Dispose()
         End If
     End Sub
 

@@ -70,12 +70,14 @@ ErrorHandle:
         If (istoDrawaccessKeyUnderline_Boolean) Then
             Dim MyPen As New Pen(Color.Black, 1.0F)
             e.Graphics.DrawLine(MyPen, PlayConvertedFile_ButtonClose_PaintX, PlayConvertedFile_ButtonClose_PaintY, PlayConvertedFile_ButtonClose_PaintX + 11, PlayConvertedFile_ButtonClose_PaintY)
+            MyPen.Dispose()
         End If
     End Sub
     Private Sub ButtonPlay_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonPlay.Paint
         If (istoDrawaccessKeyUnderline_Boolean) Then
             Dim MyPen As New Pen(Color.Black, 1.0F)
             e.Graphics.DrawLine(MyPen, PlayConvertedFile_ButtonPlay_PaintX, PlayConvertedFile_ButtonPlay_PaintY, PlayConvertedFile_ButtonPlay_PaintX + 10, PlayConvertedFile_ButtonPlay_PaintY)
+            MyPen.Dispose()
         End If
     End Sub
 
@@ -99,6 +101,7 @@ ErrorHandle:
         If (istoDrawaccessKeyUnderline_Boolean) Then
             Dim MyPen As New Pen(Color.Black, 1.0F)
             e.Graphics.DrawLine(MyPen, PlayConvertedFile_ButtonOpenFolder_PaintX, PlayConvertedFile_ButtonOpenFolder_PaintY, PlayConvertedFile_ButtonOpenFolder_PaintX + 12, PlayConvertedFile_ButtonOpenFolder_PaintY)
+            MyPen.Dispose()
         End If
 
     End Sub

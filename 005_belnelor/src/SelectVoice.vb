@@ -141,8 +141,8 @@ L0:
                 Case 40
                     DirectSSv40_00.Select(ChangeVoice_TTS_Set.id_UInt16)
                     ChangeVoice_TTS_Set.rate_Integer = DirectSSv40_00.Speed
-                    MinSpeed4_Long = DirectSSv40_00.MaxSpeed
-                    MaxSpeed4_Long = DirectSSv40_00.MinSpeed
+                    MinSpeed4_Long = DirectSSv40_00.MinSpeed
+                    MaxSpeed4_Long = DirectSSv40_00.MaxSpeed
                     ChangeVoice_TTS_Set.volume_Integer = DirectSSv40_00.VolumeLeft
                 Case 51
                     SPVoicev51_00.Voice = SPVoicev51_00.GetVoices.Item(ChangeVoice_TTS_Set.id_UInt16)
@@ -165,8 +165,8 @@ L0:
                     ChangeVoice_TTS_Set.id_UInt16 = 1
                     DirectSSv40_00.Select(ChangeVoice_TTS_Set.id_UInt16)
                     ChangeVoice_TTS_Set.rate_Integer = DirectSSv40_00.Speed
-                    MinSpeed4_Long = DirectSSv40_00.MaxSpeed
-                    MaxSpeed4_Long = DirectSSv40_00.MinSpeed
+                    MinSpeed4_Long = DirectSSv40_00.MinSpeed
+                    MaxSpeed4_Long = DirectSSv40_00.MaxSpeed
                     ChangeVoice_TTS_Set.volume_Integer = DirectSSv40_00.VolumeLeft
                 Case 51
                     ChangeVoice_TTS_Set.id_UInt16 = 0
@@ -329,11 +329,11 @@ L0:
                     Me.ListBox1.SelectedIndex = i
                     SPVoicev51_00.Voice = SPVoicev51_00.GetVoices.Item(ChangeVoice_TTS_Set.id_UInt16)
                     ' Stored rate and volume are accepted only within 0..100. Otherwise the
-                    ' voice's current value is kept.
+                    ' voice's current value is kept. The rate's 0..100 maps onto the voice's -10..10.
                     If ChangeVoice_TTS_Set.rate_Integer < 0 Or ChangeVoice_TTS_Set.rate_Integer > 100 Then
-                        ChangeVoice_TTS_Set.rate_Integer = SPVoicev51_00.Rate
+                        ChangeVoice_TTS_Set.rate_Integer = SPVoicev51_00.Rate * 5 + 50
                     End If
-                    SPVoicev51_00.Rate = ChangeVoice_TTS_Set.rate_Integer
+                    SPVoicev51_00.Rate = ChangeVoice_TTS_Set.rate_Integer \ 5 - 10
                     If ChangeVoice_TTS_Set.volume_Integer < 0 Or ChangeVoice_TTS_Set.volume_Integer > 100 Then
                         ChangeVoice_TTS_Set.volume_Integer = SPVoicev51_00.Volume
                     End If

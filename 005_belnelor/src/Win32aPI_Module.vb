@@ -38,7 +38,7 @@ Module Win32aPI_Module
     Public Const WM_CHANGECBCHAIN As Short = &H30Ds
     Public Const WM_COPYDATA As Short = &H4As
 
-    Public Const SND_ASYNC_UInt32 As UInt32 = &H0
+    Public Const SND_ASYNC_UInt32 As UInt32 = &H1
     Public Const SND_LOOP_UInt32 As UInt32 = &H8
     ''' <summary>
     ''' With this flag pszSound is read as a file path.
