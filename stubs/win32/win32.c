@@ -555,10 +555,9 @@ static void to_slashes(char *s)
 
 /* Shows nothing: the user accepts the proposed name and the chosen file type; the hook sees the
    dialog's windows and messages as on Windows. */
-int GetSaveFileName(OpenFileName *ofn)
+int GetSaveFileName(OpenFileName *o)
 {
-    HookProc hook = (ofn->Flags & OFN_ENABLEHOOK) ? ofn->lpfnHook : NULL;
-    OpenFileName *o = ofn;
+    HookProc hook = (o->Flags & OFN_ENABLEHOOK) ? o->lpfnHook : NULL;
     OfNotify nfy;
     dlg_error = 0;
 
