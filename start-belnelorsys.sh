@@ -1,7 +1,7 @@
 #!/bin/bash
 # Starts the belnelorsys launcher with its arguments.
 here="$(cd "$(dirname "$0")" && pwd)"
-exe="$here/003_belnelorsys/src/bin/Debug/net48/belnelorsys.exe"
+exe="$here/belnelorsys/bin/Debug/net48/belnelorsys.exe"
 [ -f "$exe" ] || dotnet build "$here/belnelor.slnx" -v q >/dev/null || exit 1
 export MONO_IOMAP=all
 if [ -n "$DISPLAY" ]; then exec mono "$exe" "$@"; fi
