@@ -1,6 +1,6 @@
 Imports belnelor
 
-' The alarm clock (job 10): when it sounds, what it says, its stop and its kept settings.
+' The alarm clock: when it sounds, what it says, its stop and its kept settings.
 Public Class AlarmTests
 
     Private Shared Function NewAlarmSet() As Module1.sTimes

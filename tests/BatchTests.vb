@@ -1,6 +1,6 @@
 Imports belnelor
 
-' Batch conversion of text files to sound files (job 6), through the program's own form.
+' Batch conversion of text files to sound files, through the program's own form.
 Public Class BatchTests
 
     ' Every message box shown while Action runs is closed and its text kept.

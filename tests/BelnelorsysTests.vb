@@ -1,4 +1,4 @@
-' The launcher (job 21), run as a user starts it, with the machine registry (Mono's) set up.
+' The launcher, run as a user starts it, with the machine registry (Mono's) set up.
 Public Class BelnelorsysTests
 
     Private Function RunLauncher(ByVal Arguments_String As String) As Process

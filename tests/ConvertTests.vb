@@ -1,4 +1,4 @@
-' Converting text to WAV or MP3 (job 5) and a WAV file to MP3 (job 7).
+' Converting text to WAV or MP3 and a WAV file to MP3.
 Public Class ConvertTests
 
     Private Shared Function NewFolder() As String

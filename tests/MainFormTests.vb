@@ -1,6 +1,6 @@
 Imports belnelor
 
-' The main window's jobs, through the program's own form as the program joins it.
+' The main window, through the program's own form as the program joins it.
 Public Class MainFormTests
 
     Friend Shared Sub Pump(ByVal Done As Func(Of Boolean), Optional ByVal Seconds_Integer As Integer = 30)

@@ -1,6 +1,6 @@
 Imports belnelor
 
-' Module1's rules that the jobs rest on, through the program's own code.
+' Module1's rules that the program rests on, through the program's own code.
 Public Class Module1Tests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports belnelor
 
-' Options, the speak and stop hotkeys and the clipboard watch (jobs 11, 12, 13).
+' Options, the speak and stop hotkeys and the clipboard watch.
 Public Class OptionsTests
 
     ''' <summary>

@@ -1,4 +1,4 @@
-' Job 9: SlideReadAloud shows and speaks the lines of a word-list file one by one.
+' SlideReadAloud shows and speaks the lines of a word-list file one by one.
 Public Class SlideTests
 
     Private Function WordFile(ByVal ParamArray Lines_String() As String) As String

@@ -1,6 +1,6 @@
 Imports belnelor
 
-' Reading aloud a list of text files (job 8), through FormSpeakFilesList and the main window.
+' Reading aloud a list of text files, through FormSpeakFilesList and the main window.
 Public Class SpeakFilesListTests
 
     ' The program's own FormSpeakFilesList (a new one after each Close), the one MainForm's menus show.

@@ -1,6 +1,6 @@
 Imports belnelor
 
-' Open, edit commands, font and back colour, auto start (jobs 4, 16).
+' Open, edit commands, font and back colour, auto start.
 Public Class TextBoxTests
 
     Private Shared Sub CallMainForm(ByVal Name_String As String)

@@ -1,6 +1,6 @@
 Imports belnelor
 
-' The tray menu and the command-line codes (jobs 17, 19).
+' The tray menu and the command-line codes.
 Public Class TrayMenuTests
 
     <Fact>

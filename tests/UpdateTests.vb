@@ -1,6 +1,6 @@
 Imports belnelor
 
-' The update check and the ads (job 22): the servers are not here, so the page text is given.
+' The update check and the ads: the servers are not here, so the page text is given.
 Public Class UpdateTests
 
     <Fact>
