@@ -13,9 +13,8 @@ Public Class FormTrayMenu
    (ByVal hwnd As IntPtr) As Boolean
 
     ''' <summary>
-    ''' Win32 WM_SYSCOMMAND message and its SC_RESTORE command, sent to this form in Load.
+    ''' Win32 SC_RESTORE command, sent to this form with WM_SYSCOMMAND in Load.
     ''' </summary>
-    Private Const WM_SYSCOMMaND As Integer = &H112
     Private Const SC_RESTORE As Long = &HF120&
 
     ''' <summary>
@@ -67,8 +66,8 @@ Public Class FormTrayMenu
 
         ' Brings the menu to the front first, then restores it through WM_SYSCOMMAND so it is
         ' shown in its normal state.
-        SetForegroundWindow(Me.Handle.ToInt32)
-        SendMessage(Me.Handle, WM_SYSCOMMaND, SC_RESTORE, 0)
+        SetForegroundWindow(Me.Handle)
+        SendMessage(Me.Handle, WM_SYSCOMMAND, SC_RESTORE, 0)
 
         ' While an update is required, only Exit and Close stay usable. Returning here skips the
         ' resize below, so the form keeps its designer width.

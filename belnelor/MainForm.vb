@@ -1402,7 +1402,7 @@ L0:
     ''' when the bell has played.
     ''' </summary>
     Private Sub RingAndSayTime()
-        If sTime.MusicFile_String <> "" Then PlaySound(sTime.MusicFile_String, IntPtr.Zero, SND_FILENaME_UInt32)
+        If sTime.MusicFile_String <> "" Then PlaySound(sTime.MusicFile_String, IntPtr.Zero, SND_FILENAME_UInt32)
         SaySentence(SayTimeSentence_String(sTime.SaySentence_String, SayHour_String, sTime.SaySentenceHour_String, SayMinute_String, sTime.SaySentenceMinute_String), False)
     End Sub
 
@@ -1411,7 +1411,7 @@ L0:
     ''' button).
     ''' </summary>
     Public Sub SayTimeTest()
-        If TestBellSoundFile_String <> "" Then PlaySound(TestBellSoundFile_String, IntPtr.Zero, SND_FILENaME_UInt32)
+        If TestBellSoundFile_String <> "" Then PlaySound(TestBellSoundFile_String, IntPtr.Zero, SND_FILENAME_UInt32)
         SaySentence(TestSayTime_String, True)
     End Sub
 

@@ -6,11 +6,6 @@
 Public Class MenuForm
 
     ''' <summary>
-    ''' WM_SYSCOMMAND message number used with SendMessage in MenuForm_Load.
-    ''' </summary>
-    Private Const WM_SYSCOMMaND As Integer = &H112S
-
-    ''' <summary>
     ''' SC_RESTORE system command sent with WM_SYSCOMMAND to restore the window.
     ''' </summary>
     Private Const SC_RESTORE As Long = &HF120&
@@ -106,8 +101,8 @@ Public Class MenuForm
         ' Making this window the foreground window sends keyboard input, including the access
         ' keys, to the menu. The SC_RESTORE system command then puts it into its normal restored
         ' state.
-        SetForegroundWindow(Me.Handle.ToInt32)
-        Call SendMessage(Me.Handle, WM_SYSCOMMaND, SC_RESTORE, 0)
+        SetForegroundWindow(Me.Handle)
+        Call SendMessage(Me.Handle, WM_SYSCOMMAND, SC_RESTORE, 0)
     End Sub
 
     Private Declare Function SetForegroundWindow Lib "user32.dll" (ByVal hwnd As IntPtr) As Boolean

@@ -91,10 +91,10 @@ Module ModuleFirst
                         End If
                         End
                     Case "215C16F7337A4F609D5B36E09D06A915_02"
-                        SendMessage(hMainApp_Integer, 34757, 102, 0)
+                        SendMessage(hMainApp_Integer, WM_MyMsg, 102, 0)
                         End
                     Case "215C16F7337A4F609D5B36E09D06A915_03"
-                        SendMessage(hMainApp_Integer, 34757, 103, 0)
+                        SendMessage(hMainApp_Integer, WM_MyMsg, 103, 0)
                         End
                     Case "215C16F7337A4F609D5B36E09D06A915_00"
                         ' Unlike the other codes this one has no End, so after the dialog closes
@@ -111,14 +111,14 @@ Module ModuleFirst
                         ' If a Select Voice window is already open, nothing is sent and there is
                         ' no End, so FirstMain returns and startup continues.
                         If FindWindowEx(0, 0, "WindowsForms10.Window.8.app.0.378734a", "Select Voice") = 0 Then
-                            SendMessage(hMainApp_Integer, 34757, 101, 0)
+                            SendMessage(hMainApp_Integer, WM_MyMsg, 101, 0)
                             End
                         End If
                     Case "215C16F7337A4F609D5B36E09D06A915_02"
-                        SendMessage(hMainApp_Integer, 34757, 102, 0)
+                        SendMessage(hMainApp_Integer, WM_MyMsg, 102, 0)
                         End
                     Case "215C16F7337A4F609D5B36E09D06A915_03"
-                        SendMessage(hMainApp_Integer, 34757, 103, 0)
+                        SendMessage(hMainApp_Integer, WM_MyMsg, 103, 0)
                         End
                     Case Else
                         '啥也不干
@@ -131,7 +131,7 @@ Module ModuleFirst
                 ' SendMessage waits until the running copy has handled code 99, so that copy is
                 ' done before this process deletes the registry entries.
                 If hMainApp_Integer <> 0 Then '如果程序在运行，那么发消息，让程序从注册表中删除主程序的运行
-                    SendMessage(hMainApp_Integer, 34757, 99, 0)
+                    SendMessage(hMainApp_Integer, WM_MyMsg, 99, 0)
                 End If
                 ' The install info's key depends on the system's bits, which GetOSVersion sets.
                 GetOSVersion()
@@ -175,9 +175,9 @@ Module ModuleFirst
                 ' text is set.
                 hTextBox1_Integer = FindWindowEx(hMainApp_Integer, 0, "WindowsForms10.EDIT.app.0.378734a", Nothing)
                 SendMessage(hTextBox1_Integer, WM_SETTEXT, 0, Command_String)
-                SendMessage(hMainApp_Integer, 34757, 103, 0)
-                SendMessage(hMainApp_Integer, 34757, 109, 0)
-                SendMessage(hMainApp_Integer, 34757, 100, 0)
+                SendMessage(hMainApp_Integer, WM_MyMsg, 103, 0)
+                SendMessage(hMainApp_Integer, WM_MyMsg, 109, 0)
+                SendMessage(hMainApp_Integer, WM_MyMsg, 100, 0)
                 End
             End If
 

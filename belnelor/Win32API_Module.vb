@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Imports System.Runtime.InteropServices
 
-Module Win32aPI_Module
+Module Win32API_Module
     Declare Function GetSystemDefaultLangID Lib "kernel32" () As Short
     '--------------------------------------------------------------'into the clipboard----------------------
     <DllImport("user32", EntryPoint:="FindWindowEx")> _
@@ -43,7 +43,7 @@ Module Win32aPI_Module
     ''' <summary>
     ''' With this flag pszSound is read as a file path.
     ''' </summary>
-    Public Const SND_FILENaME_UInt32 As UInt32 = &H20000
+    Public Const SND_FILENAME_UInt32 As UInt32 = &H20000
     Public isGot_WM_QUERYENDSESSION As Boolean
     Public Const WM_QUERYENDSESSION As UInt32 = &H11
     Public Const WM_ENDSESSION As UInt32 = &H16
