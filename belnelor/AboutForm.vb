@@ -19,7 +19,7 @@ Http_Error:  MessageBox.Show(Err.Number & "   " & Err.Description, myApp.Msg_Box
     End Sub
 
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim pen As System.Drawing.Pen = New Pen(Color.Black, 1.0F)
             e.Graphics.DrawLine(pen, AboutForm_ButtonCloseHotKeyUnderline_PaintX, AboutForm_ButtonCloseHotKeyUnderline_PaintY, AboutForm_ButtonCloseHotKeyUnderline_PaintX + 9, AboutForm_ButtonCloseHotKeyUnderline_PaintY)
             pen.Dispose()

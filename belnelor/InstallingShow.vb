@@ -129,7 +129,7 @@ Public Class InstallingShow
     Private Sub ButtonNext1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonNext1.Paint
         ' When the flag is set, a 10-pixel line is drawn at the shared Next coordinates to
         ' underline the access key. The Back buttons use their own pair of coordinates.
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim mypen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(mypen, InstallingShow_ButtonNext_PaintX, InstallingShow_ButtonNext_PaintY, InstallingShow_ButtonNext_PaintX + 10, InstallingShow_ButtonNext_PaintY)
         End If
@@ -137,28 +137,28 @@ Public Class InstallingShow
     End Sub
 
     Private Sub ButtonBack3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonBack3.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim mypen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(mypen, InstallingShow_ButtonBack_PaintX, InstallingShow_ButtonBack_PaintY, InstallingShow_ButtonBack_PaintX + 10, InstallingShow_ButtonBack_PaintY)
         End If
     End Sub
 
     Private Sub ButtonNext3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonNext3.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim mypen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(mypen, InstallingShow_ButtonNext_PaintX, InstallingShow_ButtonNext_PaintY, InstallingShow_ButtonNext_PaintX + 10, InstallingShow_ButtonNext_PaintY)
         End If
     End Sub
 
     Private Sub ButtonBack2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonBack2.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim mypen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(mypen, InstallingShow_ButtonBack_PaintX, InstallingShow_ButtonBack_PaintY, InstallingShow_ButtonBack_PaintX + 10, InstallingShow_ButtonBack_PaintY)
         End If
     End Sub
 
     Private Sub ButtonNext2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonNext2.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim mypen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(mypen, InstallingShow_ButtonNext_PaintX, InstallingShow_ButtonNext_PaintY, InstallingShow_ButtonNext_PaintX + 10, InstallingShow_ButtonNext_PaintY)
         End If
@@ -173,14 +173,14 @@ Public Class InstallingShow
     End Sub
 
     Private Sub ButtonBack4_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonBack4.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim mypen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(mypen, InstallingShow_ButtonBack_PaintX, InstallingShow_ButtonBack_PaintY, InstallingShow_ButtonBack_PaintX + 10, InstallingShow_ButtonBack_PaintY)
         End If
     End Sub
 
     Private Sub ButtonNext4_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonNext4.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim mypen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(mypen, InstallingShow_ButtonNext_PaintX, InstallingShow_ButtonNext_PaintY, InstallingShow_ButtonNext_PaintX + 10, InstallingShow_ButtonNext_PaintY)
         End If

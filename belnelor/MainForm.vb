@@ -697,7 +697,7 @@ Partial Public Class MainForm
         If ChangeVoice_TTS_Set.name_String = "" Then Exit Sub
         Form1_TTS_Set = ChangeVoice_TTS_Set
         LabelVoiceName.Text = z(The_current_voice_Integer) & ": " & Form1_TTS_Set.name_String & " (TTS" & Trim(CStr(Form1_TTS_Set.ver_UInt16)).Insert(1, ".") & ")"
-        ChangeVolRateFrom_Uint32 = 1
+        ChangeVolRateFrom_UInt32 = 1
         Select Case Form1_TTS_Set.ver_UInt16
             Case 40
                 DirectSSv40_01.Select(Form1_TTS_Set.id_UInt16)
@@ -714,7 +714,7 @@ Partial Public Class MainForm
         End Select
         NumericUpDownRate.Value = Form1_TTS_Set.rate_Integer
         NumericUpDownVolume.Value = Form1_TTS_Set.volume_Integer
-        ChangeVolRateFrom_Uint32 = 0
+        ChangeVolRateFrom_UInt32 = 0
         SetVolumeRate()
     End Sub
 
@@ -741,7 +741,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub NumericUpDownVolumeRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownVolume.ValueChanged, NumericUpDownRate.ValueChanged
-        If ChangeVolRateFrom_Uint32 = 0 And IsMainFormLoaded_Boolean Then SetVolumeRate()
+        If ChangeVolRateFrom_UInt32 = 0 And IsMainFormLoaded_Boolean Then SetVolumeRate()
     End Sub
 
     Public Sub MainForm_MenuStrip1_SelectVoice_SelectVoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_SelectVoice_SelectVoice.Click, ButtonSelectVoice.Click
@@ -1382,7 +1382,7 @@ L0:
         LastSayTime_String = Format(Now_DateTime, "yyyyMMddHHmm")
         SayHour_String = CStr(Now_DateTime.Hour)
         SayMinute_String = CStr(Now_DateTime.Minute)
-        isToStopalarmClock_Boolean = False
+        isToStopAlarmClock_Boolean = False
         AlarmSayTimesLeft_UInt16 = Times_UInt16
         ' The stop button shows while the alarm sounds; the tray menu's alarm entry follows it.
         ButtonStopalarmClock.Visible = True
@@ -1477,7 +1477,7 @@ L0:
     Private Sub SayTimeEnd()
         If ButtonStopalarmClock.Visible = False Then Exit Sub
         AlarmSayTimesLeft_UInt16 = AlarmSayTimesLeft_UInt16 - 1
-        If AlarmSayTimesLeft_UInt16 > 0 And isToStopalarmClock_Boolean = False Then
+        If AlarmSayTimesLeft_UInt16 > 0 And isToStopAlarmClock_Boolean = False Then
             RingAndSayTime()
             Exit Sub
         End If
@@ -1496,7 +1496,7 @@ L0:
     ''' and MenuForm call it for their "Stop telling time" entry.
     ''' </summary>
     Public Sub ButtonStopalarmClock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonStopalarmClock.Click
-        isToStopalarmClock_Boolean = True
+        isToStopAlarmClock_Boolean = True
         ButtonStopalarmClock.Visible = False
         ' Speaking nothing with purge cuts what SAPI 5.1 is saying; AudioReset does it for 4.0.
         If SpVoiceV5_SayTime IsNot Nothing Then SpVoiceV5_SayTime.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
@@ -1688,7 +1688,7 @@ L0:
 
         isConvertText_Boolean = False
         isToStopConvert = False
-        isConvertingToWaV = True
+        isConvertingToWav = True
         ConvertStartTime_Date = Now
         ProgressBar.Value = 0
         LabelElapsedTime.Text = GetTimeStr(0)
@@ -1703,14 +1703,14 @@ L0:
     ''' </summary>
     Public Sub StopConvert()
         isToStopConvert = True
-        If isConvertingToWaV Then
+        If isConvertingToWav Then
             SPVoicev51_01.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
-            isConvertingToWaV = False
+            isConvertingToWav = False
         End If
     End Sub
 
     Private Sub SPVoicev51_01_EndStream() Handles SPVoicev51_01.EndStream
-        isConvertingToWaV = False
+        isConvertingToWav = False
     End Sub
 
     ''' <summary>
@@ -1719,7 +1719,7 @@ L0:
     Private Sub TimerMonitortWavfileSize_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMonitortWavfileSize.Tick
         LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, ConvertStartTime_Date, Now))
         ' The estimate is 0 where the ratio table has no point for the rate (0).
-        If isConvertingToWaV And EstimateWaveSize_Int64 > 0 Then
+        If isConvertingToWav And EstimateWaveSize_Int64 > 0 Then
             WavingFileSize_Int64 = myGetFileSize(WavFile_String)
             ProgressBarValue_Integer = Math.Min(99, WavingFileSize_Int64 * 100 \ EstimateWaveSize_Int64)
             ProgressBar.Value = ProgressBarValue_Integer
@@ -1730,7 +1730,7 @@ L0:
     ''' Waits for the voice to finish the WAV file; for MP3, then compresses it a part on each tick.
     ''' </summary>
     Private Sub TimerMonitortWavfile_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMonitortWavfile.Tick
-        If isConvertingToWaV Then
+        If isConvertingToWav Then
             Exit Sub
         End If
         If InStr_WaveStream Is Nothing Then
@@ -1765,7 +1765,7 @@ L0:
         If isToStopConvert Then
             IO.File.Delete(MP3File_String)
         ElseIf Mp3Tag_WriteTag_Boolean Then
-            addMp3ID3TagEnd(MP3File_String, Mp3Tag_Title_String, Mp3Tag_Artists_String, Mp3Tag_Year_String)
+            AddMp3ID3TagEnd(MP3File_String, Mp3Tag_Title_String, Mp3Tag_Artists_String, Mp3Tag_Year_String)
         End If
         EndConvert()
     End Sub

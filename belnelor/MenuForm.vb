@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Pop-up menu form placed at the mouse pointer. Each button opens another form or runs a main-form
 ''' handler, then closes the menu. Buttons highlight on hover by taking focus, and when
-''' istoDrawaccessKeyUnderline_Boolean is True each one draws its own access-key underline.
+''' isToDrawAccessKeyUnderline_Boolean is True each one draws its own access-key underline.
 ''' </summary>
 Public Class MenuForm
 
@@ -400,7 +400,7 @@ Public Class MenuForm
     ''' other Paint handlers work the same way with their own coordinates.
     ''' </summary>
     Private Sub ButtonDownLoadTTS_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonDownLoadTTS.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonDownLoadTTS_PaintX, MenuForm_ButtonDownLoadTTS_PaintY, MenuForm_ButtonDownLoadTTS_PaintX + 8, MenuForm_ButtonDownLoadTTS_PaintY)
         End If
@@ -411,7 +411,7 @@ Public Class MenuForm
     ''' as the click handler.
     ''' </summary>
     Private Sub ButtonSayTime_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSayTime.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             If ButtonSayTime.Text = MenuForm_ButtonSayTimeText_Str Then
                 Call e.Graphics.DrawLine(pen, MenuForm_ButtonSayTime_PaintX, MenuForm_ButtonSayTime_PaintY, MenuForm_ButtonSayTime_PaintX + 8, MenuForm_ButtonSayTime_PaintY)
@@ -423,7 +423,7 @@ Public Class MenuForm
     End Sub
 
     Private Sub ButtonSlideRead_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSlideRead.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonSlideRead_PaintX, MenuForm_ButtonSlideRead_PaintY, MenuForm_ButtonSlideRead_PaintX + 8, MenuForm_ButtonSlideRead_PaintY)
         End If
@@ -431,7 +431,7 @@ Public Class MenuForm
     End Sub
 
     Private Sub ButtonWav2Mp3_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonWav2Mp3.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             ' This button uses a 13-pixel line instead of the usual 8. Each button's added length
             ' sets how wide its underline is.
@@ -440,14 +440,14 @@ Public Class MenuForm
 
     End Sub
     Private Sub ButtonTextFiles2SoundFiles_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonTextFiles2SoundFiles.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonTextFiles2SoundFiles_PaintX, MenuForm_ButtonTextFiles2SoundFiles_PaintY, MenuForm_ButtonTextFiles2SoundFiles_PaintX + 8, MenuForm_ButtonTextFiles2SoundFiles_PaintY)
         End If
 
     End Sub
     Private Sub ButtonOpen_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOpen.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonOpen_PaintX, MenuForm_ButtonOpen_PaintY, MenuForm_ButtonOpen_PaintX + 10, MenuForm_ButtonOpen_PaintY)
         End If
@@ -455,7 +455,7 @@ Public Class MenuForm
     End Sub
 
     Private Sub ButtonHelp_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonHelp.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonHelp_PaintX, MenuForm_ButtonHelp_PaintY, MenuForm_ButtonHelp_PaintX + 9, MenuForm_ButtonHelp_PaintY)
         End If
@@ -466,7 +466,7 @@ Public Class MenuForm
     ''' matches none of the three known texts, no underline is drawn.
     ''' </summary>
     Private Sub ButtonSpeak_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSpeak.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Select Case MainForm.ButtonSpeak.Text
                 Case MainForm_ButtonSpeak_GalteZo_Str
@@ -480,21 +480,21 @@ Public Class MenuForm
 
     End Sub
     Private Sub ButtonStop_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonStop.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonStop_PaintX, MenuForm_ButtonStop_PaintY, MenuForm_ButtonStop_PaintX + 7, MenuForm_ButtonStop_PaintY)
         End If
 
     End Sub
     Private Sub ButtonExit_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonExit.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonExit_PaintX, MenuForm_ButtonExit_PaintY, MenuForm_ButtonExit_PaintX + 7, MenuForm_ButtonExit_PaintY)
         End If
 
     End Sub
     Private Sub ButtonClose_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonClose_PaintX, MenuForm_ButtonClose_PaintY, MenuForm_ButtonClose_PaintX + 8, MenuForm_ButtonClose_PaintY)
         End If
@@ -518,7 +518,7 @@ Public Class MenuForm
     End Sub
 
     Private Sub ButtonForum_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonForum.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonForum_PaintX, MenuForm_ButtonForum_PaintY, MenuForm_ButtonForum_PaintX + 11, MenuForm_ButtonForum_PaintY)
 
@@ -554,7 +554,7 @@ Public Class MenuForm
 
 
     Private Sub ButtonOptions_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOptions.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonOptions_PaintX, MenuForm_ButtonOptions_PaintY, MenuForm_ButtonOptions_PaintX + 7, MenuForm_ButtonOptions_PaintY)
         End If
@@ -608,7 +608,7 @@ Public Class MenuForm
     End Sub
 
     Private Sub ButtonAbout_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonAbout.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonAbout_PaintX, MenuForm_ButtonAbout_PaintY, MenuForm_ButtonAbout_PaintX + 10, MenuForm_ButtonAbout_PaintY)
         End If
@@ -640,7 +640,7 @@ Public Class MenuForm
     End Sub
 
     Private Sub ButtonSpeakFileList_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSpeakFileList.Paint
-        If istoDrawaccessKeyUnderline_Boolean = True Then
+        If isToDrawAccessKeyUnderline_Boolean = True Then
             Dim pen As New Pen(Color.Black, 1)
             Call e.Graphics.DrawLine(pen, MenuForm_ButtonSpeakFileList_PaintX, MenuForm_ButtonSpeakFileList_PaintY, MenuForm_ButtonSpeakFileList_PaintX + 8, MenuForm_ButtonSpeakFileList_PaintY)
         End If

@@ -90,7 +90,7 @@ Module Module1
 
     Public IsMainFormLoaded_Boolean As Boolean
     Public BatchText2SoundOpened_Boolean As Boolean
-    Public ChangeVolRateFrom_Uint32 As UInt32
+    Public ChangeVolRateFrom_UInt32 As UInt32
 
     Public CInstallSet32 As ClassInstallSet32
     Public AlarmBegin_DateTime As Date
@@ -188,11 +188,11 @@ Module Module1
 
     Public ConvertStartTime_Date As DateTime
     Public isToStopConvert As Boolean
-    Public isConvertingToWaV As Boolean
+    Public isConvertingToWav As Boolean
 
 
     Public sTime As sTimes
-    Public isToStopalarmClock_Boolean As Boolean
+    Public isToStopAlarmClock_Boolean As Boolean
 
     Public MainControlsSet As setMainForms
     Public Form1Set As setForm1
@@ -230,7 +230,6 @@ L0:
     Function GetPathFromFullPath(ByVal tmpStr_S As String) As String
 
         Dim i As Integer
-        Dim Path As String
         ' The scan stops at index 1, so a backslash at index 0 is never found. With no backslash,
         ' the loop leaves i at 0 and the result is "". An empty string leaves i at -1, and
         ' Substring throws.
@@ -239,8 +238,7 @@ L0:
                 Exit For
             End If
         Next i
-        Path = tmpStr_S.Substring(0, i)
-        GetPathFromFullPath = Path
+        GetPathFromFullPath = tmpStr_S.Substring(0, i)
     End Function
 
 
@@ -248,7 +246,7 @@ L0:
     ''' Maps the full-width digits ０–９ to ASCII 0–9, so "１２３" becomes "123". Every other character,
     ''' including full-width letters and punctuation, is left as it is.
     ''' </summary>
-    Function ReplaceChinexeDoubleByteNumeric(ByVal tmp_S As String) As String
+    Function ReplaceChineseDoubleByteNumeric(ByVal tmp_S As String) As String
         tmp_S = Replace(tmp_S, "１", "1")
         tmp_S = Replace(tmp_S, "２", "2")
         tmp_S = Replace(tmp_S, "３", "3")
@@ -259,7 +257,7 @@ L0:
         tmp_S = Replace(tmp_S, "８", "8")
         tmp_S = Replace(tmp_S, "９", "9")
         tmp_S = Replace(tmp_S, "０", "0")
-        ReplaceChinexeDoubleByteNumeric = tmp_S
+        ReplaceChineseDoubleByteNumeric = tmp_S
     End Function
 
     ''' <summary>
@@ -358,7 +356,7 @@ L0:
                                 OS_UInt16 = 2500
                             Case 1
                                 sName = "Windows XP Professional"
-                                strname = My.Computer.Info.OSFullName.ToString()
+                                strname = My.Computer.Info.OSFullName
                                 ' Both checks run in turn, so a name containing both "Home" and
                                 ' "Starter" ends up as Starter. IndexOf here is case-sensitive.
                                 If strname.IndexOf("Home") > -1 Then
@@ -373,7 +371,7 @@ L0:
                             ' from OSFullName decides between them. For XP, the registry bitness
                             ' test picks the x64 label.
                             Case 2
-                                strname = My.Computer.Info.OSFullName.ToString()
+                                strname = My.Computer.Info.OSFullName
                                 If strname.IndexOf("Windows XP") > -1 Then
                                     'Windows XP 64
                                     If OS_Bit_UInt16 = 32 Then
@@ -389,7 +387,7 @@ L0:
                             ' edition checks and OS_UInt16 = 2501.
                             Case Else
                                 sName = "Windows XP Professional"
-                                strname = My.Computer.Info.OSFullName.ToString()
+                                strname = My.Computer.Info.OSFullName
                                 If strname.IndexOf("Home") > -1 Then
                                     sName = "Windows XP Home Edition"
                                 End If
@@ -436,7 +434,7 @@ L0:
     ''' so anything already in it is lost. ASCIIEncoding turns every non-ASCII character into '?',
     ''' so titles or artists in other scripts are stored as question marks.
     ''' </summary>
-    Function AddMp3ID3TagHead(ByVal Mp3FileName_Str As String, ByVal Mp3TagTitle_Str As String, ByVal Mp3Tagartists_Str As String, ByVal Mp3TagYear_Str As String) As Boolean
+    Function AddMp3ID3TagHead(ByVal Mp3FileName_Str As String, ByVal Mp3TagTitle_Str As String, ByVal Mp3TagArtists_Str As String, ByVal Mp3TagYear_Str As String) As Boolean
         Dim ascii As New ASCIIEncoding()
         Dim fs As New System.IO.FileStream(Mp3FileName_Str, System.IO.FileMode.Create)
         ' Tag header: the "ID3" marker, version and flag bytes, then the fixed size bytes that
@@ -459,14 +457,14 @@ L0:
         fs.Write(bytes, 0, bytes.Length)
         bytes = ascii.GetBytes(Mp3TagYear_Str & "TPE1" & Chr(0) & Chr(0) & Chr(0) & Chr(19) & Chr(0) & Chr(0) & Chr(0))
         fs.Write(bytes, 0, bytes.Length)
-        bytes = ascii.GetBytes(Mp3Tagartists_Str)
+        bytes = ascii.GetBytes(Mp3TagArtists_Str)
         fs.Write(bytes, 0, bytes.Length)
         Dim padding(4021) As Byte
         ' padding holds 4022 zero bytes, since VB array bounds are inclusive. The write is
         ' shortened by the artist's character count, so the artist text plus padding always covers
         ' 4022 bytes. This relies on ASCIIEncoding giving one byte per character. An artist longer
         ' than 4022 characters makes the count negative, and the write throws.
-        fs.Write(padding, 0, padding.Length - Mp3Tagartists_Str.Length)
+        fs.Write(padding, 0, padding.Length - Mp3TagArtists_Str.Length)
         fs.Close()
         fs = Nothing
     End Function
@@ -476,7 +474,7 @@ L0:
     ''' exist. Readers look for this tag in the last 128 bytes, so it has to be written after all
     ''' audio data and nothing may be appended after it.
     ''' </summary>
-    Function addMp3ID3TagEnd(ByVal Mp3FileName_Str As String, ByVal Mp3TagTitle_Str As String, ByVal Mp3Tagartists_Str As String, ByVal Mp3TagYear_Str As String) As Boolean
+    Function AddMp3ID3TagEnd(ByVal Mp3FileName_Str As String, ByVal Mp3TagTitle_Str As String, ByVal Mp3TagArtists_Str As String, ByVal Mp3TagYear_Str As String) As Boolean
         Dim ascii As New ASCIIEncoding()
         Dim fs As New System.IO.FileStream(Mp3FileName_Str, System.IO.FileMode.Append)
         ' "TAG" is followed directly by the title. The title's 30-byte field is only filled out by
@@ -485,7 +483,7 @@ L0:
         fs.Write(bytes, 0, bytes.Length)
         Dim padding(17) As Byte
         fs.Write(padding, 0, padding.Length)
-        bytes = ascii.GetBytes(Mp3Tagartists_Str)
+        bytes = ascii.GetBytes(Mp3TagArtists_Str)
         fs.Write(bytes, 0, bytes.Length)
         ' 42 zeros finish the artist's 30-byte field after its 18 characters and then fill the
         ' whole 30-byte album field.
@@ -545,8 +543,6 @@ L0:
 
         GetNowStr = y + m + d + h + nn + ss
 
-        GetNowStr = GetNowStr
-
     End Function
 
     ''' <summary>
@@ -558,7 +554,6 @@ L0:
         If GetYearStr.Length < 4 Then
             GetYearStr = "00" + GetYearStr
         End If
-        GetYearStr = GetYearStr
     End Function
 
 

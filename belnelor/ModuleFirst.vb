@@ -31,7 +31,7 @@ Module ModuleFirst
     Public OS_Bit_UInt16 As UInt16
 
     Public MyApp As MyApps
-    Public istoDrawaccessKeyUnderline_Boolean As Boolean
+    Public isToDrawAccessKeyUnderline_Boolean As Boolean
     Public Structure MyApps
         Public AppEmail_String As String
         Public MainAppTitle_String As String
@@ -74,7 +74,7 @@ Module ModuleFirst
 
         Dim isEndWithTmp As Boolean
         Dim tmpSR As System.IO.StreamReader
-        Dim TmpText1 As String
+        Dim TmpFilePath_String As String
 
         ' A code is the 32-character key plus "_" and two digits, e.g. "_01", giving 35. Any other
         ' 35-character argument, a path included, matches no case and is neither read nor
@@ -158,14 +158,14 @@ Module ModuleFirst
             ' Encoding.Default is the system ANSI code page, though a byte order mark in the file
             ' still decides the encoding.
             If CommandLen_Integer < 256 And System.IO.File.Exists(Command_String) Then
-                TmpText1 = Command_String
+                TmpFilePath_String = Command_String
                 tmpSR = New System.IO.StreamReader(Command_String, System.Text.Encoding.Default)
                 ' From here Command_String holds the file contents, not the path. When no copy is
                 ' running, those contents are what stays in Command_String after return.
                 Command_String = tmpSR.ReadToEnd
                 tmpSR.Close()
                 If isEndWithTmp = True Then
-                    System.IO.File.Delete(TmpText1)
+                    System.IO.File.Delete(TmpFilePath_String)
                 End If
             End If
 

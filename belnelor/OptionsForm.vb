@@ -38,7 +38,7 @@ Public Class OptionsForm
     End Sub
     Private Sub ButtonClose_Paint(ByVal sender As Object _
          , ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim myPen As Pen
             myPen = New Pen(Color.Black)
             ' Draws the access-key underline by hand as a horizontal line from X to X + 11 at
@@ -175,7 +175,7 @@ Public Class OptionsForm
     End Sub
     Private Sub ButtonSaveOptions_Paint(ByVal sender As Object _
          , ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSaveOptions.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim myPen As Pen
             myPen = New Pen(Color.Black)
             e.Graphics.DrawLine(myPen, OptionsForm_ButtonSaveOptions_PaintX, OptionsForm_ButtonSaveOptions_PaintY, OptionsForm_ButtonSaveOptions_PaintX + 9, OptionsForm_ButtonSaveOptions_PaintY)
@@ -265,7 +265,7 @@ Public Class OptionsForm
 
     Private Sub ButtonMainBackColor_Paint(ByVal sender As Object _
          , ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonMainBackColor.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim myPen As Pen
             myPen = New Pen(Color.Black)
             e.Graphics.DrawLine(myPen, OptionsForm_ButtonMainBackColor_PaintX, OptionsForm_ButtonMainBackColor_PaintY, OptionsForm_ButtonMainBackColor_PaintX + 11, OptionsForm_ButtonMainBackColor_PaintY)
@@ -274,7 +274,7 @@ Public Class OptionsForm
     End Sub
     Private Sub ButtonMiddleTextColor_Paint(ByVal sender As Object _
          , ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonMiddleTextColor.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim myPen As Pen
             myPen = New Pen(Color.Black)
             e.Graphics.DrawLine(myPen, OptionsForm_ButtonMiddleTextColor_PaintX, OptionsForm_ButtonMiddleTextColor_PaintY, OptionsForm_ButtonMiddleTextColor_PaintX + 12, OptionsForm_ButtonMiddleTextColor_PaintY)
@@ -284,7 +284,7 @@ Public Class OptionsForm
 
     Private Sub ButtonBottomTextColor_Paint(ByVal sender As Object _
          , ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonBottomTextColor.Paint
-        If istoDrawaccessKeyUnderline_Boolean Then
+        If isToDrawAccessKeyUnderline_Boolean Then
             Dim myPen As Pen
             myPen = New Pen(Color.Black)
             e.Graphics.DrawLine(myPen, OptionsForm_ButtonBottomTextColor_PaintX, OptionsForm_ButtonBottomTextColor_PaintY, OptionsForm_ButtonBottomTextColor_PaintX + 9, OptionsForm_ButtonBottomTextColor_PaintY)

@@ -67,14 +67,14 @@ ErrorHandle:
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
         ' When the flag is set, the access-key underline is drawn by hand, 11 pixels long from the
         ' stored point.
-        If (istoDrawaccessKeyUnderline_Boolean) Then
+        If (isToDrawAccessKeyUnderline_Boolean) Then
             Dim MyPen As New Pen(Color.Black, 1.0F)
             e.Graphics.DrawLine(MyPen, PlayConvertedFile_ButtonClose_PaintX, PlayConvertedFile_ButtonClose_PaintY, PlayConvertedFile_ButtonClose_PaintX + 11, PlayConvertedFile_ButtonClose_PaintY)
             MyPen.Dispose()
         End If
     End Sub
     Private Sub ButtonPlay_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonPlay.Paint
-        If (istoDrawaccessKeyUnderline_Boolean) Then
+        If (isToDrawAccessKeyUnderline_Boolean) Then
             Dim MyPen As New Pen(Color.Black, 1.0F)
             e.Graphics.DrawLine(MyPen, PlayConvertedFile_ButtonPlay_PaintX, PlayConvertedFile_ButtonPlay_PaintY, PlayConvertedFile_ButtonPlay_PaintX + 10, PlayConvertedFile_ButtonPlay_PaintY)
             MyPen.Dispose()
@@ -98,7 +98,7 @@ ErrorHandle:
     End Sub
 
     Private Sub ButtonOpenFolder_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOpenFolder.Paint
-        If (istoDrawaccessKeyUnderline_Boolean) Then
+        If (isToDrawAccessKeyUnderline_Boolean) Then
             Dim MyPen As New Pen(Color.Black, 1.0F)
             e.Graphics.DrawLine(MyPen, PlayConvertedFile_ButtonOpenFolder_PaintX, PlayConvertedFile_ButtonOpenFolder_PaintY, PlayConvertedFile_ButtonOpenFolder_PaintX + 12, PlayConvertedFile_ButtonOpenFolder_PaintY)
             MyPen.Dispose()

@@ -4,26 +4,26 @@ Module ModuleFirst
         On Error GoTo errout
 
 
-        Dim sttime As Short
-        Dim s As String
+        Dim OS_Bit_Short As Short
+        Dim KeyPath_String As String
         Dim sReg As String
         ' The Wow6432Node key exists only on 64-bit Windows, so finding it means the product key
         ' is read from the 32-bit registry view.
         Dim regx As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\Microsoft", False)
         If regx Is Nothing Then
-            sttime = 32
+            OS_Bit_Short = 32
         Else
-            sttime = 64
+            OS_Bit_Short = 64
             regx.Close()
         End If
-        Select Case sttime
+        Select Case OS_Bit_Short
             Case 64
-                s = "SOFTWARE\Wow6432Node\GalteZo"
+                KeyPath_String = "SOFTWARE\Wow6432Node\GalteZo"
             Case Else
-                s = "SOFTWARE\GalteZo"
+                KeyPath_String = "SOFTWARE\GalteZo"
         End Select
 
-        Dim regLM As RegistryKey = Registry.LocalMachine.OpenSubKey(s, False)
+        Dim regLM As RegistryKey = Registry.LocalMachine.OpenSubKey(KeyPath_String, False)
         ' 检查是否已经注册
         If regLM Is Nothing Then Exit Sub
 

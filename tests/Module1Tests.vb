@@ -8,7 +8,7 @@ Public Class Module1Tests
         Assert.Equal("01:02:05", Module1.GetTimeStr(3725))
         Assert.Equal("C:\a", Module1.GetPathFromFullPath("C:\a\b.txt"))
         Assert.Equal("", Module1.GetPathFromFullPath("name.txt"))
-        Assert.Equal("123a", Module1.ReplaceChinexeDoubleByteNumeric("１２３a"))
+        Assert.Equal("123a", Module1.ReplaceChineseDoubleByteNumeric("１２３a"))
     End Sub
 
     <Fact>
@@ -31,7 +31,7 @@ Public Class Module1Tests
         Dim Head_Byte() As Byte = File.ReadAllBytes(File_String)
         Assert.Equal(4096, Head_Byte.Length)
         Assert.Equal("ID3", System.Text.Encoding.ASCII.GetString(Head_Byte, 0, 3))
-        Module1.addMp3ID3TagEnd(File_String, "ABCDEFGHIJKL", "www.speakapp.examp", "2009")
+        Module1.AddMp3ID3TagEnd(File_String, "ABCDEFGHIJKL", "www.speakapp.examp", "2009")
         Dim All_Byte() As Byte = File.ReadAllBytes(File_String)
         Assert.Equal(4096 + 128, All_Byte.Length)
         Assert.Equal("TAGABCDEFGHIJKL", System.Text.Encoding.ASCII.GetString(All_Byte, 4096, 15))
