@@ -121,10 +121,10 @@ Public Class FormTrayMenu
     Private Sub ButtonSayTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSayTime.Click
         ' As in Language: while the alarm's stop button is hidden the alarm form opens, otherwise
         ' MainForm's stop-alarm handler runs.
-        If MainForm.ButtonStopalarmClock.Visible = False Then
+        If MainForm.ButtonStopAlarmClock.Visible = False Then
             FormSetAlarmClock.Show()
         Else
-            MainForm.ButtonStopalarmClock_Click(MainForm.ButtonStopalarmClock, New System.EventArgs)
+            MainForm.ButtonStopAlarmClock_Click(MainForm.ButtonStopAlarmClock, New System.EventArgs)
         End If
         Me.Close()
     End Sub
@@ -419,7 +419,7 @@ Public Class FormTrayMenu
 
         ' The visibility of MainForm's stop-alarm button decides whether this entry sets the alarm
         ' or stops it, and ButtonSayTime_Click acts on the caption chosen here.
-        If MainForm.ButtonStopalarmClock.Visible = False Then
+        If MainForm.ButtonStopAlarmClock.Visible = False Then
             ButtonSayTime.Text = "(&K)" & MainForm.MainForm_MenuStrip1_Settings_SetAlarmClock.Text
             ToolTip1.SetToolTip(ButtonSayTime, z(Set_Alarm_Clock_Integer))
         Else

@@ -8,7 +8,7 @@ Partial Class MainForm
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
-        Me.GroupBoxButton = New System.Windows.Forms.Panel()
+        Me.PanelButtons = New System.Windows.Forms.Panel()
         Me.ButtonSelectVoice = New System.Windows.Forms.Button()
         Me.LabelSpeakFilesListFileName = New System.Windows.Forms.Label()
         Me.PictureBoxOS = New System.Windows.Forms.PictureBox()
@@ -30,7 +30,7 @@ Partial Class MainForm
         Me.LabelRate = New System.Windows.Forms.Label()
         Me.LabelElapsedTime = New System.Windows.Forms.Label()
         Me.PictureBoxLogo = New System.Windows.Forms.PictureBox()
-        Me.ButtonStopalarmClock = New System.Windows.Forms.Button()
+        Me.ButtonStopAlarmClock = New System.Windows.Forms.Button()
         Me.LinkLabelNewVersion = New System.Windows.Forms.LinkLabel()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.TextBox1 = New System.Windows.Forms.TextBox()
@@ -59,11 +59,11 @@ Partial Class MainForm
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
         Me.AppNotifyIcon = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.FontDialog1 = New System.Windows.Forms.FontDialog()
-        Me.TimerMonitortWavfileSize = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerMonitorWavFileSize = New System.Windows.Forms.Timer(Me.components)
         Me.TimerAlarmClock = New System.Windows.Forms.Timer(Me.components)
         Me.TimerLoadMainFormSet = New System.Windows.Forms.Timer(Me.components)
         Me.ColorDialog1 = New System.Windows.Forms.ColorDialog()
-        Me.TimerMonitortWavfile = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerMonitorWavFile = New System.Windows.Forms.Timer(Me.components)
         Me.TimerTextBoxLength = New System.Windows.Forms.Timer(Me.components)
         Me.TimerIERightClick = New System.Windows.Forms.Timer(Me.components)
         Me.LabelDeclare = New System.Windows.Forms.Label()
@@ -76,7 +76,7 @@ Partial Class MainForm
         Me.MainForm_MenuStrip1_File_Open = New System.Windows.Forms.ToolStripMenuItem()
         Me.MainForm_MenuStrip1_File_Convert = New System.Windows.Forms.ToolStripMenuItem()
         Me.MainForm_MenuStrip1_File_ConvertSelectedText = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MainForm_MenuStrip1_File_ConvertParagraphCircularly = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
         Me.MainForm_MenuStrip1_File_TextFiles2SoundFiles = New System.Windows.Forms.ToolStripMenuItem()
         Me.MainForm_MenuStrip1_File_Wav2Mp3 = New System.Windows.Forms.ToolStripMenuItem()
@@ -148,7 +148,7 @@ Partial Class MainForm
         Me.MainForm_MenuStrip1_Help_About = New System.Windows.Forms.ToolStripMenuItem()
         Me.MainForm_MenuStrip1_Buy = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
-        Me.GroupBoxButton.SuspendLayout()
+        Me.PanelButtons.SuspendLayout()
         CType(Me.PictureBoxOS, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NumericUpDownSpeakTimes, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NumericUpDownRate, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -158,40 +158,40 @@ Partial Class MainForm
         Me.MainForm_MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'GroupBoxButton
+        'PanelButtons
         '
-        Me.GroupBoxButton.BackColor = System.Drawing.Color.Transparent
-        Me.GroupBoxButton.Controls.Add(Me.ButtonSelectVoice)
-        Me.GroupBoxButton.Controls.Add(Me.LabelSpeakFilesListFileName)
-        Me.GroupBoxButton.Controls.Add(Me.PictureBoxOS)
-        Me.GroupBoxButton.Controls.Add(Me.NumericUpDownSpeakTimes)
-        Me.GroupBoxButton.Controls.Add(Me.LabelTimes)
-        Me.GroupBoxButton.Controls.Add(Me.ComboBoxSelectVoice)
-        Me.GroupBoxButton.Controls.Add(Me.LabelTextBoxLength)
-        Me.GroupBoxButton.Controls.Add(Me.ButtonOpen)
-        Me.GroupBoxButton.Controls.Add(Me.WebBrowserUpdate)
-        Me.GroupBoxButton.Controls.Add(Me.ProgressBar)
-        Me.GroupBoxButton.Controls.Add(Me.LabelVoiceName)
-        Me.GroupBoxButton.Controls.Add(Me.HScrollBar1)
-        Me.GroupBoxButton.Controls.Add(Me.NumericUpDownRate)
-        Me.GroupBoxButton.Controls.Add(Me.NumericUpDownVolume)
-        Me.GroupBoxButton.Controls.Add(Me.ButtonConvert)
-        Me.GroupBoxButton.Controls.Add(Me.ButtonSpeak)
-        Me.GroupBoxButton.Controls.Add(Me.ButtonStop)
-        Me.GroupBoxButton.Controls.Add(Me.LabelVolume)
-        Me.GroupBoxButton.Controls.Add(Me.LabelRate)
-        Me.GroupBoxButton.Controls.Add(Me.LabelElapsedTime)
-        Me.GroupBoxButton.Controls.Add(Me.LinkLabelNewVersion)
-        Me.GroupBoxButton.Controls.Add(Me.PictureBoxLogo)
-        Me.GroupBoxButton.Controls.Add(Me.ButtonStopalarmClock)
-        Me.GroupBoxButton.Cursor = System.Windows.Forms.Cursors.Default
-        Me.GroupBoxButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.GroupBoxButton.ForeColor = System.Drawing.Color.Black
-        Me.GroupBoxButton.Location = New System.Drawing.Point(0, 488)
-        Me.GroupBoxButton.Name = "GroupBoxButton"
-        Me.GroupBoxButton.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.GroupBoxButton.Size = New System.Drawing.Size(829, 116)
-        Me.GroupBoxButton.TabIndex = 31
+        Me.PanelButtons.BackColor = System.Drawing.Color.Transparent
+        Me.PanelButtons.Controls.Add(Me.ButtonSelectVoice)
+        Me.PanelButtons.Controls.Add(Me.LabelSpeakFilesListFileName)
+        Me.PanelButtons.Controls.Add(Me.PictureBoxOS)
+        Me.PanelButtons.Controls.Add(Me.NumericUpDownSpeakTimes)
+        Me.PanelButtons.Controls.Add(Me.LabelTimes)
+        Me.PanelButtons.Controls.Add(Me.ComboBoxSelectVoice)
+        Me.PanelButtons.Controls.Add(Me.LabelTextBoxLength)
+        Me.PanelButtons.Controls.Add(Me.ButtonOpen)
+        Me.PanelButtons.Controls.Add(Me.WebBrowserUpdate)
+        Me.PanelButtons.Controls.Add(Me.ProgressBar)
+        Me.PanelButtons.Controls.Add(Me.LabelVoiceName)
+        Me.PanelButtons.Controls.Add(Me.HScrollBar1)
+        Me.PanelButtons.Controls.Add(Me.NumericUpDownRate)
+        Me.PanelButtons.Controls.Add(Me.NumericUpDownVolume)
+        Me.PanelButtons.Controls.Add(Me.ButtonConvert)
+        Me.PanelButtons.Controls.Add(Me.ButtonSpeak)
+        Me.PanelButtons.Controls.Add(Me.ButtonStop)
+        Me.PanelButtons.Controls.Add(Me.LabelVolume)
+        Me.PanelButtons.Controls.Add(Me.LabelRate)
+        Me.PanelButtons.Controls.Add(Me.LabelElapsedTime)
+        Me.PanelButtons.Controls.Add(Me.LinkLabelNewVersion)
+        Me.PanelButtons.Controls.Add(Me.PictureBoxLogo)
+        Me.PanelButtons.Controls.Add(Me.ButtonStopAlarmClock)
+        Me.PanelButtons.Cursor = System.Windows.Forms.Cursors.Default
+        Me.PanelButtons.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.PanelButtons.ForeColor = System.Drawing.Color.Black
+        Me.PanelButtons.Location = New System.Drawing.Point(0, 488)
+        Me.PanelButtons.Name = "PanelButtons"
+        Me.PanelButtons.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.PanelButtons.Size = New System.Drawing.Size(829, 116)
+        Me.PanelButtons.TabIndex = 31
         '
         'ButtonSelectVoice
         '
@@ -447,19 +447,19 @@ Partial Class MainForm
         Me.PictureBoxLogo.TabIndex = 733
         Me.PictureBoxLogo.TabStop = False
         '
-        'ButtonStopalarmClock
+        'ButtonStopAlarmClock
         '
-        Me.ButtonStopalarmClock.BackColor = System.Drawing.Color.White
-        Me.ButtonStopalarmClock.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.ButtonStopalarmClock.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ButtonStopalarmClock.Location = New System.Drawing.Point(560, -3)
-        Me.ButtonStopalarmClock.Name = "ButtonStopalarmClock"
-        Me.ButtonStopalarmClock.Size = New System.Drawing.Size(120, 34)
-        Me.ButtonStopalarmClock.TabIndex = 78
-        Me.ButtonStopalarmClock.TabStop = False
-        Me.ButtonStopalarmClock.Text = "Stop Alarm Clock"
-        Me.ButtonStopalarmClock.UseVisualStyleBackColor = False
-        Me.ButtonStopalarmClock.Visible = False
+        Me.ButtonStopAlarmClock.BackColor = System.Drawing.Color.White
+        Me.ButtonStopAlarmClock.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.ButtonStopAlarmClock.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonStopAlarmClock.Location = New System.Drawing.Point(560, -3)
+        Me.ButtonStopAlarmClock.Name = "ButtonStopAlarmClock"
+        Me.ButtonStopAlarmClock.Size = New System.Drawing.Size(120, 34)
+        Me.ButtonStopAlarmClock.TabIndex = 78
+        Me.ButtonStopAlarmClock.TabStop = False
+        Me.ButtonStopAlarmClock.Text = "Stop Alarm Clock"
+        Me.ButtonStopAlarmClock.UseVisualStyleBackColor = False
+        Me.ButtonStopAlarmClock.Visible = False
         '
         'LinkLabelNewVersion
         '
@@ -635,9 +635,9 @@ Partial Class MainForm
         Me.AppNotifyIcon.Text = "GalteZo" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "L-click hide/show main window" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "R-click to tray menu"
         Me.AppNotifyIcon.Visible = True
         '
-        'TimerMonitortWavfileSize
+        'TimerMonitorWavFileSize
         '
-        Me.TimerMonitortWavfileSize.Interval = 1000
+        Me.TimerMonitorWavFileSize.Interval = 1000
         '
         'TimerAlarmClock
         '
@@ -715,7 +715,7 @@ Partial Class MainForm
         '
         'MainForm_MenuStrip1_File
         '
-        Me.MainForm_MenuStrip1_File.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MainForm_MenuStrip1_File_Open, Me.MainForm_MenuStrip1_File_Convert, Me.MainForm_MenuStrip1_File_ConvertSelectedText, Me.MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly, Me.ToolStripSeparator10, Me.MainForm_MenuStrip1_File_TextFiles2SoundFiles, Me.MainForm_MenuStrip1_File_Wav2Mp3, Me.ToolStripSeparator8, Me.MainForm_MenuStrip1_File_SaveAs, Me.ToolStripSeparator12, Me.MainForm_MenuStrip1_File_Cut, Me.MainForm_MenuStrip1_File_Copy, Me.MainForm_MenuStrip1_File_Paste, Me.MainForm_MenuStrip1_File_Delete, Me.MainForm_MenuStrip1_File_SelectAll, Me.ToolStripSeparator9, Me.MainForm_MenuStrip1_File_Exit})
+        Me.MainForm_MenuStrip1_File.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MainForm_MenuStrip1_File_Open, Me.MainForm_MenuStrip1_File_Convert, Me.MainForm_MenuStrip1_File_ConvertSelectedText, Me.MainForm_MenuStrip1_File_ConvertParagraphCircularly, Me.ToolStripSeparator10, Me.MainForm_MenuStrip1_File_TextFiles2SoundFiles, Me.MainForm_MenuStrip1_File_Wav2Mp3, Me.ToolStripSeparator8, Me.MainForm_MenuStrip1_File_SaveAs, Me.ToolStripSeparator12, Me.MainForm_MenuStrip1_File_Cut, Me.MainForm_MenuStrip1_File_Copy, Me.MainForm_MenuStrip1_File_Paste, Me.MainForm_MenuStrip1_File_Delete, Me.MainForm_MenuStrip1_File_SelectAll, Me.ToolStripSeparator9, Me.MainForm_MenuStrip1_File_Exit})
         Me.MainForm_MenuStrip1_File.Name = "MainForm_MenuStrip1_File"
         Me.MainForm_MenuStrip1_File.Size = New System.Drawing.Size(37, 20)
         Me.MainForm_MenuStrip1_File.Text = "File"
@@ -738,11 +738,11 @@ Partial Class MainForm
         Me.MainForm_MenuStrip1_File_ConvertSelectedText.Size = New System.Drawing.Size(246, 22)
         Me.MainForm_MenuStrip1_File_ConvertSelectedText.Text = "Convert Selected Text"
         '
-        'MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly
+        'MainForm_MenuStrip1_File_ConvertParagraphCircularly
         '
-        Me.MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly.Name = "MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly"
-        Me.MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly.Size = New System.Drawing.Size(246, 22)
-        Me.MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly.Text = "Convert Paragraph Circularly"
+        Me.MainForm_MenuStrip1_File_ConvertParagraphCircularly.Name = "MainForm_MenuStrip1_File_ConvertParagraphCircularly"
+        Me.MainForm_MenuStrip1_File_ConvertParagraphCircularly.Size = New System.Drawing.Size(246, 22)
+        Me.MainForm_MenuStrip1_File_ConvertParagraphCircularly.Text = "Convert Paragraph Circularly"
         '
         'ToolStripSeparator10
         '
@@ -1170,7 +1170,7 @@ Partial Class MainForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.Silver
         Me.ClientSize = New System.Drawing.Size(1020, 617)
-        Me.Controls.Add(Me.GroupBoxButton)
+        Me.Controls.Add(Me.PanelButtons)
         Me.Controls.Add(Me.MainForm_MenuStrip1)
         Me.Controls.Add(Me.WebBrowserAds)
         Me.Controls.Add(Me.WebBrowserAdsCheck)
@@ -1181,8 +1181,8 @@ Partial Class MainForm
         Me.MainMenuStrip = Me.MainForm_MenuStrip1
         Me.Name = "MainForm"
         Me.Text = "GalteZo"
-        Me.GroupBoxButton.ResumeLayout(False)
-        Me.GroupBoxButton.PerformLayout()
+        Me.PanelButtons.ResumeLayout(False)
+        Me.PanelButtons.PerformLayout()
         CType(Me.PictureBoxOS, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NumericUpDownSpeakTimes, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NumericUpDownRate, System.ComponentModel.ISupportInitialize).EndInit()

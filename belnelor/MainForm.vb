@@ -6,7 +6,7 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     Private components As System.ComponentModel.IContainer
-    Friend WithEvents GroupBoxButton As System.Windows.Forms.Panel
+    Friend WithEvents PanelButtons As System.Windows.Forms.Panel
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents LabelVolume As System.Windows.Forms.Label
     Friend WithEvents LabelRate As System.Windows.Forms.Label
@@ -41,10 +41,10 @@ Partial Public Class MainForm
     Friend WithEvents LabelVoiceName As System.Windows.Forms.Label
     Friend WithEvents ProgressBar As System.Windows.Forms.ProgressBar
     Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
-    Friend WithEvents TimerMonitortWavfile As System.Windows.Forms.Timer
+    Friend WithEvents TimerMonitorWavFile As System.Windows.Forms.Timer
     Friend WithEvents ButtonOpen As System.Windows.Forms.Button
-    Friend WithEvents TimerMonitortWavfileSize As System.Windows.Forms.Timer
-    Friend WithEvents ButtonStopalarmClock As System.Windows.Forms.Button
+    Friend WithEvents TimerMonitorWavFileSize As System.Windows.Forms.Timer
+    Friend WithEvents ButtonStopAlarmClock As System.Windows.Forms.Button
     Friend WithEvents TimerTextBoxLength As System.Windows.Forms.Timer
     Friend WithEvents LabelTextBoxLength As System.Windows.Forms.Label
     Friend WithEvents TimerIERightClick As System.Windows.Forms.Timer
@@ -92,7 +92,7 @@ Partial Public Class MainForm
     Friend WithEvents MainForm_MenuStrip1_Speak_Speak As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MainForm_MenuStrip1_Speak_Stop As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MainForm_MenuStrip1_File_ConvertSelectedText As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainForm_MenuStrip1_File_ConvertParagraphCircularly As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MainForm_MenuStrip1_Speak_SpeakParagraphCircularly As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MainForm_MenuStrip1_Speak_SpeakFilesList As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MainForm_MenuStrip1_File_Cut As System.Windows.Forms.ToolStripMenuItem
@@ -236,7 +236,7 @@ Partial Public Class MainForm
 
     Public isReadingAloudFileList_Boolean As Boolean
 
-    Private isToRestoreSpeakingafterSayTime_Boolean As Boolean
+    Private isToRestoreSpeakingAfterSayTime_Boolean As Boolean
 
     ''' <summary>
     ''' WithEvents lets methods handle this voice's and this stream's events through Handles
@@ -249,7 +249,7 @@ Partial Public Class MainForm
     ''' These fields hold the state used when writing speech out as MP3.
     ''' </summary>
     Private m_Config As MP3MMedia.Mp3WriterConfig
-    Private InStr_WaveStream As WaveLib.WaveStream
+    Private Input_WaveStream As WaveLib.WaveStream
     ''' <summary>
     ''' Long, so byte counts from large WAV files do not overflow an Integer.
     ''' </summary>
@@ -257,7 +257,7 @@ Partial Public Class MainForm
     Private actual_Long As Long
     Private total_Long As Long
 
-    Public StopOrPauseFromWhere_UInt16 As UInt16
+    Public SpeakState_UInt16 As UInt16
 
     Public StartTTapp_Boolean As Boolean
     Public StartTTS4Engine_Boolean As Boolean
@@ -306,16 +306,15 @@ Partial Public Class MainForm
     ''' UInt16 caps the count at 65535; going past that raises an overflow error under default
     ''' checking.
     ''' </summary>
-    Private SpeakedTimes_UInt16 As UInt16
+    Private SpokenTimes_UInt16 As UInt16
 
-    'IndexOf
-    Private IndexOf_Integer() As Integer
-    Private Paragraphaccount_Integer As Integer
+    Private ParagraphStart_Integer() As Integer
+    Private ParagraphCount_Integer As Integer
     Private ParagraphSpokenTimes_Integer As Integer
 #End Region
     Private SaveTextasGetratioFileName_str As String
     Private SaveTextasGetratioTextWriteInfo_str As String
-    Private SaveTextasGetratioVoiveName_str As String
+    Private SaveTextasGetratioVoiceName_str As String
     Private Ratio_str() As String
     Private SaveTextAsGetratioFileName_int As Integer
     Private SaveTextAsGetratioTextlen_int As Integer
@@ -341,7 +340,7 @@ Partial Public Class MainForm
 
         LoadMainControlsSet()
         If MainControlsSet.UILanguageName_String = "" Then MainControlsSet.UILanguageName_String = GetDefaultLanguageName()
-        LabguageUIVariable(MainControlsSet.UILanguageName_String)
+        SetLanguageUI(MainControlsSet.UILanguageName_String)
         LoadAlarmClockSet()
         LoadSystemWideHotKeys()
         SetClipboardWatch()
@@ -588,18 +587,18 @@ Partial Public Class MainForm
         Return "English"
     End Function
 
-    Private Sub UnCheckedLanguageUImenu()
+    Private Sub UncheckLanguageUIMenu()
         For Each Item_ToolStripItem As ToolStripItem In MainForm_MenuStrip1_LanguageUI.DropDownItems
             If TypeOf Item_ToolStripItem Is ToolStripMenuItem Then CType(Item_ToolStripItem, ToolStripMenuItem).Checked = False
         Next
     End Sub
 
     Private Sub MainForm_MenuStrip1_LanguageUI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_LanguageUI_Bulgarian.Click, MainForm_MenuStrip1_LanguageUI_ChineseSimplified.Click, MainForm_MenuStrip1_LanguageUI_ChineseTraditional.Click, MainForm_MenuStrip1_LanguageUI_Croatian.Click, MainForm_MenuStrip1_LanguageUI_Czech.Click, MainForm_MenuStrip1_LanguageUI_Danish.Click, MainForm_MenuStrip1_LanguageUI_Dutch.Click, MainForm_MenuStrip1_LanguageUI_English.Click, MainForm_MenuStrip1_LanguageUI_Filipino.Click, MainForm_MenuStrip1_LanguageUI_Finnish.Click, MainForm_MenuStrip1_LanguageUI_French.Click, MainForm_MenuStrip1_LanguageUI_German.Click, MainForm_MenuStrip1_LanguageUI_Greek.Click, MainForm_MenuStrip1_LanguageUI_Indonesian.Click, MainForm_MenuStrip1_LanguageUI_Italian.Click, MainForm_MenuStrip1_LanguageUI_Japanese.Click, MainForm_MenuStrip1_LanguageUI_Korean.Click, MainForm_MenuStrip1_LanguageUI_Latvian.Click, MainForm_MenuStrip1_LanguageUI_Lithuanian.Click, MainForm_MenuStrip1_LanguageUI_Norwegian.Click, MainForm_MenuStrip1_LanguageUI_Polish.Click, MainForm_MenuStrip1_LanguageUI_Portuguese.Click, MainForm_MenuStrip1_LanguageUI_Romanian.Click, MainForm_MenuStrip1_LanguageUI_Russian.Click, MainForm_MenuStrip1_LanguageUI_Slovak.Click, MainForm_MenuStrip1_LanguageUI_Slovenian.Click, MainForm_MenuStrip1_LanguageUI_Spanish.Click, MainForm_MenuStrip1_LanguageUI_Swedish.Click, MainForm_MenuStrip1_LanguageUI_Ukrainian.Click
-        ' The menu item's name ends with the language's name, as LabguageUIVariable spells it.
+        ' The menu item's name ends with the language's name, as SetLanguageUI spells it.
         Dim LanguageName_String As String = CType(sender, ToolStripMenuItem).Name.Substring("MainForm_MenuStrip1_LanguageUI_".Length)
         If LanguageName_String = "ChineseSimplified" Then LanguageName_String = "SChinese"
         If LanguageName_String = "ChineseTraditional" Then LanguageName_String = "TChinese"
-        LabguageUIVariable(LanguageName_String)
+        SetLanguageUI(LanguageName_String)
     End Sub
 
     ''' <summary>
@@ -617,7 +616,7 @@ Partial Public Class MainForm
         ButtonSelectVoice.Text = "(&V)" & z(Select_Voice_Integer)
         ToolTip1.SetToolTip(ButtonSelectVoice, z(Click_here_to_select_a_voice_Integer))
         ToolTip1.SetToolTip(ComboBoxSelectVoice, z(Select_a_voice_in_terms_of_language_Integer))
-        ButtonStopalarmClock.Text = z(Stop_telling_time_Integer)
+        ButtonStopAlarmClock.Text = z(Stop_telling_time_Integer)
         LabelVolume.Text = z(Change_Volume_Integer)
         ToolTip1.SetToolTip(NumericUpDownVolume, z(Change_Volume_Integer))
         LabelRate.Text = z(Speed_Integer)
@@ -632,7 +631,7 @@ Partial Public Class MainForm
         MainForm_MenuStrip1_File_Open.Text = z(Open_Integer)
         MainForm_MenuStrip1_File_Convert.Text = z(Convert_text_to_MP3_or_WAV_file_Integer)
         MainForm_MenuStrip1_File_ConvertSelectedText.Text = z(Convert_selection_to_MP3_or_WAV_file_Integer)
-        MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly.Text = z(Convert_each_paragraph_Repeat_times_Integer)
+        MainForm_MenuStrip1_File_ConvertParagraphCircularly.Text = z(Convert_each_paragraph_Repeat_times_Integer)
         MainForm_MenuStrip1_File_TextFiles2SoundFiles.Text = z(Batch_convert_text_files_to_MP3_or_WAV_files_Integer)
         MainForm_MenuStrip1_File_Wav2Mp3.Text = z(Convert_a_WAV_file_to_MP3_Integer)
         MainForm_MenuStrip1_File_SaveAs.Text = z(Save_As_Integer)
@@ -696,7 +695,7 @@ Partial Public Class MainForm
         On Error Resume Next
         If ChangeVoice_TTS_Set.name_String = "" Then Exit Sub
         Form1_TTS_Set = ChangeVoice_TTS_Set
-        LabelVoiceName.Text = z(The_current_voice_Integer) & ": " & Form1_TTS_Set.name_String & " (TTS" & Trim(CStr(Form1_TTS_Set.ver_UInt16)).Insert(1, ".") & ")"
+        LabelVoiceName.Text = z(The_current_voice_Integer) & ": " & Form1_TTS_Set.name_String & " (TTS" & CStr(Form1_TTS_Set.ver_UInt16).Insert(1, ".") & ")"
         ChangeVolRateFrom_UInt32 = 1
         Select Case Form1_TTS_Set.ver_UInt16
             Case 40
@@ -804,28 +803,28 @@ Partial Public Class MainForm
 
 
     ''' <summary>
-    ''' Speak, then Pause, then Resume: StopOrPauseFromWhere_UInt16 is 0 when idle, 1 while
+    ''' Speak, then Pause, then Resume: SpeakState_UInt16 is 0 when idle, 1 while
     ''' reading and 2 while paused.
     ''' </summary>
     Public Sub ButtonSpeak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSpeak.Click, MainForm_MenuStrip1_Speak_Speak.Click, ToolStripMenuItem_Speak.Click
-        Select Case StopOrPauseFromWhere_UInt16
+        Select Case SpeakState_UInt16
             Case 1
                 If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioPause() Else SpVoiceV5.Pause()
-                StopOrPauseFromWhere_UInt16 = 2
+                SpeakState_UInt16 = 2
                 SetButtonSpeakText(z(Resume_Integer), z(Resume_reading_aloud_Integer))
             Case 2
                 If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioResume() Else SpVoiceV5.Resume()
-                StopOrPauseFromWhere_UInt16 = 1
+                SpeakState_UInt16 = 1
                 SetButtonSpeakText(z(Pause_Integer), z(Pause_reading_Integer))
             Case Else
-                Paragraphaccount_Integer = 0
+                ParagraphCount_Integer = 0
                 StartReading()
         End Select
     End Sub
 
     Private Sub MainForm_MenuStrip1_Speak_SpeakParagraphCircularly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_Speak_SpeakParagraphCircularly.Click, ToolStripMenuItem_SpeakParagraphCircularly.Click
-        If StopOrPauseFromWhere_UInt16 <> 0 Then ButtonStop_Click(ButtonStop, New EventArgs)
-        Paragraphaccount_Integer = 1
+        If SpeakState_UInt16 <> 0 Then ButtonStop_Click(ButtonStop, New EventArgs)
+        ParagraphCount_Integer = 1
         StartReading()
     End Sub
 
@@ -843,10 +842,10 @@ Partial Public Class MainForm
         End If
         GalteZoLen_Int32 = GalteZoStr_String.Length
         If Trim(GalteZoStr_String) = "" Then
-            Paragraphaccount_Integer = 0
+            ParagraphCount_Integer = 0
             Exit Sub
         End If
-        If Paragraphaccount_Integer > 0 Then
+        If ParagraphCount_Integer > 0 Then
             Dim Paragraph_List As New List(Of Integer)
             Dim Start_Integer As Integer = 0
             Dim Break_Integer As Integer
@@ -856,11 +855,11 @@ Partial Public Class MainForm
                 If Trim(GalteZoStr_String.Substring(Start_Integer, Break_Integer - Start_Integer).Replace(vbCr, "")) <> "" Then Paragraph_List.Add(Start_Integer)
                 Start_Integer = Break_Integer + 1
             Loop
-            IndexOf_Integer = Paragraph_List.ToArray
-            Paragraphaccount_Integer = IndexOf_Integer.Length
+            ParagraphStart_Integer = Paragraph_List.ToArray
+            ParagraphCount_Integer = ParagraphStart_Integer.Length
             ParagraphIndex_Integer = 0
         End If
-        SpeakedTimes_UInt16 = 0
+        SpokenTimes_UInt16 = 0
         ParagraphSpokenTimes_Integer = 0
         SpeakStartTime_Date = Now
         LabelElapsedTime.Text = GetTimeStr(0)
@@ -871,14 +870,14 @@ Partial Public Class MainForm
     ''' The text of the current paragraph, or the whole text outside paragraph mode.
     ''' </summary>
     Private Function GetSpeakText() As String
-        If Paragraphaccount_Integer = 0 Then Return GalteZoStr_String
-        Dim End_Integer As Integer = GalteZoStr_String.IndexOf(vbLf, IndexOf_Integer(ParagraphIndex_Integer))
+        If ParagraphCount_Integer = 0 Then Return GalteZoStr_String
+        Dim End_Integer As Integer = GalteZoStr_String.IndexOf(vbLf, ParagraphStart_Integer(ParagraphIndex_Integer))
         If End_Integer < 0 Then End_Integer = GalteZoLen_Int32
-        Return GalteZoStr_String.Substring(IndexOf_Integer(ParagraphIndex_Integer), End_Integer - IndexOf_Integer(ParagraphIndex_Integer))
+        Return GalteZoStr_String.Substring(ParagraphStart_Integer(ParagraphIndex_Integer), End_Integer - ParagraphStart_Integer(ParagraphIndex_Integer))
     End Function
 
     Private Sub SpeakNext()
-        StopOrPauseFromWhere_UInt16 = 1
+        SpeakState_UInt16 = 1
         SetButtonSpeakText(z(Pause_Integer), z(Pause_reading_Integer))
         If Form1_TTS_Set.ver_UInt16 = 40 Then
             isDirectSSv40Started_Boolean = False
@@ -910,20 +909,20 @@ Partial Public Class MainForm
     ''' One reading has ended: the next paragraph or repeat follows, else the reading is over.
     ''' </summary>
     Private Sub SpeakEnded()
-        If StopOrPauseFromWhere_UInt16 = 0 Then Exit Sub
-        If Paragraphaccount_Integer > 0 Then
+        If SpeakState_UInt16 = 0 Then Exit Sub
+        If ParagraphCount_Integer > 0 Then
             ParagraphSpokenTimes_Integer = ParagraphSpokenTimes_Integer + 1
             If ParagraphSpokenTimes_Integer >= NumericUpDownSpeakTimes.Value Then
                 ParagraphSpokenTimes_Integer = 0
                 ParagraphIndex_Integer = ParagraphIndex_Integer + 1
             End If
-            If ParagraphIndex_Integer < Paragraphaccount_Integer Then
+            If ParagraphIndex_Integer < ParagraphCount_Integer Then
                 SpeakNext()
                 Exit Sub
             End If
         Else
-            SpeakedTimes_UInt16 = SpeakedTimes_UInt16 + 1
-            If SpeakedTimes_UInt16 < NumericUpDownSpeakTimes.Value Then
+            SpokenTimes_UInt16 = SpokenTimes_UInt16 + 1
+            If SpokenTimes_UInt16 < NumericUpDownSpeakTimes.Value Then
                 SpeakNext()
                 Exit Sub
             End If
@@ -948,8 +947,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ResetSpeakState()
-        StopOrPauseFromWhere_UInt16 = 0
-        Paragraphaccount_Integer = 0
+        SpeakState_UInt16 = 0
+        ParagraphCount_Integer = 0
         SetButtonSpeakText(z(Read_aloud_Integer), z(Read_aloud_the_text_from_the_cursor_or_you_have_se_Integer))
     End Sub
 
@@ -964,7 +963,7 @@ Partial Public Class MainForm
         On Error Resume Next
         isReadingAloudFileList_Boolean = False
         LabelSpeakFilesListFileName.Text = ""
-        Dim WasReading_Boolean As Boolean = StopOrPauseFromWhere_UInt16 <> 0
+        Dim WasReading_Boolean As Boolean = SpeakState_UInt16 <> 0
         ResetSpeakState()
         If Not WasReading_Boolean Then Exit Sub
         ' The voice may have changed kind during the reading: both are emptied, and a paused
@@ -1002,11 +1001,11 @@ Partial Public Class MainForm
                 Case 99
                     Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run").DeleteValue(AppLatinName_Str, False)
                 Case 100
-                    If StopOrPauseFromWhere_UInt16 = 0 Then ButtonSpeak_Click(ButtonSpeak, New EventArgs)
+                    If SpeakState_UInt16 = 0 Then ButtonSpeak_Click(ButtonSpeak, New EventArgs)
                 Case 101
                     MainForm_MenuStrip1_SelectVoice_SelectVoice_Click(MainForm_MenuStrip1_SelectVoice_SelectVoice, New EventArgs)
                 Case 102
-                    If StopOrPauseFromWhere_UInt16 <> 0 Then ButtonSpeak_Click(ButtonSpeak, New EventArgs)
+                    If SpeakState_UInt16 <> 0 Then ButtonSpeak_Click(ButtonSpeak, New EventArgs)
                 Case 103
                     ButtonStop_Click(ButtonStop, New EventArgs)
                 Case 109
@@ -1136,7 +1135,7 @@ L0:
     Private Sub TimerTextBoxLength_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerTextBoxLength.Tick
         TextBoxLen_Int32 = TextBox1.TextLength
         LabelTextBoxLength.Text = z(Text_Length_Integer) & ":" & TextBoxLen_Int32
-        If StopOrPauseFromWhere_UInt16 = 1 Then LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, SpeakStartTime_Date, Now))
+        If SpeakState_UInt16 = 1 Then LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, SpeakStartTime_Date, Now))
     End Sub
 
     ''' <summary>
@@ -1186,7 +1185,7 @@ L0:
             WebBrowserAds.Visible = False
             Exit Sub
         End If
-        If WebBrowserAdsCheck.Url Is Nothing Then WebBrowserAdsCheck.Navigate(Ads_WebBrowseradsCheckUrl_Str)
+        If WebBrowserAdsCheck.Url Is Nothing Then WebBrowserAdsCheck.Navigate(Ads_WebBrowserAdsCheckUrl_Str)
         WebBrowserAds.Visible = Not WebBrowserAds.Url Is Nothing
     End Sub
 
@@ -1207,11 +1206,11 @@ L0:
         ComboBoxSelectVoice.Items.Clear()
         ComboBoxSelectVoice.Items.Add(Select_Voice_by_Language_Str)
         ComboBoxSelectVoice.Items.Add(All_Language_Str)
-        For i As Integer = 0 To LanguageNameIDCount_Int16
+        For i As Integer = 0 To LanguageNameIDLastIndex_Int16
             ComboBoxSelectVoice.Items.Add(AllWindowsLanguageNameID_Str(i, 0))
         Next
         ComboBoxSelectVoice.Items.Add(Add_Voice_Str)
-        ComboBoxSelectVoice.Items.Add(LanguageUnKnowName_Str)
+        ComboBoxSelectVoice.Items.Add(LanguageUnknownName_Str)
         ComboBoxSelectVoice.SelectedIndex = 0
         ' The list opens wide enough for its widest item, beside the narrow arrow.
         ComboBoxSelectVoice.DropDownWidth = ComboBoxSelectVoice.Items.Cast(Of String).Max(Function(Item_String) TextRenderer.MeasureText(Item_String, ComboBoxSelectVoice.Font).Width) + SystemInformation.VerticalScrollBarWidth
@@ -1236,7 +1235,7 @@ L0:
                 Exit Sub
         End Select
         Dim LanguageID_String As String = ""
-        For i As Integer = 0 To LanguageNameIDCount_Int16
+        For i As Integer = 0 To LanguageNameIDLastIndex_Int16
             If AllWindowsLanguageNameID_Str(i, 0) = Item_String Then LanguageID_String = AllWindowsLanguageNameID_Str(i, 1)
         Next
         Dim Index_Integer As Integer = 0
@@ -1378,20 +1377,20 @@ L0:
         Dim Times_UInt16 As UInt16 = AlarmTimes_UInt16(Now_DateTime)
         If Times_UInt16 = 0 Then Exit Sub
         ' An alarm still sounding is left to finish.
-        If ButtonStopalarmClock.Visible = True Then Exit Sub
+        If ButtonStopAlarmClock.Visible = True Then Exit Sub
         LastSayTime_String = Format(Now_DateTime, "yyyyMMddHHmm")
         SayHour_String = CStr(Now_DateTime.Hour)
         SayMinute_String = CStr(Now_DateTime.Minute)
         isToStopAlarmClock_Boolean = False
         AlarmSayTimesLeft_UInt16 = Times_UInt16
         ' The stop button shows while the alarm sounds; the tray menu's alarm entry follows it.
-        ButtonStopalarmClock.Visible = True
+        ButtonStopAlarmClock.Visible = True
         ' It lies under the text-length label and the buttons below it until brought up.
-        ButtonStopalarmClock.BringToFront()
-        ' A reading in progress (StopOrPauseFromWhere_UInt16 1) waits for the alarm and goes on
+        ButtonStopAlarmClock.BringToFront()
+        ' A reading in progress (SpeakState_UInt16 1) waits for the alarm and goes on
         ' when it ends.
-        isToRestoreSpeakingafterSayTime_Boolean = StopOrPauseFromWhere_UInt16 = 1
-        If isToRestoreSpeakingafterSayTime_Boolean Then
+        isToRestoreSpeakingAfterSayTime_Boolean = SpeakState_UInt16 = 1
+        If isToRestoreSpeakingAfterSayTime_Boolean Then
             If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioPause() Else SpVoiceV5.Pause()
         End If
         RingAndSayTime()
@@ -1475,19 +1474,19 @@ L0:
     ''' and end here.
     ''' </summary>
     Private Sub SayTimeEnd()
-        If ButtonStopalarmClock.Visible = False Then Exit Sub
+        If ButtonStopAlarmClock.Visible = False Then Exit Sub
         AlarmSayTimesLeft_UInt16 = AlarmSayTimesLeft_UInt16 - 1
         If AlarmSayTimesLeft_UInt16 > 0 And isToStopAlarmClock_Boolean = False Then
             RingAndSayTime()
             Exit Sub
         End If
-        ButtonStopalarmClock.Visible = False
-        RestoreSpeakingafterSayTime()
+        ButtonStopAlarmClock.Visible = False
+        RestoreSpeakingAfterSayTime()
     End Sub
 
-    Private Sub RestoreSpeakingafterSayTime()
-        If isToRestoreSpeakingafterSayTime_Boolean = False Then Exit Sub
-        isToRestoreSpeakingafterSayTime_Boolean = False
+    Private Sub RestoreSpeakingAfterSayTime()
+        If isToRestoreSpeakingAfterSayTime_Boolean = False Then Exit Sub
+        isToRestoreSpeakingAfterSayTime_Boolean = False
         If Form1_TTS_Set.ver_UInt16 = 40 Then DirectSSv40_01.AudioResume() Else SpVoiceV5.Resume()
     End Sub
 
@@ -1495,13 +1494,13 @@ L0:
     ''' Stops the sounding alarm: cuts the sentence and lets a paused reading go on. FormTrayMenu
     ''' and MenuForm call it for their "Stop telling time" entry.
     ''' </summary>
-    Public Sub ButtonStopalarmClock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonStopalarmClock.Click
+    Public Sub ButtonStopAlarmClock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonStopAlarmClock.Click
         isToStopAlarmClock_Boolean = True
-        ButtonStopalarmClock.Visible = False
+        ButtonStopAlarmClock.Visible = False
         ' Speaking nothing with purge cuts what SAPI 5.1 is saying; AudioReset does it for 4.0.
         If SpVoiceV5_SayTime IsNot Nothing Then SpVoiceV5_SayTime.Speak("", SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
         If DirectSSv40_SayTime IsNot Nothing Then DirectSSv40_SayTime.AudioReset()
-        RestoreSpeakingafterSayTime()
+        RestoreSpeakingAfterSayTime()
     End Sub
 
     ''' <summary>
@@ -1515,14 +1514,14 @@ L0:
         TextBox1.Text = ReadTextFile(SpeakFilesListTextFileBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer), SpeakFilesListEncoding_UShort)
         ' A reading still going on (the list was started during one) is stopped first, so that the
         ' button starts this file instead of pausing; Stop ends lists, so the flag is set again.
-        If StopOrPauseFromWhere_UInt16 <> 0 Then
+        If SpeakState_UInt16 <> 0 Then
             ButtonStop_Click(ButtonStop, New EventArgs)
             isReadingAloudFileList_Boolean = True
         End If
         LabelSpeakFilesListFileName.Text = SpeakFilesListTextFileNameBatch_String(SpeakFilesListCurrentFilesIndexBatch_Integer)
         ButtonSpeak_Click(ButtonSpeak, New EventArgs)
         ' An empty file starts no reading, so no end comes for it: the list goes on at once.
-        If StopOrPauseFromWhere_UInt16 = 0 Then SpeakFilesListNext()
+        If SpeakState_UInt16 = 0 Then SpeakFilesListNext()
     End Sub
 
     ''' <summary>
@@ -1563,7 +1562,7 @@ L0:
 
     Private Sub ButtonConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonConvert.Click, MainForm_MenuStrip1_File_Convert.Click
         ' While converting its own text, the button reads "Stop Conversion"; a batch's file is not its own.
-        If TimerMonitortWavfile.Enabled And isConvertText_Boolean Then
+        If TimerMonitorWavFile.Enabled And isConvertText_Boolean Then
             StopConvert()
             Exit Sub
         End If
@@ -1574,7 +1573,7 @@ L0:
         ConvertText(TextBox1.SelectedText)
     End Sub
 
-    Private Sub ConvertParagraphCircularly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_Open_ConvertParagraphCircularly.Click, ToolStripMenuItem_ConvertParagraphCircularly.Click
+    Private Sub ConvertParagraphCircularly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainForm_MenuStrip1_File_ConvertParagraphCircularly.Click, ToolStripMenuItem_ConvertParagraphCircularly.Click
         If NumericUpDownSpeakTimes.Value < 2 Then
             MessageBox.Show(z(Convert_text_to_MP3_or_WAV_file_in_accordance_with_Integer), MyApp.Msg_BoxTitle_String, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -1605,7 +1604,7 @@ L0:
     ''' Asks for the target file in the Save As dialog (MP3 or WAV, bit rate) and converts the text.
     ''' </summary>
     Private Sub ConvertText(ByVal Text_String As String)
-        If TimerMonitortWavfile.Enabled Then
+        If TimerMonitorWavFile.Enabled Then
             Exit Sub
         End If
         If Text_String.Trim() = "" Then
@@ -1693,8 +1692,8 @@ L0:
         ProgressBar.Value = 0
         LabelElapsedTime.Text = GetTimeStr(0)
         SPVoicev51_01.Speak(Text_String, SpeechLib.SpeechVoiceSpeakFlags.SVSFlagsAsync)
-        TimerMonitortWavfileSize.Enabled = True
-        TimerMonitortWavfile.Enabled = True
+        TimerMonitorWavFileSize.Enabled = True
+        TimerMonitorWavFile.Enabled = True
         Return True
     End Function
 
@@ -1716,7 +1715,7 @@ L0:
     ''' <summary>
     ''' The progress bar follows the growing WAV file against its estimated size.
     ''' </summary>
-    Private Sub TimerMonitortWavfileSize_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMonitortWavfileSize.Tick
+    Private Sub TimerMonitorWavFileSize_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMonitorWavFileSize.Tick
         LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, ConvertStartTime_Date, Now))
         ' The estimate is 0 where the ratio table has no point for the rate (0).
         If isConvertingToWav And EstimateWaveSize_Int64 > 0 Then
@@ -1729,30 +1728,30 @@ L0:
     ''' <summary>
     ''' Waits for the voice to finish the WAV file; for MP3, then compresses it a part on each tick.
     ''' </summary>
-    Private Sub TimerMonitortWavfile_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMonitortWavfile.Tick
+    Private Sub TimerMonitorWavFile_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMonitorWavFile.Tick
         If isConvertingToWav Then
             Exit Sub
         End If
-        If InStr_WaveStream Is Nothing Then
+        If Input_WaveStream Is Nothing Then
             SpFileStreamV5.Close()
             If isToStopConvert Or OutputFileType_Integer = 2 Then
                 EndConvert()
                 Exit Sub
             End If
-            InStr_WaveStream = New WaveLib.WaveStream(WavFile_String)
-            m_Config = New MP3MMedia.Mp3WriterConfig(InStr_WaveStream.Format, MainControlsSet.Mp3BitRate_UInt16)
+            Input_WaveStream = New WaveLib.WaveStream(WavFile_String)
+            m_Config = New MP3MMedia.Mp3WriterConfig(Input_WaveStream.Format, MainControlsSet.Mp3BitRate_UInt16)
             If Mp3Tag_WriteTag_Boolean Then
                 AddMp3ID3TagHead(MP3File_String, Mp3Tag_Title_String, Mp3Tag_Artists_String, Mp3Tag_Year_String)
                 m_Writer = New MP3MMedia.Mp3Writer(New IO.FileStream(MP3File_String, IO.FileMode.Append), m_Config)
             Else
                 m_Writer = New MP3MMedia.Mp3Writer(New IO.FileStream(MP3File_String, IO.FileMode.Create), m_Config)
             End If
-            total_Long = InStr_WaveStream.Length
+            total_Long = Input_WaveStream.Length
             read_Long = 0
         End If
 
         Dim Buffer_Byte(1048575) As Byte
-        actual_Long = InStr_WaveStream.Read(Buffer_Byte, 0, Buffer_Byte.Length)
+        actual_Long = Input_WaveStream.Read(Buffer_Byte, 0, Buffer_Byte.Length)
         If actual_Long > 0 And Not isToStopConvert Then
             m_Writer.Write(Buffer_Byte, 0, actual_Long)
             read_Long = read_Long + actual_Long
@@ -1760,8 +1759,8 @@ L0:
             Exit Sub
         End If
         m_Writer.Close()
-        InStr_WaveStream.Close()
-        InStr_WaveStream = Nothing
+        Input_WaveStream.Close()
+        Input_WaveStream = Nothing
         If isToStopConvert Then
             IO.File.Delete(MP3File_String)
         ElseIf Mp3Tag_WriteTag_Boolean Then
@@ -1771,8 +1770,8 @@ L0:
     End Sub
 
     Private Sub EndConvert()
-        TimerMonitortWavfile.Enabled = False
-        TimerMonitortWavfileSize.Enabled = False
+        TimerMonitorWavFile.Enabled = False
+        TimerMonitorWavFileSize.Enabled = False
         LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, ConvertStartTime_Date, Now))
         ProgressBar.Value = 0
         ' The temporary WAV file of an MP3, or the unfinished WAV file.

@@ -34,7 +34,7 @@ Public Class MenuForm
         ' showing its stop-alarm button. The click and paint handlers later tell the two apart
         ' only by comparing ButtonSayTime.Text with MenuForm_ButtonSayTimeText_Str, so the set and
         ' stop texts must differ.
-        If MainForm.ButtonStopalarmClock.Visible = False Then
+        If MainForm.ButtonStopAlarmClock.Visible = False Then
             ButtonSayTime.Text = MenuForm_ButtonSayTimeText_Str
             ToolTip1.SetToolTip(ButtonSayTime, MenuForm_ButtonSayTimeTip_Str)
         Else
@@ -131,7 +131,7 @@ Public Class MenuForm
         Else
             ' Calls the main form's handler directly, with its own button as sender, so stopping
             ' from here does the same work as clicking that button.
-            MainForm.ButtonStopalarmClock_Click(MainForm.ButtonStopalarmClock, New EventArgs)
+            MainForm.ButtonStopAlarmClock_Click(MainForm.ButtonStopAlarmClock, New EventArgs)
         End If
         Me.Close()
     End Sub

@@ -592,10 +592,10 @@ Module ModuleLanguage
     Public MainForm_ButtonConvert_StopConversionTip_Str As String = "Stop  Conversion"
     Public MainForm_ButtonConvert_StopConversion_PaintX As Short = 24
     Public MainForm_ButtonConvert_StopConversion_PaintY As Short = 23
-    Public MainForm_ButtonStopalarmClockText_Str As String = "Stop Alarm Clock"
-    Public MainForm_ButtonStopalarmClockTip_Str As String = ""
-    Public MainForm_ButtonStopalarmClock_PaintX As Short = 0
-    Public MainForm_ButtonStopalarmClock_PaintY As Short = 0
+    Public MainForm_ButtonStopAlarmClockText_Str As String = "Stop Alarm Clock"
+    Public MainForm_ButtonStopAlarmClockTip_Str As String = ""
+    Public MainForm_ButtonStopAlarmClock_PaintX As Short = 0
+    Public MainForm_ButtonStopAlarmClock_PaintY As Short = 0
     Public MainForm_LabelVolumeText_Str As String = "Vol"
     Public MainForm_NumericUpDownVolumeTip_Str As String = "Change volume"
     Public MainForm_LabelTimesText_Str As String = "Repeat"

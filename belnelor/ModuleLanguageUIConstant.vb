@@ -70,7 +70,7 @@ Module ModuleLanguageUIConstant
     '**************** ads constant
     '***********************************************
     Public Ads_IncludeAds_Boolean As Boolean = True
-    Public Ads_WebBrowseradsCheckUrl_Str As String = "http://www.speakapp.example/app/Ads/SC/AdsSet.shtml" '放置广告
+    Public Ads_WebBrowserAdsCheckUrl_Str As String = "http://www.speakapp.example/app/Ads/SC/AdsSet.shtml" '放置广告
     Public Ads_URLHeader_Str As String = "http://www.speakapp.example/app/Ads/SC/" '广告URL相对路径
 
     '***********************************************
@@ -201,13 +201,13 @@ Module ModuleLanguageUIConstant
                                                             {"乌兹别克语", "43"},
                                                             {"越南语", "2A"}}
 
-    Public LanguageUnKnowName_Str As String = "不确定"
+    Public LanguageUnknownName_Str As String = "不确定"
     ''' <summary>
     ''' This is the last row index of AllWindowsLanguageNameID_Str, not a count. There are 58 rows
     ''' at indexes 0 to 57, so a loop from 0 to this value covers all of them, and adding a row
     ''' means raising it by one. The second column is a two-character hex string and is not unique:
     ''' "1A" appears for both Croatian and Serbian.
     ''' </summary>
-    Public LanguageNameIDCount_Int16 As Int16 = 57 '所有语言列表，共58种语言
+    Public LanguageNameIDLastIndex_Int16 As Int16 = 57 '所有语言列表，共58种语言
 
 End Module

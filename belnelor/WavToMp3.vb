@@ -1,6 +1,6 @@
 Public Class WavToMp3
     Private m_Config As MP3MMedia.Mp3WriterConfig
-    Private InStr_WaveStream As WaveLib.WaveStream
+    Private Input_WaveStream As WaveLib.WaveStream
     Private m_Writer As MP3MMedia.Mp3Writer
     Private read_Long As Long
     Private actual_Long As Long
@@ -62,10 +62,10 @@ Public Class WavToMp3
             MessageBox.Show(IO.Path.GetDirectoryName(TextBoxTargetMP3.Text) & "  " & z(Folder_does_not_exist_Please_check_it_Integer), MyApp.Msg_BoxTitle_String, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
-        InStr_WaveStream = New WaveLib.WaveStream(TextBoxSourceWav.Text)
-        m_Config = New MP3MMedia.Mp3WriterConfig(InStr_WaveStream.Format, MainControlsSet.Mp3BitRate_UInt16)
+        Input_WaveStream = New WaveLib.WaveStream(TextBoxSourceWav.Text)
+        m_Config = New MP3MMedia.Mp3WriterConfig(Input_WaveStream.Format, MainControlsSet.Mp3BitRate_UInt16)
         m_Writer = New MP3MMedia.Mp3Writer(New IO.FileStream(TextBoxTargetMP3.Text, IO.FileMode.Create), m_Config)
-        total_Long = InStr_WaveStream.Length
+        total_Long = Input_WaveStream.Length
         read_Long = 0
         isToStop_Boolean = False
         StartTime_Date = Now
@@ -82,7 +82,7 @@ ErrorHandle:
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         LabelElapsedTime.Text = GetTimeStr(DateDiff(DateInterval.Second, StartTime_Date, Now))
         Dim Buffer_Byte(1048575) As Byte
-        actual_Long = InStr_WaveStream.Read(Buffer_Byte, 0, Buffer_Byte.Length)
+        actual_Long = Input_WaveStream.Read(Buffer_Byte, 0, Buffer_Byte.Length)
         If actual_Long > 0 And Not isToStop_Boolean Then
             m_Writer.Write(Buffer_Byte, 0, actual_Long)
             read_Long = read_Long + actual_Long
@@ -91,7 +91,7 @@ ErrorHandle:
         End If
         Timer1.Enabled = False
         m_Writer.Close()
-        InStr_WaveStream.Close()
+        Input_WaveStream.Close()
         If isToStop_Boolean Then
             IO.File.Delete(TextBoxTargetMP3.Text)
             LabelCompress.Text = z(User_has_stopped_the_conversion_Integer)

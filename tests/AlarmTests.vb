@@ -85,12 +85,12 @@ Public Class AlarmTests
         AlarmBegin_DateTime = Now.AddMinutes(-1)
         LastSayTime_String = ""
         Form.TimerAlarmClock_Tick(Form.TimerAlarmClock, EventArgs.Empty)
-        Assert.True(Form.ButtonStopalarmClock.Visible)
+        Assert.True(Form.ButtonStopAlarmClock.Visible)
         Assert.Equal(CStr(Now.Hour), SayHour_String)
         ' A second tick in the same minute does not sound again.
         Form.TimerAlarmClock_Tick(Form.TimerAlarmClock, EventArgs.Empty)
-        MainFormTests.Pump(Function() Not Form.ButtonStopalarmClock.Visible)
-        Assert.False(Form.ButtonStopalarmClock.Visible)
+        MainFormTests.Pump(Function() Not Form.ButtonStopAlarmClock.Visible)
+        Assert.False(Form.ButtonStopAlarmClock.Visible)
         ' The bell as it is, then the spoken sentence.
         Dim Files_String() As String = Directory.GetFiles(Folder_String, "*.wav").OrderBy(Function(f) f).ToArray()
         Assert.Equal(2, Files_String.Length)
@@ -107,12 +107,12 @@ Public Class AlarmTests
         sTime.SayatMinuteEveryDayTimes_UInt16 = 3
         LastSayTime_String = ""
         Form.TimerAlarmClock_Tick(Form.TimerAlarmClock, EventArgs.Empty)
-        Assert.True(Form.ButtonStopalarmClock.Visible)
-        Form.ButtonStopalarmClock.PerformClick()
-        Assert.False(Form.ButtonStopalarmClock.Visible)
+        Assert.True(Form.ButtonStopAlarmClock.Visible)
+        Form.ButtonStopAlarmClock.PerformClick()
+        Assert.False(Form.ButtonStopAlarmClock.Visible)
         MainFormTests.Pump(Function() False, 8)
         Assert.True(Directory.GetFiles(Folder_String, "*.wav").Length <= 1)
-        Assert.False(Form.ButtonStopalarmClock.Visible)
+        Assert.False(Form.ButtonStopAlarmClock.Visible)
     End Sub
 
     <Fact>
@@ -128,12 +128,12 @@ Public Class AlarmTests
         AlarmBegin_DateTime = Now.AddMinutes(-1)
         LastSayTime_String = ""
         Form.TimerAlarmClock_Tick(Form.TimerAlarmClock, EventArgs.Empty)
-        Assert.True(Form.ButtonStopalarmClock.Visible)
-        MainFormTests.Pump(Function() Not Form.ButtonStopalarmClock.Visible)
+        Assert.True(Form.ButtonStopAlarmClock.Visible)
+        MainFormTests.Pump(Function() Not Form.ButtonStopAlarmClock.Visible)
         ' The reading is still on after the alarm and ends by itself.
-        Assert.Equal(1, Form.StopOrPauseFromWhere_UInt16)
-        MainFormTests.Pump(Function() Form.StopOrPauseFromWhere_UInt16 = 0, 60)
-        Assert.Equal(0, Form.StopOrPauseFromWhere_UInt16)
+        Assert.Equal(1, Form.SpeakState_UInt16)
+        MainFormTests.Pump(Function() Form.SpeakState_UInt16 = 0, 60)
+        Assert.Equal(0, Form.SpeakState_UInt16)
     End Sub
 
     <Fact>

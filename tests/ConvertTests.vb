@@ -158,7 +158,7 @@ Public Class ConvertTests
         Form.ButtonConvert.PerformClick()
         CloseMessage_Timer.Dispose()
         Assert.Equal(New String() {z(Convert_text_to_MP3_or_WAV_file_in_accordance_with_Integer), z(Text_can_not_be_converted_to_an_audio_file_Integer)}, Texts_List.ToArray())
-        Assert.False(Form.TimerMonitortWavfile.Enabled)
+        Assert.False(Form.TimerMonitorWavFile.Enabled)
     End Sub
 
     <Fact>

@@ -48,7 +48,7 @@ Public Class MainFormTests
         Form.TextBox1.Select(0, 0)
         Form.NumericUpDownSpeakTimes.Value = Times_Integer
         If ByParagraph_Boolean Then Form.MainForm_MenuStrip1_Speak_SpeakParagraphCircularly.PerformClick() Else Form.ButtonSpeak.PerformClick()
-        Pump(Function() Form.StopOrPauseFromWhere_UInt16 = 0, 60)
+        Pump(Function() Form.SpeakState_UInt16 = 0, 60)
         Return Directory.GetFiles(Folder_String, "*.wav").OrderBy(Function(f) f).ToArray()
     End Function
 
@@ -117,7 +117,7 @@ Public Class MainFormTests
         Assert.Equal("(&R)Pause", Form.ButtonSpeak.Text)
         Form.ButtonStop.PerformClick()
         Assert.Equal("(&R)Read aloud", Form.ButtonSpeak.Text)
-        Assert.Equal(0, Form.StopOrPauseFromWhere_UInt16)
+        Assert.Equal(0, Form.SpeakState_UInt16)
     End Sub
 
     <Fact>
@@ -174,7 +174,7 @@ Public Class MainFormTests
         Form.ButtonSpeak.PerformClick()
         Pump(Function() Directory.GetFiles(Folder_String, "*.wav").Length > 0)
         Form.MainForm_MenuStrip1_Speak_SpeakParagraphCircularly.PerformClick()
-        Pump(Function() Form.StopOrPauseFromWhere_UInt16 = 0, 60)
+        Pump(Function() Form.SpeakState_UInt16 = 0, 60)
         ' The cut reading, then both paragraphs, each sound whole when the reading ends.
         Assert.Equal(3, Directory.GetFiles(Folder_String, "*.wav").Length)
     End Sub

@@ -78,12 +78,12 @@ Public Class OptionsTests
         Form.TextBox1.Text = "This is a rather long sentence that takes a few seconds to read aloud for the test."
         Form.TextBox1.Select(0, 0)
         SendToMainForm(Form, WM_HOTKEY, New IntPtr(HotKey.SpeakHotKeyID_Int32), IntPtr.Zero)
-        Assert.Equal(1, Form.StopOrPauseFromWhere_UInt16)
+        Assert.Equal(1, Form.SpeakState_UInt16)
         ' Another id is not this program's hotkey.
         SendToMainForm(Form, WM_HOTKEY, New IntPtr(HotKey.StopHotKeyID_Int32 + 7), IntPtr.Zero)
-        Assert.Equal(1, Form.StopOrPauseFromWhere_UInt16)
+        Assert.Equal(1, Form.SpeakState_UInt16)
         SendToMainForm(Form, WM_HOTKEY, New IntPtr(HotKey.StopHotKeyID_Int32), IntPtr.Zero)
-        Assert.Equal(0, Form.StopOrPauseFromWhere_UInt16)
+        Assert.Equal(0, Form.SpeakState_UInt16)
         Assert.Equal("(&R)Read aloud", Form.ButtonSpeak.Text)
     End Sub
 
@@ -99,7 +99,7 @@ Public Class OptionsTests
         Clipboard.SetText("Copied words to read.")
         MainFormTests.Pump(Function() Form.TextBox1.Text = "Copied words to read.", 10)
         Assert.Equal("Copied words to read.", Form.TextBox1.Text)
-        MainFormTests.Pump(Function() Form.StopOrPauseFromWhere_UInt16 = 0, 60)
+        MainFormTests.Pump(Function() Form.SpeakState_UInt16 = 0, 60)
         Assert.Single(Directory.GetFiles(Folder_String, "*.wav"))
 
         ' The next viewer leaving: the one after it becomes the next; another leaving changes nothing.
@@ -194,7 +194,7 @@ Public Class OptionsTests
         MainFormTests.Pump(Function() Not File.Exists(TextFile_String), 10)
         Assert.False(File.Exists(TextFile_String))
         Assert.Equal("Words from the browser.", Form.TextBox1.Text)
-        MainFormTests.Pump(Function() Form.StopOrPauseFromWhere_UInt16 = 0, 60)
+        MainFormTests.Pump(Function() Form.SpeakState_UInt16 = 0, 60)
         Assert.Single(Directory.GetFiles(Folder_String, "*.wav"))
     End Sub
 End Class

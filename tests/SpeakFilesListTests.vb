@@ -89,7 +89,7 @@ Public Class SpeakFilesListTests
         MainFormTests.Pump(Function() False, 3)
         Assert.False(Form.isReadingAloudFileList_Boolean)
         Assert.Equal("First file.", Form.TextBox1.Text)
-        Assert.Equal(0, Form.StopOrPauseFromWhere_UInt16)
+        Assert.Equal(0, Form.SpeakState_UInt16)
         Assert.Equal("", Form.LabelSpeakFilesListFileName.Text)
     End Sub
 

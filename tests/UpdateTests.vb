@@ -17,7 +17,7 @@ Public Class UpdateTests
         Dim Form As MainForm = MainFormTests.ShownMainForm()
         Form.LinkLabelNewVersion.Visible = True
         Dim Middle_Point As New System.Drawing.Point(Form.LinkLabelNewVersion.Left + Form.LinkLabelNewVersion.Width \ 2, Form.LinkLabelNewVersion.Top + Form.LinkLabelNewVersion.Height \ 2)
-        Assert.Same(Form.LinkLabelNewVersion, Form.GroupBoxButton.GetChildAtPoint(Middle_Point, GetChildAtPointSkip.Invisible))
+        Assert.Same(Form.LinkLabelNewVersion, Form.PanelButtons.GetChildAtPoint(Middle_Point, GetChildAtPointSkip.Invisible))
         Form.LinkLabelNewVersion.Visible = False
     End Sub
 

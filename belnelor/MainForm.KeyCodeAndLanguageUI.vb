@@ -115,8 +115,8 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Records the chosen interface language, ticks its menu entry and loads its text file.
     ''' </summary>
-    Public Sub LabguageUIVariable(s_tmp As String)
-        MainControlsSet.UILanguageName_String = s_tmp
+    Public Sub SetLanguageUI(LanguageName_String As String)
+        MainControlsSet.UILanguageName_String = LanguageName_String
         ' The TingWangYe build hides the language menu and always loads Simplified Chinese,
         ' whatever name was passed in.
         If AppLatinName_Str = "TingWangYe" Then
@@ -126,7 +126,7 @@ Partial Public Class MainForm
         End If
 
         ' Clears every tick first, so only the entry set below stays checked.
-        UnCheckedLanguageUImenu()
+        UncheckLanguageUIMenu()
         Select Case MainControlsSet.UILanguageName_String
 
             Case "Bulgarian"
@@ -203,11 +203,11 @@ Partial Public Class MainForm
     ''' Builds the language file path, falls back to a default file if it is missing, then fills z
     ''' from the file.
     ''' </summary>
-    Public Sub LanguageUIReadFile(UILlan_Str As String, Lating_Str As String)
+    Public Sub LanguageUIReadFile(UILanguage_Str As String, LatinName_Str As String)
         ' For example, "Dutch" gives StartupPath\Language\UIDutch.lng.
-        LanguageUIFile_Str = Application.StartupPath & "\Language\UI" & UILlan_Str & ".lng"
+        LanguageUIFile_Str = Application.StartupPath & "\Language\UI" & UILanguage_Str & ".lng"
         If Not System.IO.File.Exists(LanguageUIFile_Str) Then
-            If Lating_Str = "TingWangYe" Then
+            If LatinName_Str = "TingWangYe" Then
                 MainControlsSet.UILanguageName_String = "SChinese"
                 LanguageUIFile_Str = Application.StartupPath & "\Language\UISChinese.lng"
             Else
@@ -215,7 +215,7 @@ Partial Public Class MainForm
                 ' matching the file that is actually loaded.
                 MainControlsSet.UILanguageName_String = "English"
                 LanguageUIFile_Str = Application.StartupPath & "\Language\UIEnglish.lng"
-                UnCheckedLanguageUImenu()
+                UncheckLanguageUIMenu()
                 MainForm_MenuStrip1_LanguageUI_English.Checked = True
             End If
         End If
