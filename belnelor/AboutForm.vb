@@ -1,6 +1,6 @@
 Public Class AboutForm
 
-    Private Sub TextBoxappEmail_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxAppEmail.DoubleClick
+    Private Sub TextBoxAppEmail_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxAppEmail.DoubleClick
         ' Errors from starting the mail client are ignored silently.
         On Error GoTo Http_Error : System.Diagnostics.Process.Start("mailto:" & TextBoxAppEmail.Text) : Exit Sub
 Http_Error:
@@ -10,7 +10,7 @@ Http_Error:
         ' The form closes only if the browser starts; on failure it stays open and shows the
         ' error.
         On Error GoTo Http_Error : System.Diagnostics.Process.Start(TextBoxAppSite.Text) : Me.Close() : Exit Sub
-Http_Error:  MessageBox.Show(Err.Number & "   " & Err.Description, myApp.Msg_BoxTitle_String)
+Http_Error:  MessageBox.Show(Err.Number & "   " & Err.Description, MyApp.Msg_BoxTitle_String)
     End Sub
 
     Private Sub ButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
@@ -29,7 +29,7 @@ Http_Error:  MessageBox.Show(Err.Number & "   " & Err.Description, myApp.Msg_Box
     ''' <summary>
     ''' Every close path, not just the button, resumes ads.
     ''' </summary>
-    Private Sub aboutForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AboutForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         isPauseAds_Boolean = False
     End Sub
 
@@ -42,7 +42,7 @@ Http_Error:  MessageBox.Show(Err.Number & "   " & Err.Description, myApp.Msg_Box
         ToolTip1.SetToolTip(ButtonClose, AboutForm_ButtonCloseTip_Str)
 
         LabelAppName.Text = AboutForm_LabelAppNameText_Str
-        LabelVersion.Text = AboutForm_LabelVersionText_Str & myApp.AppVersion_String
+        LabelVersion.Text = AboutForm_LabelVersionText_Str & MyApp.AppVersion_String
         LabelOS.Text = AboutForm_LabelOSText_Str
         LabelAppEmail.Text = AboutForm_LabelAppEmailText_Str
         ToolTip1.SetToolTip(TextBoxAppEmail, AboutForm_TextBoxAppEmailTip_Str)
@@ -50,9 +50,9 @@ Http_Error:  MessageBox.Show(Err.Number & "   " & Err.Description, myApp.Msg_Box
         ToolTip1.SetToolTip(TextBoxAppSite, AboutForm_TextBoxAppSiteTip_Str)
 
         isPauseAds_Boolean = True
-        TextBoxAppEmail.Text = myApp.AppEmail_String
-        TextBoxAppSite.Text = myApp.AppSiteUrl_String
-        LabelAppCompany.Text = Mid$(myApp.AppSiteUrl_String, 12) & AboutForm_LabelAppCompanyText_Str
+        TextBoxAppEmail.Text = MyApp.AppEmail_String
+        TextBoxAppSite.Text = MyApp.AppSiteUrl_String
+        LabelAppCompany.Text = Mid$(MyApp.AppSiteUrl_String, 12) & AboutForm_LabelAppCompanyText_Str
 
         LabelAuthor.Text = AboutForm_LabelAuthorText_Str
     End Sub

@@ -34,7 +34,7 @@ Partial Class FormBatchText2Sound
         Me.RadioButton2 = New System.Windows.Forms.RadioButton
         Me.RadioButton3 = New System.Windows.Forms.RadioButton
         Me.RadioButton4 = New System.Windows.Forms.RadioButton
-        Me.FrameOutFoulder = New System.Windows.Forms.GroupBox
+        Me.FrameOutFolder = New System.Windows.Forms.GroupBox
         Me.TextBoxOutputFolder = New System.Windows.Forms.TextBox
         Me.ButtonSelectFolder = New System.Windows.Forms.Button
         Me.FrameConversion = New System.Windows.Forms.GroupBox
@@ -49,7 +49,7 @@ Partial Class FormBatchText2Sound
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog
         Me.FrameInputFolder.SuspendLayout()
-        Me.FrameOutFoulder.SuspendLayout()
+        Me.FrameOutFolder.SuspendLayout()
         Me.FrameConversion.SuspendLayout()
         Me.SuspendLayout()
         'FrameInputFolder
@@ -147,15 +147,15 @@ Partial Class FormBatchText2Sound
         Me.RadioButton4.TabIndex = 9
         Me.RadioButton4.Text = "UTF-8"
         Me.RadioButton4.UseVisualStyleBackColor = True
-        'FrameOutFoulder
-        Me.FrameOutFoulder.Controls.Add(Me.TextBoxOutputFolder)
-        Me.FrameOutFoulder.Controls.Add(Me.ButtonSelectFolder)
-        Me.FrameOutFoulder.Location = New System.Drawing.Point(416, 8)
-        Me.FrameOutFoulder.Name = "FrameOutFoulder"
-        Me.FrameOutFoulder.Size = New System.Drawing.Size(250, 96)
-        Me.FrameOutFoulder.TabIndex = 1
-        Me.FrameOutFoulder.TabStop = False
-        Me.FrameOutFoulder.Text = "Select output folder"
+        'FrameOutFolder
+        Me.FrameOutFolder.Controls.Add(Me.TextBoxOutputFolder)
+        Me.FrameOutFolder.Controls.Add(Me.ButtonSelectFolder)
+        Me.FrameOutFolder.Location = New System.Drawing.Point(416, 8)
+        Me.FrameOutFolder.Name = "FrameOutFolder"
+        Me.FrameOutFolder.Size = New System.Drawing.Size(250, 96)
+        Me.FrameOutFolder.TabIndex = 1
+        Me.FrameOutFolder.TabStop = False
+        Me.FrameOutFolder.Text = "Select output folder"
         'TextBoxOutputFolder
         Me.TextBoxOutputFolder.Location = New System.Drawing.Point(8, 24)
         Me.TextBoxOutputFolder.Name = "TextBoxOutputFolder"
@@ -238,7 +238,7 @@ Partial Class FormBatchText2Sound
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(674, 456)
         Me.Controls.Add(Me.FrameInputFolder)
-        Me.Controls.Add(Me.FrameOutFoulder)
+        Me.Controls.Add(Me.FrameOutFolder)
         Me.Controls.Add(Me.FrameConversion)
         Me.Controls.Add(Me.LabelFailedFiles)
         Me.Controls.Add(Me.ListBoxFailedFiles)
@@ -251,8 +251,8 @@ Partial Class FormBatchText2Sound
         Me.Text = "Batch convert text files to audio files"
         Me.FrameInputFolder.ResumeLayout(False)
         Me.FrameInputFolder.PerformLayout()
-        Me.FrameOutFoulder.ResumeLayout(False)
-        Me.FrameOutFoulder.PerformLayout()
+        Me.FrameOutFolder.ResumeLayout(False)
+        Me.FrameOutFolder.PerformLayout()
         Me.FrameConversion.ResumeLayout(False)
         Me.ResumeLayout(False)
 
@@ -268,7 +268,7 @@ Partial Class FormBatchText2Sound
     Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
-    Friend WithEvents FrameOutFoulder As System.Windows.Forms.GroupBox
+    Friend WithEvents FrameOutFolder As System.Windows.Forms.GroupBox
     Friend WithEvents TextBoxOutputFolder As System.Windows.Forms.TextBox
     Friend WithEvents ButtonSelectFolder As System.Windows.Forms.Button
     Friend WithEvents FrameConversion As System.Windows.Forms.GroupBox

@@ -184,7 +184,7 @@ ErrHandler:
         CheckBoxAllTextFile.Text = "(&A)" & z(Select_All_Files_Integer)
         ToolTip1.SetToolTip(CheckBoxAllTextFile, z(Select_all_the_text_files_above_Integer))
         LabelSelectTextEncodingType.Text = z(Type_of_text_encoding_Integer) & ":"
-        FrameOutFoulder.Text = z(Select_output_folder_Integer)
+        FrameOutFolder.Text = z(Select_output_folder_Integer)
         ButtonSelectFolder.Text = "(&S)" & z(Select_Integer)
         ToolTip1.SetToolTip(ButtonSelectFolder, z(Select_output_folder_Integer))
         FrameConversion.Text = z(Conversion_Integer)

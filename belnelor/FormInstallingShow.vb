@@ -1,28 +1,20 @@
 Public Class FormInstallingShow
     Dim ImageID_Integer As Integer
-    Dim isCnClose As Boolean
+    Dim isCanClose_Boolean As Boolean
 
     Private Sub FormInstallingShow_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         
         ' Every close attempt but the system's shutdown or logoff is cancelled until ButtonNext2
         ' has been confirmed. The title-bar close and Alt+F4 cannot close the form.
-        If Not isCnClose And e.CloseReason <> CloseReason.WindowsShutDown Then e.Cancel = True
+        If Not isCanClose_Boolean And e.CloseReason <> CloseReason.WindowsShutDown Then e.Cancel = True
 
     End Sub
 
     Private Sub FormInstallingShow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
-        Dim langhex As String
-        Dim langpart As String
-        langhex = UCase("0000" & Hex(GetSystemDefaultLangID))
-        langhex = langhex.Substring(Len(langhex) - 4, 4)
-        langpart = langhex.Substring(2, 2)
-
-        Dim tmpDefaultLanguageName_Str As String = MainForm.GetDefaultLanguageName()
-
-        MainForm.LanguageUIReadFile(tmpDefaultLanguageName_Str, AppLatinName_Str)
+        MainForm.LanguageUIReadFile(MainForm.GetDefaultLanguageName(), AppLatinName_Str)
         Call Language()
-        isCnClose = False
+        isCanClose_Boolean = False
         ' Language() must run first. AutoSize makes the height follow Image01. The picture sits a
         ' quarter of the free height down: Height 600 and picture 516 give Top 21.
         Me.PictureBox1.Top = (Me.Height - Me.PictureBox1.Height) / 4
@@ -66,7 +58,7 @@ Public Class FormInstallingShow
         End If
 
         ' This must be set before Close. Otherwise FormClosing cancels the close.
-        isCnClose = True
+        isCanClose_Boolean = True
         Me.Close()
     End Sub
 

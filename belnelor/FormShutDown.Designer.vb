@@ -25,7 +25,7 @@ Partial Class FormShutDown
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FormShutDown))
         Me.LabelShutDown1 = New System.Windows.Forms.Label
-        Me.ButtonCancelShutDwon = New System.Windows.Forms.Button
+        Me.ButtonCancelShutDown = New System.Windows.Forms.Button
         Me.LabelTime = New System.Windows.Forms.Label
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.LabelShutDown2 = New System.Windows.Forms.Label
@@ -41,15 +41,15 @@ Partial Class FormShutDown
         Me.LabelShutDown1.TabIndex = 5
         Me.LabelShutDown1.Text = "The computer will shut down"
         '
-        'ButtonCancelShutDwon
+        'ButtonCancelShutDown
         '
-        Me.ButtonCancelShutDwon.Font = New System.Drawing.Font("Tahoma", 15.75!)
-        Me.ButtonCancelShutDwon.Location = New System.Drawing.Point(264, 48)
-        Me.ButtonCancelShutDwon.Name = "ButtonCancelShutDwon"
-        Me.ButtonCancelShutDwon.Size = New System.Drawing.Size(142, 96)
-        Me.ButtonCancelShutDwon.TabIndex = 4
-        Me.ButtonCancelShutDwon.Text = "(E)Cancel Shut Down"
-        Me.ButtonCancelShutDwon.UseVisualStyleBackColor = True
+        Me.ButtonCancelShutDown.Font = New System.Drawing.Font("Tahoma", 15.75!)
+        Me.ButtonCancelShutDown.Location = New System.Drawing.Point(264, 48)
+        Me.ButtonCancelShutDown.Name = "ButtonCancelShutDown"
+        Me.ButtonCancelShutDown.Size = New System.Drawing.Size(142, 96)
+        Me.ButtonCancelShutDown.TabIndex = 4
+        Me.ButtonCancelShutDown.Text = "(E)Cancel Shut Down"
+        Me.ButtonCancelShutDown.UseVisualStyleBackColor = True
         '
         'LabelTime
         '
@@ -84,7 +84,7 @@ Partial Class FormShutDown
         Me.ClientSize = New System.Drawing.Size(409, 146)
         Me.Controls.Add(Me.LabelShutDown2)
         Me.Controls.Add(Me.LabelShutDown1)
-        Me.Controls.Add(Me.ButtonCancelShutDwon)
+        Me.Controls.Add(Me.ButtonCancelShutDown)
         Me.Controls.Add(Me.LabelTime)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
@@ -96,7 +96,7 @@ Partial Class FormShutDown
 
     End Sub
     Friend WithEvents LabelShutDown1 As System.Windows.Forms.Label
-    Friend WithEvents ButtonCancelShutDwon As System.Windows.Forms.Button
+    Friend WithEvents ButtonCancelShutDown As System.Windows.Forms.Button
     Friend WithEvents LabelTime As System.Windows.Forms.Label
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents LabelShutDown2 As System.Windows.Forms.Label

@@ -98,7 +98,7 @@ ErrHandler:
         Exit Sub
 ErrHandler:
     End Sub
-    Private Sub SpeakFilesList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FormSpeakFilesList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         SaveSpeakFilesList()
     End Sub
     Private Sub SaveSpeakFilesList()

@@ -176,12 +176,12 @@ Public Class FormTrayMenu
     ''' restores white/black. MouseEnter moves focus, so hovering and keyboard focus use one
     ''' highlight.
     ''' </summary>
-    Private Sub ButtonWebSite_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.GotFocus
+    Private Sub ButtonDownLoadTTS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.GotFocus
         ButtonDownLoadTTS.BackColor = BackColorIn_Color ' to set this background color
         ButtonDownLoadTTS.ForeColor = ForeColorIn_Color ' to set this text color
     End Sub
 
-    Private Sub ButtonWebSite_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.LostFocus
+    Private Sub ButtonDownLoadTTS_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.LostFocus
         ButtonDownLoadTTS.BackColor = BackColorOut_Color  ' to return  to the form's background color
         ButtonDownLoadTTS.ForeColor = ForeColorOut_Color
     End Sub
@@ -195,7 +195,7 @@ Public Class FormTrayMenu
     ''' though keyboard focus stays on this button.
     ''' </summary>
     Private Sub ButtonDownLoadTTS_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.MouseLeave
-        Call ButtonWebSite_LostFocus(sender, e)
+        Call ButtonDownLoadTTS_LostFocus(sender, e)
     End Sub
 
     Private Sub ButtonSayTime_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonSayTime.GotFocus
@@ -324,7 +324,7 @@ Public Class FormTrayMenu
         Call ButtonExit_LostFocus(sender, e)
     End Sub
 
-    Private Sub ButtonClose_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonClose.GotFocus
+    Private Sub ButtonClose_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonClose.GotFocus
         ButtonClose.BackColor = BackColorIn_Color  ' to set this background color
         ButtonClose.ForeColor = ForeColorIn_Color ' to set this text color
     End Sub

@@ -10,13 +10,13 @@ Public Class InstallingShow
     ''' <summary>
     ''' This stays False until the Next button on page 4 is confirmed.
     ''' </summary>
-    Private isCnClose As Boolean
+    Private isCanClose_Boolean As Boolean
 
 
     Private Sub InstallingShow_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is refused until isCnClose is set, so the title-bar close button and Alt+F4 do
+        ' Closing is refused until isCanClose_Boolean is set, so the title-bar close button and Alt+F4 do
         ' nothing before the last page is confirmed.
-        If Not isCnClose Then e.Cancel = True
+        If Not isCanClose_Boolean Then e.Cancel = True
         ' This is set on every close attempt, including cancelled ones, so the caller sees the
         ' same code however the window ends.
         Command_String = "215C16F7337A4F609D5B36E09D06A915_00"
@@ -39,7 +39,7 @@ Public Class InstallingShow
         Me.ButtonBack4.Text = InstallingShow_ButtonBackText_Str
 
 
-        isCnClose = False
+        isCanClose_Boolean = False
         ' This must run after the image is set, because AutoSize resizes the picture box to fit
         ' its image. Example: a 600-pixel-high form and a 516-pixel picture give (600 - 516) / 4 =
         ' 21.
@@ -168,7 +168,7 @@ Public Class InstallingShow
         If MessageBox.Show(InstallingShow_MsgText_Str, InstallingShow_MsgTitle_Str, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
 
         ' The flag must be set before Close, or FormClosing cancels the close.
-        isCnClose = True
+        isCanClose_Boolean = True
         Me.Close()
     End Sub
 

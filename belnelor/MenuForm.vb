@@ -181,7 +181,7 @@ Public Class MenuForm
 
     Private Sub ButtonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
         ' The menu is closed after the exit routine returns.
-        MainForm.ExitThisapp()
+        MainForm.ExitThisApp()
         Me.Close()
     End Sub
     ''' <summary>
@@ -198,12 +198,12 @@ Public Class MenuForm
         Me.Close()
     End Sub
 
-    Private Sub ButtonWebSite_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.GotFocus
+    Private Sub ButtonDownLoadTTS_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.GotFocus
         ButtonDownLoadTTS.BackColor = BackColorIn_Color
         ButtonDownLoadTTS.ForeColor = ForeColorIn_Color
     End Sub
 
-    Private Sub ButtonWebSite_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.LostFocus
+    Private Sub ButtonDownLoadTTS_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.LostFocus
         ButtonDownLoadTTS.BackColor = BackColorOut_Color
         ButtonDownLoadTTS.ForeColor = ForeColorOut_Color
     End Sub
@@ -222,7 +222,7 @@ Public Class MenuForm
     ''' pattern.
     ''' </summary>
     Private Sub ButtonDownLoadTTS_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDownLoadTTS.MouseLeave
-        ButtonWebSite_LostFocus(sender, e)
+        ButtonDownLoadTTS_LostFocus(sender, e)
     End Sub
 
     Private Sub ButtonSayTime_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSayTime.GotFocus
@@ -376,7 +376,7 @@ Public Class MenuForm
     Private Sub ButtonExit_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.MouseLeave
         ButtonExit_LostFocus(sender, e)
     End Sub
-    Private Sub ButtonClose_GotFocus1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.GotFocus
+    Private Sub ButtonClose_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.GotFocus
         ButtonClose.BackColor = BackColorIn_Color
         ButtonClose.ForeColor = ForeColorIn_Color
     End Sub
@@ -473,8 +473,8 @@ Public Class MenuForm
                     Call e.Graphics.DrawLine(pen, MenuForm_ButtonSpeak_Speak_PaintX, MenuForm_ButtonSpeak_PaintY, MenuForm_ButtonSpeak_Speak_PaintX + 8, MenuForm_ButtonSpeak_PaintY)
                 Case MainForm_ButtonSpeak_PauseText_Str
                     Call e.Graphics.DrawLine(pen, MenuForm_ButtonSpeak_Pause_PaintX, MenuForm_ButtonSpeak_PaintY, MenuForm_ButtonSpeak_Pause_PaintX + 8, MenuForm_ButtonSpeak_PaintY)
-                Case MainForm_ButtonSpeak_ReasmeText_Str
-                    Call e.Graphics.DrawLine(pen, MenuForm_ButtonSpeak_Reasme_PaintX, MenuForm_ButtonSpeak_PaintY, MenuForm_ButtonSpeak_Reasme_PaintX + 8, MenuForm_ButtonSpeak_PaintY)
+                Case MainForm_ButtonSpeak_ResumeText_Str
+                    Call e.Graphics.DrawLine(pen, MenuForm_ButtonSpeak_Resume_PaintX, MenuForm_ButtonSpeak_PaintY, MenuForm_ButtonSpeak_Resume_PaintX + 8, MenuForm_ButtonSpeak_PaintY)
             End Select
         End If
 
@@ -630,7 +630,7 @@ Public Class MenuForm
 
     End Sub
 
-    Private Sub ButtonReadAloudFileList_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSpeakFileList.MouseLeave
+    Private Sub ButtonSpeakFileList_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSpeakFileList.MouseLeave
         ButtonSpeakFileList_LostFocus(sender, e)
     End Sub
 

@@ -35,7 +35,7 @@ Module ModuleLanguage
     ''TTS51
     Public Application_Default_TTS51VoiceLabelText_Str As String = "Microsoft Anna - English (United States) (TTS5.1)"
     ''TTS40
-    Public Application_Default_TTS40VoiceLableText_Str As String = "Mary (TTS4.0)"
+    Public Application_Default_TTS40VoiceLabelText_Str As String = "Mary (TTS4.0)"
 
     'Assembly
     Private Const Assembly_Copyright_Str As String = "MelleRix"
@@ -82,7 +82,7 @@ Module ModuleLanguage
     Public BatchText2Sound_ButtonToMP3_PaintY As Short = 23
     Public BatchText2Sound_ButtonToWAVText_Str As String = "(&W)Convert to wav"
     Public BatchText2Sound_ButtonToWAVTip_Str As String = "Batch convert text files which you selected to wav files"
-    Public BatchText2Sound_ButtonToWAVMP3_PaintX As Short = 32
+    Public BatchText2Sound_ButtonToWAV_PaintX As Short = 32
     Public BatchText2Sound_ButtonToWAV_PaintY As Short = 23
     Public BatchText2Sound_ButtonStopConvertText_Str As String = "(&P)Stop"
     Public BatchText2Sound_ButtonStopConvertTip_Str As String = "Stop  Conversion"
@@ -93,7 +93,7 @@ Module ModuleLanguage
     Public BatchText2Sound_ButtonClose_PaintX As Short = 18
     Public BatchText2Sound_ButtonClose_PaintY As Short = 23
     Public BatchText2Sound_FrameInputFolderText_Str As String = "Please select text files to convert"
-    Public BatchText2Sound_FrameOutFoulderText_Str As String = "Please select output folder"
+    Public BatchText2Sound_FrameOutFolderText_Str As String = "Please select output folder"
     Public BatchText2Sound_LabelSelectTextFileText_Str As String = "Source Text files:"
     Public BatchText2Sound_LabelSelectTextEncodingTypeText_Str As String = "Text Encoding Type:"
     Public BatchText2Sound_LabelFailedFilesText_Str As String = "Failed files:"
@@ -266,10 +266,10 @@ Module ModuleLanguage
     Public HowToWork_ButtonOpenMenuTip_Str As String = "Click here to open main menu of GalteZo"
     Public HowToWork_ButtonOpenMenu_PaintX As Short = 47
     Public HowToWork_ButtonOpenMenu_PaintY As Short = 23
-    Public HowToWork_ButtonaAoutText_Str As String = "(&A)About"
-    Public HowToWork_ButtonaAoutTip_Str As String = "About GalteZo"
-    Public HowToWork_ButtonaAout_PaintX As Short = 25
-    Public HowToWork_ButtonaAout_PaintY As Short = 23
+    Public HowToWork_ButtonAboutText_Str As String = "(&A)About"
+    Public HowToWork_ButtonAboutTip_Str As String = "About GalteZo"
+    Public HowToWork_ButtonAbout_PaintX As Short = 25
+    Public HowToWork_ButtonAbout_PaintY As Short = 23
     Public HowToWork_ButtonCloseText_Str As String = "(&C)Close"
     Public HowToWork_ButtonCloseTip_Str As String = "Close this window"
     Public HowToWork_ButtonClose_PaintX As Short = 23
@@ -333,7 +333,7 @@ Module ModuleLanguage
     ''' Each FAQ button sits 80 to the right of its icon: 310 and 390, 340 and 420, 380 and 460.
     ''' Moving an icon without its button breaks that spacing.
     ''' </summary>
-    Public HowToWork_ButtonMSWordFAQ_LeftUShort As UShort = 390
+    Public HowToWork_ButtonMSWordFAQ_Left_UShort As UShort = 390
     Public HowToWork_PictureBoxIconWordPerfect_Left_UShort As UShort = 340
     Public HowToWork_ButtonWordPerfectFAQ_Left_UShort As UShort = 420
     Public HowToWork_PictureBoxIconOpenOffice_Left_UShort As UShort = 380
@@ -531,7 +531,7 @@ Module ModuleLanguage
     Public MenuForm_ButtonHelp_PaintY As Short = 21
     Public MenuForm_ButtonSpeak_Speak_PaintX As Short = 13
     Public MenuForm_ButtonSpeak_Pause_PaintX As Short = 13
-    Public MenuForm_ButtonSpeak_Reasme_PaintX As Short = 13
+    Public MenuForm_ButtonSpeak_Resume_PaintX As Short = 13
     Public MenuForm_ButtonSpeak_PaintY As Short = 21
     Public MenuForm_ButtonStopText_Str As String = "(&S)Stop"
     Public MenuForm_ButtonStopTip_Str As String = "Stop speaking"
@@ -571,10 +571,10 @@ Module ModuleLanguage
     Public MainForm_ButtonSpeak_PauseTip_Str As String = "Pause Speaking"
     Public MainForm_ButtonSpeak_Pause_PaintX As Short = 52
     Public MainForm_ButtonSpeak_Pause_PaintY As Short = 23
-    Public MainForm_ButtonSpeak_ReasmeText_Str As String = "(&R)Resume"
-    Public MainForm_ButtonSpeak_ReasmeTip_Str As String = "Resume Speaking"
-    Public MainForm_ButtonSpeak_Reasme_PaintX As Short = 45
-    Public MainForm_ButtonSpeak_Reasme_PaintY As Short = 23
+    Public MainForm_ButtonSpeak_ResumeText_Str As String = "(&R)Resume"
+    Public MainForm_ButtonSpeak_ResumeTip_Str As String = "Resume Speaking"
+    Public MainForm_ButtonSpeak_Resume_PaintX As Short = 45
+    Public MainForm_ButtonSpeak_Resume_PaintY As Short = 23
     Public MainForm_ButtonStopText_Str As String = "(&S)Stop"
     Public MainForm_ButtonStopTip_Str As String = "Stop Speaking"
     Public MainForm_ButtonStop_PaintX As Short = 59
@@ -609,7 +609,7 @@ Module ModuleLanguage
 
     Public MainForm_ContextMenuStripTextBox1_ToolStripMenuItemSpeak_GalteZo_Str As String = "Speak"
     Public MainForm_ContextMenuStripTextBox1_ToolStripMenuItemSpeak_PauseText_Str As String = "Pause"
-    Public MainForm_ContextMenuStripTextBox1_ToolStripMenuItemSpeak_ReasmeText_Str As String = "Resume"
+    Public MainForm_ContextMenuStripTextBox1_ToolStripMenuItemSpeak_ResumeText_Str As String = "Resume"
     Public MainForm_ContextMenuStripTextBox1_ToolStripMenuItemSpeakFileListText_Str As String = "Speak file list"
     Public MainForm_ContextMenuStripTextBox1_ToolStripMenuItemSpeakFileListTip_Str As String = "Select files to speak"
     Public MainForm_ContextMenuStripTextBox1_ToolStripMenuItemSpeakParagraphCircularlyText_Str As String = "Speak paragraph circularly"

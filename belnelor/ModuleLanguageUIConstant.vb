@@ -60,7 +60,7 @@ Module ModuleLanguageUIConstant
     ''' together.
     ''' </summary>
     Public Application_Default_TTS51VoiceName_Str As String = "Microsoft Lili - Chinese (China)"
-    Public Application_Default_TTS40VoiceLable_Text_Str As String = "Mary (TTS4.0)"
+    Public Application_Default_TTS40VoiceLabel_Text_Str As String = "Mary (TTS4.0)"
     ''' <summary>
     ''' "Mary" plus " (TTS4.0)" gives the label above, and the same pairing applies.
     ''' </summary>

@@ -183,19 +183,19 @@ Public Class OptionsForm
         End If
     End Sub
 
-    Private Sub CheckBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxDefaultColor.GotFocus
+    Private Sub CheckBoxDefaultColor_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxDefaultColor.GotFocus
         CheckBoxDefaultColor.BackColor = Color.Gainsboro
     End Sub
 
-    Private Sub CheckBox2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxMonitorClipboard.GotFocus
+    Private Sub CheckBoxMonitorClipboard_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxMonitorClipboard.GotFocus
         CheckBoxMonitorClipboard.BackColor = Color.Gainsboro
     End Sub
 
-    Private Sub CheckBox3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxIERightMenuStopSpeak.GotFocus
+    Private Sub CheckBoxIERightMenuStopSpeak_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxIERightMenuStopSpeak.GotFocus
         CheckBoxIERightMenuStopSpeak.BackColor = Color.Gainsboro
     End Sub
 
-    Private Sub CheckBox4_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxExploreRightMenuStopSpeak.GotFocus
+    Private Sub CheckBoxExploreRightMenuStopSpeak_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxExploreRightMenuStopSpeak.GotFocus
         CheckBoxExploreRightMenuStopSpeak.BackColor = Color.Gainsboro
     End Sub
 

@@ -1,7 +1,7 @@
 Public Class PlayConvertedFile
 
 
-    Private Sub mp3end_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PlayConvertedFile_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' If any step fails, the error number is shown and the form stays open with the fields set
         ' so far.
         On Error GoTo ErrorHandle:

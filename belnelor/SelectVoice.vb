@@ -15,18 +15,18 @@ Public Class SelectVoice
     ''' Matches the Win32 POINT layout (two 32-bit integers) so GetCursorPos can fill it by
     ''' reference with screen coordinates.
     ''' </summary>
-    Public Structure POINTaPI
+    Public Structure POINTAPI
         Dim X As Integer
         Dim Y As Integer
     End Structure
-    Private MouseP As POINTaPI
-    Declare Function GetCursorPos Lib "user32" (ByRef lpPoint As POINTaPI) As Integer
+    Private MouseP As POINTAPI
+    Declare Function GetCursorPos Lib "user32" (ByRef lpPoint As POINTAPI) As Integer
     Public MaxSpeed4_Long As Long
     Public MinSpeed4_Long As Long
     Public TTSv40_CountEngines_Integer As Integer
     Public TTSv51_CountEngines_Integer As Integer
     Public ModeName_String As String
-    Public IsInstalledaTTNaturalVoice_Boolean As Boolean
+    Public IsInstalledATTNaturalVoice_Boolean As Boolean
     ''' <summary>
     ''' Adds one "name (TTS4.0)" row per 4.0 engine. Any COM error, including no engine installed,
     ''' leaves the count at 0.
@@ -66,9 +66,9 @@ L0:
             For Each Token As SpeechLib.ISpeechObjectToken In SPVoicev51_00.GetVoices()
                 TokenStr = Token.GetDescription()
                 ' Voices whose description starts with the 8-character prefix "ATT DTNV" set
-                ' IsInstalledaTTNaturalVoice_Boolean.
+                ' IsInstalledATTNaturalVoice_Boolean.
                 If Strings.Left(TokenStr, 8) = "ATT DTNV" Then
-                    IsInstalledaTTNaturalVoice_Boolean = True
+                    IsInstalledATTNaturalVoice_Boolean = True
                 End If
                 Me.ListBox1.Items.Add(TokenStr + " (TTS5.1)")
                 TTSv51Index_Integer(i0) = i1
@@ -117,7 +117,7 @@ L0:
                     If Me.ListBox1.Items(i).ToString = Application_Default_TTS51VoiceLabelText_Str Then
                         ' Turns the list row into a 5.1 token index by removing the 4.0 rows that
                         ' precede it.
-                        ChangeVoice_TTS_Set.id_UInt16 = CType(i - TTSv40_CountEngines_Integer, UInt16)
+                        ChangeVoice_TTS_Set.id_UInt16 = i - TTSv40_CountEngines_Integer
                         ChangeVoice_TTS_Set.name_String = Application_Default_TTS51VoiceName_Str
                         ChangeVoice_TTS_Set.ver_UInt16 = 51
                         Me.ListBox1.SelectedIndex = i
@@ -126,9 +126,9 @@ L0:
                 Next
             Case Else
                 For i = 0 To Me.ListBox1.Items.Count - 1
-                    If Me.ListBox1.Items(i).ToString = Application_Default_TTS40VoiceLableText_Str Then
+                    If Me.ListBox1.Items(i).ToString = Application_Default_TTS40VoiceLabelText_Str Then
                         ' Assumes the 4.0 rows come first, so row i is engine i + 1.
-                        ChangeVoice_TTS_Set.id_UInt16 = CType(i + 1, UInt16)
+                        ChangeVoice_TTS_Set.id_UInt16 = i + 1
                         ChangeVoice_TTS_Set.name_String = Application_Default_TTS40VoiceName_Str
                         ChangeVoice_TTS_Set.ver_UInt16 = 40
                         Me.ListBox1.SelectedIndex = i
@@ -371,7 +371,7 @@ L0:
     ''' Reads the selection back from the row label and records version, name, id, rate and volume
     ''' for the chosen voice.
     ''' </summary>
-    Private Sub ChangeVoice_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub SelectVoice_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         On Error Resume Next
 
         ChangeVoice_TTS_Set.ver_UInt16 = CInt(Me.ListBox1.Text.Substring(Me.ListBox1.Text.Length() - 8 + 4, 3).Remove(1, 1))
@@ -412,7 +412,7 @@ L0:
     ''' Sizes the list to its widest label. LabelLen sits outside the client area and is used only
     ''' to measure text width in the list's font.
     ''' </summary>
-    Private Sub IEChangVoice_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SelectVoice_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         If Me.ListBox1.Items.Count > 0 Then
             Me.LabelLen.Font() = Me.ListBox1.Font()
@@ -489,7 +489,7 @@ L0:
             If rst = Windows.Forms.DialogResult.Yes Then
                 System.Diagnostics.Process.Start(MyApp.AppURL_String & "/redirector/downloadfreetts.html")
             End If
-            MainForm.ExitThisapp()
+            MainForm.ExitThisApp()
         End If
         ' When the key is missing, defaults are chosen directly. Otherwise ReadTTSset validates
         ' the stored values, and LoadTTSset then applies them.
