@@ -215,25 +215,24 @@ namespace DialogClass
                         int top = (showingScreen.Bottom + showingScreen.Top - (rect.Bottom - rect.Top)) / 2;
 
                         // The window keeps its width and grows by 32 + 32 pixels, one row for each
-                        // of the two added choice rows. The flag value 4 is SWP_NOZORDER, so the
-                        // z-order is left unchanged.
-                        SetWindowPos(hwnd, 0, left, top, rect.Right - rect.Left, rect.Bottom - rect.Top + 32 + 32, 4);
+                        // of the two added choice rows. SWP_NOZORDER leaves the z-order unchanged.
+                        SetWindowPos(hwnd, 0, left, top, rect.Right - rect.Left, rect.Bottom - rect.Top + 32 + 32, SWP_NOZORDER);
 
-                        int fontOKHandle = GetDlgItem(hwnd, 0x441);
+                        int fileTypeLabelHandle = GetDlgItem(hwnd, 0x441);
                         RECT r3 = new RECT();
                         // POINT to place the labels, Combos, and buttons.
                         POINT p3 = new POINT();
-                        GetWindowRect(fontOKHandle, ref r3);
+                        GetWindowRect(fileTypeLabelHandle, ref r3);
                         p3.X = r3.Left;
                         p3.Y = r3.Bottom;
                         // CreateWindowEx places child windows in the parent's client coordinates,
                         // so the screen point is converted first.
                         ScreenToClient(hwnd, ref p3);
 
-                        // use the font of the OK button from the main dialog
+                        // use the font of the Save as type label from the main dialog
                         // so that the labels and buttons will have the same font
                         // as the main dialog.
-                        int dialogFont = SendMessage(fontOKHandle, WM_GETFONT, 0, 0);
+                        int dialogFont = SendMessage(fileTypeLabelHandle, WM_GETFONT, 0, 0);
 
                         // Each row gets its own STATIC panel as parent. Auto radio buttons only
                         // clear siblings under the same parent, so the encoding row and the
@@ -250,11 +249,11 @@ namespace DialogClass
                             hwnd, 0, 0, 0);
                         SetWindowText(panelHandle2, "");
 
-                        int controlId1 = GetDlgItem(hwnd, 0x470);
+                        int fileTypeComboHandle = GetDlgItem(hwnd, 0x470);
                         RECT r1 = new RECT();
                         // POINT to place the labels, Combos, and buttons.
                         POINT p1 = new POINT();
-                        GetWindowRect(controlId1, ref r1);
+                        GetWindowRect(fileTypeComboHandle, ref r1);
                         p1.X = r1.Left;
                         p1.Y = r1.Bottom;
                         ScreenToClient(hwnd, ref p1);
@@ -336,9 +335,7 @@ namespace DialogClass
                         // BM_CLICK is used so the auto radio button checks itself and clears the
                         // others in its group. Any bit rate other than 32, 64 or 128, including 0,
                         // falls back to 32 kbps.
-                        ushort bitRate = Mp3BitRate_UInt16;
-
-                        switch (bitRate)
+                        switch (Mp3BitRate_UInt16)
                         {
                             case 32:
                                 {
@@ -421,26 +418,26 @@ namespace DialogClass
                             }
 
                             // get the radio buttons' check status
-                            int selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType1_Handle, BM_GETCHECK, 0, 0);
-                            if (selectionIndex == 1)
+                            selection = SendMessage(m_RadioButtonMp3TextEncodingType1_Handle, BM_GETCHECK, 0, 0);
+                            if (selection == BST_CHECKED)
                             {
                                 RadioIndexMp3TextEncodingType_UInt16 = 1;
                             }
 
-                            selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType2_Handle, BM_GETCHECK, 0, 0);
-                            if (selectionIndex == 1)
+                            selection = SendMessage(m_RadioButtonMp3TextEncodingType2_Handle, BM_GETCHECK, 0, 0);
+                            if (selection == BST_CHECKED)
                             {
                                 RadioIndexMp3TextEncodingType_UInt16 = 2;
                             }
 
-                            selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType3_Handle, BM_GETCHECK, 0, 0);
-                            if (selectionIndex == 1)
+                            selection = SendMessage(m_RadioButtonMp3TextEncodingType3_Handle, BM_GETCHECK, 0, 0);
+                            if (selection == BST_CHECKED)
                             {
                                 RadioIndexMp3TextEncodingType_UInt16 = 3;
                             }
 
-                            selectionIndex = SendMessage(m_RadioButtonMp3TextEncodingType4_Handle, BM_GETCHECK, 0, 0);
-                            if (selectionIndex == 1)
+                            selection = SendMessage(m_RadioButtonMp3TextEncodingType4_Handle, BM_GETCHECK, 0, 0);
+                            if (selection == BST_CHECKED)
                             {
                                 RadioIndexMp3TextEncodingType_UInt16 = 4;
                             }
