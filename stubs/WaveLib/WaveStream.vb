@@ -17,7 +17,7 @@ Namespace WaveLib
         Public Format As New WaveFormat
         Public Length As Long
         Private Wav_BinaryReader As BinaryReader
-        Private Left_Int64 As Long
+        Private Remaining_Int64 As Long
 
         Public Sub New(ByVal FileName_String As String)
             Wav_BinaryReader = New BinaryReader(New FileStream(FileName_String, FileMode.Open, FileAccess.Read))
@@ -43,15 +43,15 @@ Namespace WaveLib
                 Wav_BinaryReader.BaseStream.Seek(ChunkSize_Int64 + (ChunkSize_Int64 Mod 2), SeekOrigin.Current)
             Loop
             Length = ChunkSize_Int64
-            Left_Int64 = Length
+            Remaining_Int64 = Length
         End Sub
 
         ''' <summary>
         ''' Reads up to Count_Integer sample bytes; returns 0 at the end of the data.
         ''' </summary>
         Public Function Read(ByVal Buffer_Byte() As Byte, ByVal Index_Integer As Integer, ByVal Count_Integer As Integer) As Integer
-            Read = Wav_BinaryReader.Read(Buffer_Byte, Index_Integer, CInt(Math.Min(Count_Integer, Left_Int64)))
-            Left_Int64 = Left_Int64 - Read
+            Read = Wav_BinaryReader.Read(Buffer_Byte, Index_Integer, CInt(Math.Min(Count_Integer, Remaining_Int64)))
+            Remaining_Int64 = Remaining_Int64 - Read
         End Function
 
         Public Sub Close()
