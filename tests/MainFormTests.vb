@@ -19,6 +19,11 @@ Public Class MainFormTests
     End Property
 
     Friend Shared Function ShownMainForm() As MainForm
+        ' The voices made in Load raise their events through the context current then. Under the
+        ' program's own start that is this thread's Windows Forms context; xunit gives each test its
+        ' own, so a main form made in an earlier test would load under xunit's, and the events would
+        ' come on pool threads.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
         If Not Forms.MainForm.Visible Then Forms.MainForm.Show()
         Pump(Function() IsMainFormLoaded_Boolean)
         Return Forms.MainForm
